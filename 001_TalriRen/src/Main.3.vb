@@ -47,6 +47,24 @@ Partial Public Class Main
 
 #Region "Private Functions"
 
+    Friend Sub CleanUp()
+    End Sub
+
+    Private Sub LoadAll()
+    End Sub
+
+    Friend Sub LoadCombo()
+    End Sub
+
+    Private Sub RightClickMenuVisible(ByVal ParamArray visible() As Boolean)
+    End Sub
+
+    Private Sub ClearForeColor()
+    End Sub
+
+    Friend Sub btnCopy()
+    End Sub
+
     Private Sub LoadLetter(ByVal Letter As String)
         Try
             Me.Cursor = Cursors.AppStarting

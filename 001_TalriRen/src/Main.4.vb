@@ -570,6 +570,9 @@ Partial Public Class Main
 
     End Sub
 
+    Private Sub ChangeNodesFonts(ByVal Restore As Boolean)
+    End Sub
+
 #End Region
 
 #Region " Help Menu "
@@ -592,7 +595,7 @@ Partial Public Class Main
         System.Diagnostics.Process.Start(Application.StartupPath & "\TalriRen Help.chm")
     End Sub
 
-    Private Sub Main_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Main_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Windows.Forms.Keys.F1 Then
             System.Diagnostics.Process.Start(Application.StartupPath & "\TalriRen Help.chm")

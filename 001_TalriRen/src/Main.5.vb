@@ -15,6 +15,9 @@ Imports System.Threading.Tasks.Task
 Partial Public Class Main
     Inherits Form
 
+    Friend Sub FilmView_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs)
+    End Sub
+
     Private Sub Recommended_Click(sender As Object, e As EventArgs)
         Try
             Try
@@ -269,14 +272,14 @@ Partial Public Class Main
 
                 'Load director picture in group box
                 Dim T1 = New Task(Sub() _
-                                  PicDirector.ImageLocation = DoView.DirectorImage)
+                                  PicDirector.ImageLocation = DoView.DirectorPic)
                 ' All five downloads run at the same time. The Waits below make the Visible
                 ' changes happen in a fixed order.
                 T1.Start()
 
                 'Load actor known for top 1 film
                 Dim T2 = New Task(Sub() _
-                                  PicKnown1.ImageLocation = DoView.DirectorKnownThumbs(0).ToString())
+                                  PicKnown1.ImageLocation = DoView.DirectorKnown(0).ToString())
                 ' DirectorKnownThumbs and DirectorKnownTxt each need at least four entries. With
                 ' fewer, the exception comes out of Wait or the indexer and ends the method at the
                 ' Catch, so the remaining settings are not applied.
@@ -284,17 +287,17 @@ Partial Public Class Main
 
                 'Load actor known for top 2 film
                 Dim T3 = New Task(Sub() _
-                                  PicKnown2.ImageLocation = DoView.DirectorKnownThumbs(1).ToString())
+                                  PicKnown2.ImageLocation = DoView.DirectorKnown(1).ToString())
                 T3.Start()
 
                 'Load actor known for top 3 film
                 Dim T4 = New Task(Sub() _
-                                  PicKnown3.ImageLocation = DoView.DirectorKnownThumbs(2).ToString())
+                                  PicKnown3.ImageLocation = DoView.DirectorKnown(2).ToString())
                 T4.Start()
 
                 'Load actor known for top 4 film
                 Dim T5 = New Task(Sub() _
-                                  PicKnown4.ImageLocation = DoView.DirectorKnownThumbs(3).ToString())
+                                  PicKnown4.ImageLocation = DoView.DirectorKnown(3).ToString())
                 T5.Start()
 
                 'Display Known then director image
@@ -387,27 +390,27 @@ Partial Public Class Main
 
                 'Load actor picture
                 Dim T1 = New Task(Sub() _
-                                  PicDirector.ImageLocation = DoView.ActorImage)
+                                  PicDirector.ImageLocation = DoView.ActorPic)
                 T1.Start()
 
                 'Load actor known for top 1 film
                 Dim T2 = New Task(Sub() _
-                                  PicKnown1.ImageLocation = DoView.ActorKnownThumbs(0).ToString())
+                                  PicKnown1.ImageLocation = DoView.ActorKnown(0).ToString())
                 T2.Start()
 
                 'Load actor known for top 2 film
                 Dim T3 = New Task(Sub() _
-                                  PicKnown2.ImageLocation = DoView.ActorKnownThumbs(1).ToString())
+                                  PicKnown2.ImageLocation = DoView.ActorKnown(1).ToString())
                 T3.Start()
 
                 'Load actor known for top 3 film
                 Dim T4 = New Task(Sub() _
-                                  PicKnown3.ImageLocation = DoView.ActorKnownThumbs(2).ToString())
+                                  PicKnown3.ImageLocation = DoView.ActorKnown(2).ToString())
                 T4.Start()
 
                 'Load actor known for top 4 film
                 Dim T5 = New Task(Sub() _
-                                  PicKnown4.ImageLocation = DoView.ActorKnownThumbs(3).ToString())
+                                  PicKnown4.ImageLocation = DoView.ActorKnown(3).ToString())
                 T5.Start()
 
                 'Display Known then actor image

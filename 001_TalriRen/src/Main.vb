@@ -38,8 +38,8 @@ Partial Public Class Main
 #End Region
 
     Private _Abort As Boolean
-    Private _Utils As Utils
-    Private _State As List(Of Boolean)
+    Private _Utils As Utils = Utils.GetSingleton
+    Private _State As New List(Of Boolean)
     Private _StartIndex As Integer
     Private _POver As Boolean
     Private _Filter As String
@@ -60,6 +60,13 @@ Partial Public Class Main
 
     Private _Is64Bit As Boolean
     Private _DoViewAll As Boolean
+
+    ' The current film's picture path and box-office text, which LoadPicFilm and the rating
+    ' panel read back.
+    Private TFilmPic As String
+    Private BoxOffice As String
+    ' finished blocks a second click while an Await is pending.
+    Private finished As Boolean = True
 
     Public Property DoViewAll As Boolean
         Get
@@ -278,14 +285,14 @@ Partial Public Class Main
 
 #Region "Overrides"
 
-    Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             Dispose()
         Catch
         End Try
     End Sub
 
-    Private Sub Main_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Main_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         ' The form stays hidden until every database and the layout have loaded, and is shown as
         ' the last step.
@@ -479,7 +486,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub Main_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub Main_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
         Try
             ' The Maximized flag stops this block from running again when the border and
             ' WindowState changes below raise SizeChanged themselves.
@@ -610,6 +617,12 @@ Partial Public Class Main
         End Try
     End Sub
 
+    Private Sub MYExnHandler(ByVal sender As Object, ByVal e As UnhandledExceptionEventArgs)
+    End Sub
+
+    Private Sub MYThreadHandler(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
+    End Sub
+
 #End Region
 
 #Region "Rating"
@@ -665,7 +678,7 @@ Partial Public Class Main
     Private WithEvents pica As MyPictureBox
     Private _orginalTag As String
 
-    Private Sizes As Dictionary(Of String, ArrayList)
+    Private Sizes As New Dictionary(Of String, ArrayList)
 
 #End Region
 

@@ -1,5 +1,21 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Main
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -3036,4 +3052,107 @@ Partial Class Main
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents FindManual As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AddMovieMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddToFavouritsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RenameMovieMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoveFromFavouritsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoveFromViewedMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClearMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HideFilm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnHideFilm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DeleteMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSTop As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSSettings As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSAbout As System.Windows.Forms.ToolStripButton
+    Friend WithEvents LocalFiles1 As TalriRen.LocalFiles
+    Friend WithEvents PicForthRowStrip As System.Windows.Forms.PictureBox
+    Friend WithEvents PicThirdRowStrip As System.Windows.Forms.PictureBox
+    Friend WithEvents PicSecondRowStrip As System.Windows.Forms.PictureBox
+    Friend WithEvents PicFirstRowStrip As System.Windows.Forms.PictureBox
+    Friend WithEvents CPic10 As System.Windows.Forms.PictureBox
+    Friend WithEvents CPic9 As System.Windows.Forms.PictureBox
+    Friend WithEvents APic10 As System.Windows.Forms.PictureBox
+    Friend WithEvents BPic10 As System.Windows.Forms.PictureBox
+    Friend WithEvents BPic9 As System.Windows.Forms.PictureBox
+    Friend WithEvents APic9 As System.Windows.Forms.PictureBox
+    Friend WithEvents CPic8 As System.Windows.Forms.PictureBox
+    Friend WithEvents CPic6 As System.Windows.Forms.PictureBox
+    Friend WithEvents CPic5 As System.Windows.Forms.PictureBox
+    Friend WithEvents CPic7 As System.Windows.Forms.PictureBox
+    Friend WithEvents CPic4 As System.Windows.Forms.PictureBox
+    Friend WithEvents CPic2 As System.Windows.Forms.PictureBox
+    Friend WithEvents CPic1 As System.Windows.Forms.PictureBox
+    Friend WithEvents CPic3 As System.Windows.Forms.PictureBox
+    Friend WithEvents BPic8 As System.Windows.Forms.PictureBox
+    Friend WithEvents BPic6 As System.Windows.Forms.PictureBox
+    Friend WithEvents BPic5 As System.Windows.Forms.PictureBox
+    Friend WithEvents BPic7 As System.Windows.Forms.PictureBox
+    Friend WithEvents BPic4 As System.Windows.Forms.PictureBox
+    Friend WithEvents BPic2 As System.Windows.Forms.PictureBox
+    Friend WithEvents BPic1 As System.Windows.Forms.PictureBox
+    Friend WithEvents BPic3 As System.Windows.Forms.PictureBox
+    Friend WithEvents APic8 As System.Windows.Forms.PictureBox
+    Friend WithEvents APic6 As System.Windows.Forms.PictureBox
+    Friend WithEvents APic5 As System.Windows.Forms.PictureBox
+    Friend WithEvents APic7 As System.Windows.Forms.PictureBox
+    Friend WithEvents APic4 As System.Windows.Forms.PictureBox
+    Friend WithEvents APic2 As System.Windows.Forms.PictureBox
+    Friend WithEvents APic1 As System.Windows.Forms.PictureBox
+    Friend WithEvents APic3 As System.Windows.Forms.PictureBox
+    Friend WithEvents LblGenre As System.Windows.Forms.Label
+    Friend WithEvents LblTime As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents LLLL As System.Windows.Forms.Label
+    Friend WithEvents ButSoundtrack As System.Windows.Forms.Button
+    Friend WithEvents ButShare As System.Windows.Forms.Button
+    Friend WithEvents LblUsersRating As System.Windows.Forms.Label
+    Friend WithEvents LblUsers As System.Windows.Forms.Label
+    Friend WithEvents LblCriticsRating As System.Windows.Forms.Label
+    Friend WithEvents LblCritics As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents PicStrip4 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ButSearch As System.Windows.Forms.Button
+    Friend WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents LblBoxOffice As System.Windows.Forms.Label
+    Friend WithEvents LblRating As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents LblDirector As System.Windows.Forms.Label
+    Friend WithEvents PicCountry As System.Windows.Forms.PictureBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents PicStar10 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents TxtRec5 As System.Windows.Forms.TextBox
+    Friend WithEvents PicRec5 As System.Windows.Forms.PictureBox
+    Friend WithEvents TxtRec4 As System.Windows.Forms.TextBox
+    Friend WithEvents TxtRec3 As System.Windows.Forms.TextBox
+    Friend WithEvents TxtRec2 As System.Windows.Forms.TextBox
+    Friend WithEvents TxtRec1 As System.Windows.Forms.TextBox
+    Friend WithEvents PicRec4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicRec3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicRec2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicRec1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicStar7 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicStar9 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicStar8 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicStar6 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicStar5 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicStar4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicStar3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicStar2 As System.Windows.Forms.PictureBox
+    Friend WithEvents LblParental As System.Windows.Forms.Label
 End Class

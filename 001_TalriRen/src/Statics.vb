@@ -201,6 +201,18 @@ Module Statics
     End Sub
 
     ''' <summary>
+    ''' Downloads the picture at ImageURL as LoadWebImageToPictureBox does and returns it. When
+    ''' every attempt fails it returns Nothing, so that no placeholder is saved in its place.
+    ''' </summary>
+    Public Function LoadWebImage(ByVal ImageURL As String) As Image
+        Dim pb As New PictureBox
+        Dim succeed As Boolean
+        LoadWebImageToPictureBox(pb, ImageURL, False, succeed)
+        If succeed Then Return pb.Image
+        Return Nothing
+    End Function
+
+    ''' <summary>
     ''' Loads into a throwaway picture box without saving and returns the Succeed result.
     ''' </summary>
     Public Function IsImageOK(ByVal Url As String) As Boolean

@@ -578,6 +578,20 @@ Partial Public Class Utils
         End Try
     End Sub
 
+    ''' <summary>
+    ''' One thumbnail: the film's poster from Graphics\<name>\<name>.jpg, or the niet picture
+    ''' when the film has none.
+    ''' </summary>
+    Private Function CreateAndLoadPic(ByVal FilmName As String) As PictureBox
+        Dim pic As New PictureBox()
+        Dim path As String = My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg"
+        If IO.File.Exists(path) Then
+            Statics.LoadWebImageToPictureBox(pic, path, True, True, "", False, False)
+        Else
+            pic.Image = My.Resources.niet
+        End If
+        Return pic
+    End Function
 
 #End Region
 

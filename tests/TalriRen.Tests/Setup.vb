@@ -1,0 +1,14 @@
+' The program's shared state (Statics.TalriRenDB, My.Settings, the forms' default instances)
+' is one per process, so the tests run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' A fresh folder under the system's temp folder for one test's files.
+''' </summary>
+Public Module TestFolders
+    Public Function NewFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "TalriRenTests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+End Module
