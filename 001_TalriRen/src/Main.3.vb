@@ -620,6 +620,15 @@ Partial Public Class Main
 
     End Sub
 
+    ''' <summary>
+    ''' On a first run, a second after the list has loaded, the FirstTime welcome asks for the
+    ''' movie folders.
+    ''' </summary>
+    Private Sub Timer3_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer3.Tick
+        Timer3.Enabled = False
+        My.Forms.FirstTime.ShowDialog()
+    End Sub
+
     Private Sub TSFavourites_Click(ByVal sender As Object, ByVal e As EventArgs)
         TSFind.Enabled = False
         Dim count As Integer = 0

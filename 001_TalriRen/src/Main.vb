@@ -617,10 +617,16 @@ Partial Public Class Main
         End Try
     End Sub
 
+    ''' <summary>
+    ''' An exception that escapes a thread or the window is logged and shown as My.Application
+    ''' reports its own.
+    ''' </summary>
     Private Sub MYExnHandler(ByVal sender As Object, ByVal e As UnhandledExceptionEventArgs)
+        My.Application.MyApplication_UnhandledException(sender, New ApplicationServices.UnhandledExceptionEventArgs(False, CType(e.ExceptionObject, Exception)))
     End Sub
 
     Private Sub MYThreadHandler(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
+        My.Application.MyApplication_UnhandledException(sender, New ApplicationServices.UnhandledExceptionEventArgs(False, e.Exception))
     End Sub
 
 #End Region

@@ -12,3 +12,14 @@ Public Module TestFolders
         Return folder
     End Function
 End Module
+
+''' <summary>
+''' The program's default form instances, as My.Forms gives them inside the program.
+''' </summary>
+Friend Module AppForms
+    Friend ReadOnly Property Forms As TalriRen.My.MyProject.MyForms
+        Get
+            Return TalriRen.My.MyProject.Forms
+        End Get
+    End Property
+End Module
