@@ -693,12 +693,12 @@ Public Class DBHelper
             If mfilm IsNot Nothing Then
                 If Increase Then
                     mfilm.IsRated = "1"
-                    ' TotalRatings is text; an empty or non-numeric value makes CInt throw and the
-                    ' method returns Nothing.
-                    mfilm.TotalRatings = (CInt(mfilm.TotalRatings) + 1).ToString()
+                    ' TotalRatings is text; an empty one (a film not yet refreshed from the server)
+                    ' counts as 0.
+                    mfilm.TotalRatings = (Val(mfilm.TotalRatings) + 1).ToString()
                 Else
                     mfilm.IsRated = "0"
-                    mfilm.TotalRatings = (CInt(mfilm.TotalRatings) - 1).ToString()
+                    mfilm.TotalRatings = (Val(mfilm.TotalRatings) - 1).ToString()
                 End If
                 ' Each list is saved as soon as it changes, so a failure further down returns
                 ' Nothing with earlier lists already changed and saved.
@@ -709,10 +709,10 @@ Public Class DBHelper
             If wfilm IsNot Nothing Then
                 If Increase Then
                     wfilm.IsRated = "1"
-                    wfilm.TotalRatings = (CInt(wfilm.TotalRatings) + 1).ToString()
+                    wfilm.TotalRatings = (Val(wfilm.TotalRatings) + 1).ToString()
                 Else
                     wfilm.IsRated = "0"
-                    wfilm.TotalRatings = (CInt(wfilm.TotalRatings) - 1).ToString()
+                    wfilm.TotalRatings = (Val(wfilm.TotalRatings) - 1).ToString()
                 End If
                 SaveEncoded(My.Settings.GraphicsPath & "\Viewed.db", Statics.TalriRenDB.Viewed)
             End If
@@ -721,17 +721,17 @@ Public Class DBHelper
             If ffilm IsNot Nothing Then
                 If Increase Then
                     ffilm.IsRated = "1"
-                    ffilm.TotalRatings = (CInt(ffilm.TotalRatings) + 1).ToString()
+                    ffilm.TotalRatings = (Val(ffilm.TotalRatings) + 1).ToString()
                 Else
                     ffilm.IsRated = "0"
-                    ffilm.TotalRatings = (CInt(ffilm.TotalRatings) - 1).ToString()
+                    ffilm.TotalRatings = (Val(ffilm.TotalRatings) - 1).ToString()
                 End If
                 SaveEncoded(My.Settings.GraphicsPath & "\Favourits.db", Statics.TalriRenDB.Favourits)
             End If
 
             ' The label value is derived from the label's own text, not from the stored
-            ' TotalRatings, and must parse as an integer.
-            mRating.LblURatingText = (CInt(Main.LblURating.Text) + If(Increase, 1, -1)).ToString()
+            ' TotalRatings; an empty label counts as 0.
+            mRating.LblURatingText = (Val(Main.LblURating.Text) + If(Increase, 1, -1)).ToString()
             If Increase Then
                 mRating.LblURatingVisible = True
                 mRating.PicURatingVisbile = True
