@@ -13,7 +13,7 @@ Partial Public Class Main
     ''' 0) and a "SubTitles" child (index 1), each holding one or two entries. Any failure ends in
     ''' the outer Catch, and viewHelper is always disposed.
     ''' </summary>
-    Private Sub CmbGenre_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmbGenre_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbGenre.SelectedIndexChanged
 
         ' Reset on every view change, the same as before a search.
         StartIndex = 1
@@ -145,7 +145,7 @@ Partial Public Class Main
                     FilmView.Nodes.Clear()
                     ' The order comes from the DataView, not the tree. Example: years 1999, 2010
                     ' and 2005 are added as 2010, 2005, 1999.
-                    Dim dv As DataView = TalriRenDB.FilmsTable.AsDataView()
+                    Dim dv As New DataView(TalriRenDB.FilmsTable)
                     dv.Sort = "FilmYear DESC"
                     ' A sorted TreeView alphabetizes nodes as they are added, which would undo the
                     ' year order from the DataView. Sorted is reset and Sort() is not called.
@@ -198,7 +198,7 @@ Partial Public Class Main
                 Case "RECOMMENDED"
                     RightClickMenuVisible(False, True, True, False, True, False, False, False, False, True, True, True, False, False, False, True, True, True, True) 'Active Play, Play List, 
                     FilmView.Nodes.Clear()
-                    Dim dv As DataView = TalriRenDB.FilmsTable.AsDataView()
+                    Dim dv As New DataView(TalriRenDB.FilmsTable)
                     ' Highest TotalRatings first, kept in that order by the unsorted tree.
                     dv.Sort = "TotalRatings DESC"
                     FilmView.Sorted = False
@@ -250,7 +250,7 @@ Partial Public Class Main
                 Case "MY RATING"
                     RightClickMenuVisible(False, True, True, False, True, False, False, False, False, True, True, True, False, False, False, True, True, True, True) 'Active Play, Play List, 
                     FilmView.Nodes.Clear()
-                    Dim dv As DataView = TalriRenDB.FilmsTable.AsDataView()
+                    Dim dv As New DataView(TalriRenDB.FilmsTable)
                     ' Highest MyRating first; same ordering rule as BY YEAR.
                     dv.Sort = "MyRating DESC"
                     FilmView.Sorted = False
@@ -389,6 +389,16 @@ Partial Public Class Main
         Catch ex As Exception
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' A right-click first selects the film under the mouse, so the menu acts on it, and gives
+    ''' the menu of the list on show. A genre or rating view keeps the menu it set.
+    ''' </summary>
+    Private Sub FilmView_NodeMouseClick(ByVal sender As Object, ByVal e As TreeNodeMouseClickEventArgs) Handles FilmView.NodeMouseClick
+        If e.Button <> MouseButtons.Right Then Return
+        FilmView.SelectedNode = e.Node
+        If Not State(0) OrElse CmbGenre.SelectedIndex <= 0 Then FindState()
     End Sub
 
     Private Sub FindState()

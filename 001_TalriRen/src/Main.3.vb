@@ -47,19 +47,130 @@ Partial Public Class Main
 
 #Region "Private Functions"
 
+    ''' <summary>
+    ''' Empties the film's details and the thumbnail grid before another list is shown. The tree
+    ''' and LblTotal are left alone: each caller clears or fills them itself (SearchMovie calls
+    ''' this after it has filled the tree).
+    ''' </summary>
     Friend Sub CleanUp()
+        Try
+            For Each ctl As Control In New Control() {LblYear, LblGenre, LblTime, LblDirector, LblMainCast1, LblMainCast2, LblMainCast3,
+                                                      LblCriticsRating, LblUsersRating, LblBoxOffice, LblParental, LblFilmName,
+                                                      TxtPlot, TxtQuote, TxtComment, TxtRec1, TxtRec2, TxtRec3, TxtRec4, TxtRec5}
+                ctl.Text = String.Empty
+            Next
+            For Each pic As PictureBox In New PictureBox() {PicFilm, PicCountry, PCast1, PCast2, PCast3, PicStrip1, PicStrip2, PicStrip3, PicStrip4,
+                                                             PicRec1, PicRec2, PicRec3, PicRec4, PicRec5}
+                pic.Image = Nothing
+            Next
+            ' The ten rating stars and the thirty thumbnails of the grid.
+            For Each prefix As String In New String() {"PicStar", "APic", "BPic", "CPic"}
+                For i As Integer = 1 To 10
+                    DirectCast(Controls.Find(prefix & i, True)(0), PictureBox).Image = Nothing
+                Next
+            Next
+            MiniStarsCleanUp()
+        Catch ex As Exception
+        End Try
     End Sub
 
+    ''' <summary>
+    ''' Fills FilmView with the whole collection: one node per film found in the movie folders
+    ''' (child "Files" with its paths, child "SubTitles" with its subtitles), then the films added
+    ''' by hand. When the folders give no film at all (a drive not plugged in), the films the
+    ''' database holds are listed instead. Bold marks a film whose information was found.
+    ''' </summary>
     Private Sub LoadAll()
+        Dim view As New ViewHelper
+        Dim count As Integer = 0
+        Try
+            FilmView.Nodes.Clear()
+            LocalFiles1.FilesTable.Clear()
+            Call New Names(LocalFiles1).LoadNamesToDS()
+
+            For Each row As LocalFiles.FilesTableRow In LocalFiles1.FilesTable.Rows
+                Try
+                    ' Hidden films are left out, and so are films made manual, which
+                    ' LoadAllManual lists.
+                    Dim film As TalriRenData.FilmsTableRow = TalriRenDB.FilmsTable.FindByFilmName(row.RealName)
+                    If view.IsVisible(row.RealName) AndAlso (film Is Nothing OrElse film._Auto <> "FALSE") Then
+                        Dim node As New TreeNode(row.RealName)
+                        node.Nodes.Add("Files").ForeColor = Color.Gold
+                        If row.IsSeries Then
+                            For Each serfile As String In row.SeriesFiles.Split(New Char() {"@"c}, StringSplitOptions.RemoveEmptyEntries)
+                                node.Nodes(0).Nodes.Add(serfile)
+                            Next
+                        Else
+                            node.Nodes(0).Nodes.Add(row.FileCd1)
+                            If Not String.IsNullOrEmpty(row.FileCd2) Then node.Nodes(0).Nodes.Add(row.FileCd2)
+                        End If
+                        Dim subs As New TreeNode("SubTitles")
+                        subs.ForeColor = Color.Cyan
+                        For Each subfile As String In (row.SubsCd1 & "@" & row.SubsCd2 & "@" & row.SeriesSubs).Split(New Char() {"@"c}, StringSplitOptions.RemoveEmptyEntries)
+                            subs.Nodes.Add(subfile)
+                        Next
+                        If subs.Nodes.Count > 0 Then node.Nodes.Add(subs)
+                        If view.CheckIfSearched(row.RealName) Then node.NodeFont = BoldFont
+                        FilmView.Nodes.Add(node)
+                        count += 1
+                    End If
+                Catch ex As Exception
+                End Try
+            Next
+
+            If LocalFiles1.FilesTable.Rows.Count = 0 Then count = view.LoadWhenNotFound()
+            count += view.LoadAllManual()
+            FilmView.Sort()
+        Catch ex As Exception
+        Finally
+            view.Dispose()
+        End Try
+        LblTotal.Text = count.ToString & " Films"
     End Sub
 
+    ''' <summary>
+    ''' Fills CmbGenre with the views CmbGenre_SelectedIndexChanged knows, then every genre of
+    ''' the visible films in upper case, as that handler compares them.
+    ''' </summary>
     Friend Sub LoadCombo()
+        Try
+            Dim genres As New List(Of String)
+            For Each row As TalriRenData.FilmsTableRow In TalriRenDB.FilmsTable.Rows
+                Try
+                    If row.Visible = "TRUE" AndAlso Not String.IsNullOrEmpty(row.Genre) AndAlso Not genres.Contains(row.Genre.ToUpper) Then
+                        genres.Add(row.Genre.ToUpper)
+                    End If
+                Catch ex As Exception
+                End Try
+            Next
+            genres.Sort()
+            CmbGenre.Items.Clear()
+            CmbGenre.Items.AddRange(New String() {"GENRE", "TOP RATED", "LOW RATED", "BY YEAR", "RECOMMENDED", "MY RATING"})
+            CmbGenre.Items.AddRange(genres.ToArray)
+        Catch ex As Exception
+        End Try
     End Sub
 
+    ''' <summary>
+    ''' One flag for each item of CMenu, in the designer's order: FindManual, separator,
+    ''' AddMovieMenu, AddToFavouritsMenu, AddToViewed, separator, EditMenu, RenameMovieMenu,
+    ''' RemoveFromFavouritsMenu, RemoveFromViewedMenu, ClearMenu, separator, HideFilm, UnHideFilm,
+    ''' separator, DeleteGraphicsMenu, DeleteMenu, separator, OpenFileLocation.
+    ''' </summary>
     Private Sub RightClickMenuVisible(ByVal ParamArray visible() As Boolean)
+        For i As Integer = 0 To visible.Length - 1
+            CMenu.Items(i).Visible = visible(i)
+        Next
     End Sub
 
+    ''' <summary>
+    ''' Gives every letter button its designer colour again, undoing Utils.HighLightLetter.
+    ''' </summary>
     Private Sub ClearForeColor()
+        For Each letter As Char In "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
+            CustomPanel1.Controls("But" & letter).ForeColor = Color.OrangeRed
+        Next
+        But09.ForeColor = Color.OrangeRed
     End Sub
 
     Friend Sub btnCopy()
@@ -121,6 +232,7 @@ Partial Public Class Main
             ' The grid is reloaded only when the letter changes or a reset was asked for. Pressing
             ' the same letter again only reselects the node.
             If Letter <> Checked OrElse Reset Then
+                ClearForeColor()
                 _Utils.MakeVisible(0, True)
                 If State(0) = True Then
                     'we have current
@@ -181,6 +293,27 @@ Partial Public Class Main
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A letter button jumps to the first film of its letter; But09 passes its text "0-9".
+    ''' </summary>
+    Private Sub LetterButton_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles But09.MouseClick, ButA.MouseClick, ButB.MouseClick, ButC.MouseClick, ButD.MouseClick, ButE.MouseClick, ButF.MouseClick, ButG.MouseClick, ButH.MouseClick, ButI.MouseClick, ButJ.MouseClick, ButK.MouseClick, ButL.MouseClick, ButM.MouseClick, ButN.MouseClick, ButO.MouseClick, ButP.MouseClick, ButQ.MouseClick, ButR.MouseClick, ButS.MouseClick, ButT.MouseClick, ButU.MouseClick, ButV.MouseClick, ButW.MouseClick, ButX.MouseClick, ButY.MouseClick, ButZ.MouseClick
+        LoadLetter(DirectCast(sender, Button).Text)
+    End Sub
+
+    ''' <summary>
+    ''' The hand cursor and a lighter background while the mouse is over a letter. The letter's
+    ''' own colour is left to HighLightLetter and ClearForeColor.
+    ''' </summary>
+    Private Sub LetterButton_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles But09.MouseEnter, ButA.MouseEnter, ButB.MouseEnter, ButC.MouseEnter, ButD.MouseEnter, ButE.MouseEnter, ButF.MouseEnter, ButG.MouseEnter, ButH.MouseEnter, ButI.MouseEnter, ButJ.MouseEnter, ButK.MouseEnter, ButL.MouseEnter, ButM.MouseEnter, ButN.MouseEnter, ButO.MouseEnter, ButP.MouseEnter, ButQ.MouseEnter, ButR.MouseEnter, ButS.MouseEnter, ButT.MouseEnter, ButU.MouseEnter, ButV.MouseEnter, ButW.MouseEnter, ButX.MouseEnter, ButY.MouseEnter, ButZ.MouseEnter
+        Cursor = Cursors.Hand
+        DirectCast(sender, Button).BackColor = Color.DimGray
+    End Sub
+
+    Private Sub LetterButton_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles But09.MouseLeave, ButA.MouseLeave, ButB.MouseLeave, ButC.MouseLeave, ButD.MouseLeave, ButE.MouseLeave, ButF.MouseLeave, ButG.MouseLeave, ButH.MouseLeave, ButI.MouseLeave, ButJ.MouseLeave, ButK.MouseLeave, ButL.MouseLeave, ButM.MouseLeave, ButN.MouseLeave, ButO.MouseLeave, ButP.MouseLeave, ButQ.MouseLeave, ButR.MouseLeave, ButS.MouseLeave, ButT.MouseLeave, ButU.MouseLeave, ButV.MouseLeave, ButW.MouseLeave, ButX.MouseLeave, ButY.MouseLeave, ButZ.MouseLeave
+        Cursor = Cursors.Default
+        DirectCast(sender, Button).BackColor = Color.Black
     End Sub
 
     ''' <summary>
@@ -259,7 +392,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub ButPrev_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButPrev_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButPrev.Click
         Try
 
             Me.Cursor = Cursors.AppStarting
@@ -300,7 +433,7 @@ Partial Public Class Main
         ButPrev.Enabled = True
     End Sub
 
-    Private Sub ButNext_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButNext.Click
         Try
             Me.Cursor = Cursors.AppStarting
 
@@ -548,7 +681,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Sub TSViewAll_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Sub TSViewAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSViewAll.Click
         Dim view As New ViewHelper
         Try
 
@@ -629,7 +762,7 @@ Partial Public Class Main
         My.Forms.FirstTime.ShowDialog()
     End Sub
 
-    Private Sub TSFavourites_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSFavourites_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSFavourites.Click
         TSFind.Enabled = False
         Dim count As Integer = 0
 

@@ -35,7 +35,7 @@ Partial Public Class Main
 
 #Region " Menu Items "
 
-    Private Sub TSViewed_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TSViewed_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSViewed.Click
 
         TSFind.Enabled = False
         Dim searchHelper As New ViewHelper()
