@@ -379,7 +379,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub ButSoundtrack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButSoundtrack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButSoundtrack.Click
         Try
             ' Uses whichever node is selected. With no selection the NullReference is swallowed
             ' and no dialog opens.

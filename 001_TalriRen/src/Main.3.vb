@@ -474,7 +474,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub TSSettings_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSSettings.Click
 
         Try
             My.Forms.Settings.ShowDialog(Me)
@@ -491,14 +491,14 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub TSReport_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSReport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSReport.Click
         Try
             Report.ShowDialog()
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub TSTrailer_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSTrailer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSTrailer.Click
         Dim helper As New ViewHelper
         Try
 
@@ -506,7 +506,6 @@ Partial Public Class Main
             Dim _trailerfile As String = String.Empty
             _trailerfile = helper.GetTrailerLink(CurrentFilm)
 
-            _trailerfile = _trailerfile.Replace(" ", "%20")
             PicFiller.Visible = False
             If _trailerfile.Contains(".htm") Then
                 TxtQuote.Visible = False
@@ -532,7 +531,7 @@ Partial Public Class Main
                 End Try
                 ' If reading or resizing failed, the page is still shown at its own size.
                 Web.ScriptErrorsSuppressed = True
-                Web.Navigate("file:///" & _trailerfile)
+                Web.Navigate("file:///" & _trailerfile.Replace(" ", "%20"))
 
                 Web.Visible = True
             End If

@@ -169,7 +169,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub TSPlayFilm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TSPlayFilm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSPlayFilm.Click
 
         Try
 
@@ -227,6 +227,8 @@ Partial Public Class Main
                     AlternId = String.Empty
                     cd2lenght = String.Empty
                     Dim sub1 As String = String.Empty
+                    ' A series without subtitles has no "SubTitles" node, so there is nothing to match.
+                    If FilmView.SelectedNode.Nodes.Count > 1 Then
                     For Each fileNode As TreeNode In FilmView.SelectedNode.Nodes(1).Nodes
                         ' A subtitle matches when the chosen file's name without extension appears
                         ' anywhere in its path, and the first match wins. For "ep01.avi", both
@@ -236,6 +238,7 @@ Partial Public Class Main
                             Exit For
                         End If
                     Next
+                    End If
 
                     cdsub = sub1
                     cd2sub = String.Empty

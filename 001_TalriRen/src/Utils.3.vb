@@ -167,9 +167,10 @@ Partial Public Class Utils
                     Cmd = My.Settings.CommandLine
 
                     ' The command is split at the first ".exe". Everything up to and including it
-                    ' becomes the quoted program, and the rest becomes arguments. For example,
-                    ' C:\Player\play.exe -fs $f1 gives "C:\Player\play.exe" and " -fs $f1".
-                    Dim path As String = """" & (Cmd).Substring(0, Cmd.IndexOf(".exe") + 4) & """"
+                    ' becomes the program, and the rest becomes arguments. For example,
+                    ' C:\Player\play.exe -fs $f1 gives C:\Player\play.exe and " -fs $f1". The program
+                    ' is not quoted: Process.Start takes the file name as it is, spaces and all.
+                    Dim path As String = (Cmd).Substring(0, Cmd.IndexOf(".exe") + 4)
                     Dim args As String = (Cmd).Substring(Cmd.IndexOf(".exe") + 4, Cmd.Length - (Cmd.IndexOf(".exe") + 4))
 
                     ' $f1, $f2, $s1 and $s2 become quoted paths, or vanish when that path is
@@ -193,11 +194,12 @@ Partial Public Class Utils
 #End Region
 
     ''' <summary>
-    ''' Path is joined directly to ReportName, so it must end with a separator. Only tree nodes
+    ''' A separator is put between Path and ReportName when Path lacks one. Only tree nodes
     ''' whose text matches a FilmName row get a table row.
     ''' </summary>
     Public Sub CreateReport(ByVal Path As String, ByVal ReportName As String)
         Try
+            If Not String.IsNullOrEmpty(Path) AndAlso Not Path.EndsWith("\") Then Path &= "\"
             'Create Text File in HtML for Creating Report
             Dim objWriter As StreamWriter = File.CreateText(Path + ReportName + ".html")
 
