@@ -448,7 +448,7 @@ Partial Public Class Main
 
 #Region "Facebook"
 
-    Private Sub ButShare_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButShare_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButShare.Click
 
         Try
             ' Only the "All" and "Viewed" states can be shared. In any other state the Sub exits
@@ -485,6 +485,35 @@ Partial Public Class Main
         End Try
         FilmView.Focus()
 
+    End Sub
+#End Region
+
+#Region "QR Code"
+    Private Sub PicQRCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicQRCode.Click
+        Try
+            ' The selected film's IMDb link, read from the list now shown (all, viewed or
+            ' favourite films). No selection, or a film without a link, opens nothing.
+            Dim helper As New ViewHelper
+            Dim link As String = helper.FindInXml(FilmView.SelectedNode.Text, State(2), State(1)).ImdbLink
+            If String.IsNullOrEmpty(link) Then Exit Sub
+            QRCode.Link = link
+            QRCode.ShowDialog(Me)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub PicQRCode_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles PicQRCode.MouseEnter
+        Try
+            Cursor = Cursors.Hand
+        Catch ex As Exception 'just in case mouse cursor not set
+        End Try
+    End Sub
+
+    Private Sub PicQRCode_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles PicQRCode.MouseLeave
+        Try
+            Cursor = Cursors.Default
+        Catch ex As Exception 'just in case mouse cursor not set
+        End Try
     End Sub
 #End Region
 

@@ -577,7 +577,7 @@ Partial Public Class Main
 
 #Region " Help Menu "
 
-    Private Sub TSAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TSAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSAbout.Click
 
         Try
             About.ShowDialog()

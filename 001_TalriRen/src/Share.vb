@@ -55,9 +55,9 @@ Public Class Share
                             PicFilm.Image = My.Resources.niet
                         End Try
 
-                        ' "&" is doubled so the Label shows it instead of treating it as a
-                        ' mnemonic prefix.
-                        f.FilmName = drFilm.FilmName.Replace("&", "&&") & " (" & drFilm.FilmYear & ")"
+                        ' In the Label's text "&" is doubled so the Label shows it instead of
+                        ' treating it as a mnemonic prefix; the post keeps the name as it is.
+                        f.FilmName = drFilm.FilmName & " (" & drFilm.FilmYear & ")"
                         LblFilmName.Text = drFilm.FilmName.Replace("&", "&&") & " (" & drFilm.FilmYear & ")"
                         f.Pic = drFilm.PicturePath
                         f.Genre = "Genre : " & drFilm.Genre
@@ -113,7 +113,7 @@ Public Class Share
                         Catch ex As Exception
                             PicFilm.Image = My.Resources.niet
                         End Try
-                        f.FilmName = drFilm.FilmName.Replace("&", "&&") & " (" & drFilm.FilmYear & ")"
+                        f.FilmName = drFilm.FilmName & " (" & drFilm.FilmYear & ")"
                         LblFilmName.Text = drFilm.FilmName.Replace("&", "&&") & " (" & drFilm.FilmYear & ")"
                         f.Pic = drFilm.PicturePath
                         f.Genre = "Genre : " & drFilm.Genre

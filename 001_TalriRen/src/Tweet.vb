@@ -24,7 +24,7 @@ Public Class Tweet
             row = Statics.TalriRenDB.FilmsTable.FindByFilmName(Main.FilmView.SelectedNode.Text)
             TweetTxt = TxtTweet.Text
             If Not row Is Nothing Then
-                f.FilmName = row.FilmName.Replace("&", "&&")
+                f.FilmName = row.FilmName
                 TweetTxt += f.FilmName
                 f.Genre = row.Genre
                 TweetTxt += ", [Genre] " & f.Genre
@@ -51,7 +51,7 @@ Public Class Tweet
             row = Statics.TalriRenDB.Viewed.FindByFilmName(Main.FilmView.SelectedNode.Text)
             TweetTxt = TxtTweet.Text
             If Not row Is Nothing Then
-                f.FilmName = row.FilmName.Replace("&", "&&")
+                f.FilmName = row.FilmName
                 TweetTxt += f.FilmName
                 f.Genre = row.Genre
                 TweetTxt += ", [Genre] " & f.Genre

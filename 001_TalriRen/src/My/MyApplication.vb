@@ -1,6 +1,10 @@
 Namespace My
     Partial Class MyApplication
         Public Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
+            ' Main's MYThreadHandler replaces the application framework's own ThreadException
+            ' handler on .NET; Mono keeps both, and the framework's asks to exit. Whether the program
+            ' ends is decided here (End below), as on .NET.
+            e.ExitApplication = False
             Dim Folder As String = ""
             Dim InnerMessage As String = ""
             ' InnerException may be Nothing, and InnerMessage then stays empty.
