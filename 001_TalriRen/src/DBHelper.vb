@@ -735,9 +735,10 @@ Public Class DBHelper
             If Increase Then
                 mRating.LblURatingVisible = True
                 mRating.PicURatingVisbile = True
-            ElseIf mRating.LblURatingText = "0" Then
-                mRating.LblURatingVisible = False
-                mRating.PicURatingVisbile = False
+            Else
+                ' A count that stays above 0 stays on show.
+                mRating.LblURatingVisible = mRating.LblURatingText <> "0"
+                mRating.PicURatingVisbile = mRating.LblURatingVisible
             End If
             ' Takes the last path segment of the IMDb link after trimming a trailing slash:
             ' ".../title/abc/" gives "abc". A film missing from the main table throws here and

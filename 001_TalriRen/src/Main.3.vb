@@ -362,7 +362,7 @@ Partial Public Class Main
                     ' The file name uses the entry with only its leading line feed removed, not
                     ' the trimmed label text. A missing or unreadable photo shows NoCast.
                     If Not String.IsNullOrEmpty(CType(Cast(i), String())(0).ToString) AndAlso File.Exists(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Cast(i), String())(0).ToString.TrimStart(vbLf) & ".jpg") Then
-                        PicCast1.Image = Image.FromFile(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Cast(i), String())(0).ToString.TrimStart(vbLf) & ".jpg")
+                        PicCast1.Image = Image.FromFile(Statics.SystemPath(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Cast(i), String())(0).ToString.TrimStart(vbLf) & ".jpg"))
                     Else
                         PicCast1.Image = My.Resources.NoCast
                     End If
@@ -371,7 +371,7 @@ Partial Public Class Main
                 End Try
                 Try
                     If Not String.IsNullOrEmpty(CType(Cast(i), String())(1).ToString) AndAlso File.Exists(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Cast(i), String())(1).ToString.TrimStart(vbLf) & ".jpg") Then
-                        PicCast2.Image = Image.FromFile(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Cast(i), String())(1).ToString.TrimStart(vbLf) & ".jpg")
+                        PicCast2.Image = Image.FromFile(Statics.SystemPath(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Cast(i), String())(1).ToString.TrimStart(vbLf) & ".jpg"))
                     Else
                         PicCast2.Image = My.Resources.NoCast
                     End If
@@ -380,7 +380,7 @@ Partial Public Class Main
                 End Try
                 Try
                     If Not String.IsNullOrEmpty(CType(Cast(i), String())(2).ToString) AndAlso File.Exists(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Cast(i), String())(2).ToString.TrimStart(vbLf) & ".jpg") Then
-                        PicCast3.Image = Image.FromFile(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Cast(i), String())(2).ToString.TrimStart(vbLf) & ".jpg")
+                        PicCast3.Image = Image.FromFile(Statics.SystemPath(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Cast(i), String())(2).ToString.TrimStart(vbLf) & ".jpg"))
                     Else
                         PicCast3.Image = My.Resources.NoCast
                     End If
@@ -474,7 +474,7 @@ Partial Public Class Main
     ''' Switches to the thumbnail grid, starting at the current film, for whichever list State marks
     ''' as active.
     ''' </summary>
-    Private Sub ButVisual_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButVisual_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButVisual.Click
         Me.Cursor = Cursors.AppStarting
 
         LblVTotalRating.BackColor = Color.FromArgb(255, 254, 211, 0)

@@ -570,7 +570,21 @@ Partial Public Class Main
 
     End Sub
 
+    ''' <summary>
+    ''' Builds the tree's bold and regular fonts again at FontSize and gives them to every film
+    ''' node that has one (bold marks a film with information). Full screen also gives the tree
+    ''' the bold font as its own; a restore has already put the tree's own font back from Sizes.
+    ''' </summary>
     Private Sub ChangeNodesFonts(ByVal Restore As Boolean)
+        Try
+            BoldFont = New Font(BoldFont.FontFamily, FontSize, FontStyle.Bold)
+            RegularFont = New Font(RegularFont.FontFamily, FontSize, FontStyle.Regular)
+            If Not Restore Then FilmView.Font = BoldFont
+            For Each n As TreeNode In FilmView.Nodes
+                If n.NodeFont IsNot Nothing Then n.NodeFont = If(n.NodeFont.Bold, BoldFont, RegularFont)
+            Next
+        Catch ex As Exception
+        End Try
     End Sub
 
 #End Region

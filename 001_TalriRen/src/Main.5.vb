@@ -15,10 +15,250 @@ Imports System.Threading.Tasks.Task
 Partial Public Class Main
     Inherits Form
 
-    Friend Sub FilmView_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs)
+    ''' <summary>
+    ''' Shows the selected film's details. Other forms call it with Nothing, Nothing, so it reads
+    ''' the selection from the tree; a file or subtitle node shows the film it belongs to. The
+    ''' information comes from the list State marks (favourites, viewed or all films). A film
+    ''' with no poster (no information) shows its name under the niet picture.
+    ''' </summary>
+    Friend Sub FilmView_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles FilmView.AfterSelect
+        Dim ViewHelper As New ViewHelper
+        Dim fv As FilmView = Nothing
+        Try
+            Dim node As TreeNode = FilmView.SelectedNode
+            If node Is Nothing Then Exit Sub
+            Do While node.Parent IsNot Nothing
+                node = node.Parent
+            Loop
+            CurrentFilm = node.Text
+            fv = ViewHelper.FindInXml(CurrentFilm, State(2), State(1))
+            Dim found As Boolean = fv.FoundInDB
+
+            ' The previous film's comments, enlarged still, director or actor, quote and trailer go
+            ' away; the comments tab goes back to the top.
+            PanComment.Visible = False
+            PicExComments.Top = -2
+            PicLarge.Visible = False
+            GrpDirector.Visible = False
+            GrpQuote.Visible = False
+            Web.Visible = False
+            PicFiller.Visible = True
+
+            ' LoadPicFilm fades the poster in, with the box office under it. Without a poster the
+            ' niet picture has the film's name under it; "None" tells PicFilm_MouseEnter so.
+            If found AndAlso IO.File.Exists(fv.Pic) Then
+                TFilmPic = fv.Pic
+                PicFilm.Tag = "New"
+                LoadPicFilm()
+                BoxOffice = fv.BoxOffice
+            Else
+                TFilmPic = String.Empty
+                PicFilm.Image = My.Resources.niet
+                PicFilm.Tag = "None"
+                BoxOffice = fv.FilmName
+            End If
+            LblBoxOffice.Text = BoxOffice
+            LblBoxOffice.Visible = Not String.IsNullOrEmpty(BoxOffice)
+
+            LblYear.Text = fv.Year
+            LblGenre.Text = fv.Genre
+            LblTime.Text = fv.Time
+            LblDirector.Text = fv.Director
+            TxtPlot.Text = fv.Plot
+            LblRating.Text = fv.Gold
+            LblCriticsRating.Text = fv.Critics
+            LblUsersRating.Text = fv.Users
+            LblParental.Text = fv.Parental
+            TxtComment.Text = fv.Comments
+
+            ' Cast lines are "Name - Role", the form IsActorAvailable and FindActor cut at " -".
+            Dim castLabels() As Label = {LblMainCast1, LblMainCast2, LblMainCast3}
+            Dim castPics() As PictureBox = {PCast1, PCast2, PCast3}
+            For i As Integer = 0 To 2
+                castLabels(i).Text = String.Empty
+                castPics(i).Image = Nothing
+                If fv.CastNames IsNot Nothing AndAlso i < fv.CastNames.Length Then castLabels(i).Text = fv.CastNames(i).Trim(ControlChars.Cr, ControlChars.Lf, " "c)
+                If castLabels(i).Text <> String.Empty Then
+                    LoadDetailPic(castPics(i), My.Settings.GraphicsPath & "\Graphics\" & CurrentFilm & "\" & CurrentFilm & "Cast" & (i + 1).ToString & ".jpg", My.Resources.NoCast)
+                End If
+            Next
+
+            Dim strips() As PictureBox = {PicStrip1, PicStrip2, PicStrip3, PicStrip4}
+            For i As Integer = 0 To 3
+                strips(i).Image = Nothing
+                If found Then LoadDetailPic(strips(i), fv.PhotoStrips(i).ToString, Nothing)
+            Next
+            Dim recPics() As PictureBox = {PicRec1, PicRec2, PicRec3, PicRec4, PicRec5}
+            Dim recTexts() As TextBox = {TxtRec1, TxtRec2, TxtRec3, TxtRec4, TxtRec5}
+            For i As Integer = 0 To 4
+                recPics(i).Image = Nothing
+                recTexts(i).Text = String.Empty
+                If found Then
+                    LoadDetailPic(recPics(i), fv.Recommended(i).ToString, Nothing)
+                    recTexts(i).Text = fv.RecommendedTxt(i).ToString
+                End If
+            Next
+
+            ' Gold is out of ten: whole gold stars, a half star from .5, grey for the rest.
+            For Each star As PictureBox In New PictureBox() {PicStar1, PicStar2, PicStar3, PicStar4, PicStar5, PicStar6, PicStar7, PicStar8, PicStar9, PicStar10}
+                star.Image = Nothing
+            Next
+            If Not String.IsNullOrEmpty(fv.Gold) Then
+                Dim gold As Double = Val(fv.Gold)
+                Dim whole As Integer = CInt(Int(gold))
+                Dim half As Integer = If(gold - whole >= 0.5, 1, 0)
+                _Utils.LoadStars("Gold", whole)
+                _Utils.LoadStars("Half", half)
+                _Utils.LoadStars("Gray", 10 - whole - half)
+            End If
+            PicCountry.Image = Nothing
+            _Utils.LoadCountry(fv.Country)
+
+            ' The quote box holds a header line, a blank line (LF, three spaces, LF: the five
+            ' characters TxtQuote_MouseClick drops after the header) and the quotes, without the
+            ' last line break, whose empty line would stop TxtQuote_MouseClick. A series
+            ' keeps its episode list in Quotes; its box asks for a click instead, and the list
+            ' waits in TxtBigQuote.
+            If String.IsNullOrEmpty(fv.Quotes) Then
+                TxtQuote.Text = String.Empty
+            ElseIf fv.Quotes.StartsWith("Season ") Then
+                TxtBigQuote.Text = fv.Quotes
+                TxtQuote.Text = "                 EPISODES" & vbLf & vbLf & "Click Here For The Episodes"
+            Else
+                TxtQuote.Text = "                   QUOTE" & vbLf & "   " & vbLf & fv.Quotes.TrimEnd(ControlChars.Cr, ControlChars.Lf)
+            End If
+            TxtQuote.Visible = TxtQuote.Text <> String.Empty
+
+            ' My rating, my recommendation and everyone's recommendations.
+            StarRater.CurrentRating = CInt(Val(fv.MyRating))
+            Rater1.CurrentRating = If(fv.IsRated = "1", 1, 0)
+            LblURating.Text = CInt(Val(fv.TotalRatings)).ToString
+            LblURating.Visible = LblURating.Text <> "0"
+            PicURating.Visible = LblURating.Visible
+        Catch ex As Exception
+        Finally
+            If fv IsNot Nothing Then fv.Dispose()
+            ViewHelper.Dispose()
+        End Try
     End Sub
 
-    Private Sub Recommended_Click(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Shows the picture at path in pb, read through LoadWebImageToPictureBox, which does not keep
+    ''' the file open; a missing file shows placeholder (Nothing leaves the box empty).
+    ''' </summary>
+    Private Sub LoadDetailPic(ByVal pb As PictureBox, ByVal path As String, ByVal placeholder As Image)
+        If IO.File.Exists(path) Then
+            Statics.LoadWebImageToPictureBox(pb, path, True)
+        Else
+            pb.Image = placeholder
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' My own rating of the film on show, kept in every list that holds the film.
+    ''' </summary>
+    Private Sub StarRater_Click(ByVal sender As Object, ByVal e As EventArgs) Handles StarRater.Click
+        Dim ViewHelper As New ViewHelper
+        Try
+            ViewHelper.UpdateMyRating(CurrentFilm, StarRater.CurrentRating)
+        Catch ex As Exception
+        Finally
+            ViewHelper.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A still of the photo strip is shown large over the cast and the recommendations, as a copy,
+    ''' because FadeOutLargePic disposes what PicLarge shows. When another still is already large,
+    ''' PicDisplay holds it over the new one and fades it out.
+    ''' </summary>
+    Private Sub PicStrip_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PicStrip1.Click, PicStrip2.Click, PicStrip3.Click
+        Try
+            Dim still As PictureBox = DirectCast(sender, PictureBox)
+            If still.Image Is Nothing Then Exit Sub
+            If PicLarge.Visible AndAlso PicLarge.Image IsNot Nothing Then
+                PicDisplay.SetBackgroundPic(PicLarge.Image, False)
+                PicDisplay.Show(Me)
+            End If
+            PicLarge.Image = New Bitmap(still.Image)
+            PicLarge.Visible = True
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A click on the enlarged still fades it out.
+    ''' </summary>
+    Private Sub PicLarge_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PicLarge.Click
+        FadeOutLargePic()
+    End Sub
+
+    Private Sub Still_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles PicStrip1.MouseEnter, PicStrip2.MouseEnter, PicStrip3.MouseEnter, PicStrip1.MouseMove, PicStrip2.MouseMove, PicStrip3.MouseMove, PicLarge.MouseHover
+        Cursor = Cursors.Hand
+    End Sub
+
+    Private Sub Still_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles PicStrip1.MouseLeave, PicStrip2.MouseLeave, PicStrip3.MouseLeave, PicLarge.MouseLeave
+        Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' The mouse over a thumbnail of the poster wall puts the frame (pica) over it, a little larger,
+    ''' and shows the film's name, cast, stars, my rating and its recommendations under the wall.
+    ''' APic, BPic and CPic 1-10 hold films StartIndex to StartIndex + 29 of Films (StartIndex is
+    ''' one-based).
+    ''' </summary>
+    Private Sub MiniPic_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles APic1.MouseEnter, APic2.MouseEnter, APic3.MouseEnter, APic4.MouseEnter, APic5.MouseEnter, APic6.MouseEnter, APic7.MouseEnter, APic8.MouseEnter, APic9.MouseEnter, APic10.MouseEnter, BPic1.MouseEnter, BPic2.MouseEnter, BPic3.MouseEnter, BPic4.MouseEnter, BPic5.MouseEnter, BPic6.MouseEnter, BPic7.MouseEnter, BPic8.MouseEnter, BPic9.MouseEnter, BPic10.MouseEnter, CPic1.MouseEnter, CPic2.MouseEnter, CPic3.MouseEnter, CPic4.MouseEnter, CPic5.MouseEnter, CPic6.MouseEnter, CPic7.MouseEnter, CPic8.MouseEnter, CPic9.MouseEnter, CPic10.MouseEnter
+        Try
+            Dim mini As PictureBox = DirectCast(sender, PictureBox)
+            Dim i As Integer = StartIndex - 1 + (AscW(mini.Name(0)) - AscW("A"c)) * 10 + CInt(mini.Name.Substring(4)) - 1
+            If pica Is Nothing Then pica = New MyPictureBox With {.SizeMode = PictureBoxSizeMode.StretchImage, .Cursor = Cursors.Hand}
+            pica.Image = mini.Image
+            pica.Bounds = Rectangle.Inflate(mini.Bounds, 8, 8)
+            pica.Tag = i
+            CustomPanel1.Controls.Add(pica)
+            pica.BringToFront()
+
+            MiniStarsCleanUp()
+            LblFilmName.Text = _Utils.Films(i).ToString
+            LoadCast(i)
+            _Utils.LoadVisualStars(_Utils.Golds(i).ToString)
+            VisualRater.CurrentRating = CInt(Val(_Utils.MyRatings(i)))
+            LblVTotalRating.Text = CInt(Val(_Utils.TotalRatings(i))).ToString
+            VisualRater.Visible = True
+            LblVTotalRating.Visible = LblVTotalRating.Text <> "0"
+            PicVRating.Visible = LblVTotalRating.Visible
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A click on the frame selects the film in the list, which shows its details, and leaves the
+    ''' wall (or plays the film, with PlayOnClick).
+    ''' </summary>
+    Private Sub pica_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pica.MouseClick
+        Try
+            FilmView.SelectedNode = _Utils.FindNodeByName(_Utils.Films(CInt(pica.Tag)).ToString)
+            CustomPanel1.Controls.Remove(pica)
+            EnableButtons()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The frame goes when the mouse leaves it. Mono also reports a leave as the frame is put
+    ''' under the mouse, so the frame stays while the mouse is still on it.
+    ''' </summary>
+    Private Sub pica_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles pica.MouseLeave
+        Try
+            If pica.ClientRectangle.Contains(pica.PointToClient(Cursor.Position)) Then Exit Sub
+            CustomPanel1.Controls.Remove(pica)
+            MiniStarsCleanUp()
+            LblFilmName.Text = String.Empty
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Recommended_Click(sender As Object, e As EventArgs) Handles PicRec1.Click, PicRec2.Click, PicRec3.Click, PicRec4.Click, PicRec5.Click
         Try
             Try
                 ' ExpandInProgress is shared by every sliding panel. DoEvents lets other handlers
@@ -67,14 +307,14 @@ Partial Public Class Main
                 ' With GraphicsPath "C:\Data", CurrentFilm "Alien" and RecNo 2, this loads
                 ' C:\Data\Graphics\Alien\AlienRec2.jpg. A missing file throws here, after
                 ' PicDisplay is already shown.
-                PicFilm.Image = New Bitmap(My.Settings.GraphicsPath & "\Graphics\" & CurrentFilm & "\" & CurrentFilm & "Rec" & RecNo.ToString & ".jpg")
+                PicFilm.Image = New Bitmap(Statics.SystemPath(My.Settings.GraphicsPath & "\Graphics\" & CurrentFilm & "\" & CurrentFilm & "Rec" & RecNo.ToString & ".jpg"))
                 PicFilm.Tag = "Rec"
             End If
         Catch ex As Exception 'just in case image has been removed
         End Try
     End Sub
 
-    Private Sub Recommended_MouseHover(sender As Object, e As EventArgs)
+    Private Sub Recommended_MouseHover(sender As Object, e As EventArgs) Handles PicRec1.MouseHover, PicRec2.MouseHover, PicRec3.MouseHover, PicRec4.MouseHover, PicRec5.MouseHover
         Try
             ' The hand appears only over recommendation slots that have a picture, matching the
             ' image check in the click handler.
@@ -85,14 +325,14 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub Recommended_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub Recommended_MouseLeave(sender As Object, e As EventArgs) Handles PicRec1.MouseLeave, PicRec2.MouseLeave, PicRec3.MouseLeave, PicRec4.MouseLeave, PicRec5.MouseLeave
         Try
             Cursor = Cursors.Default
         Catch ex As Exception 'just in case image has been removed
         End Try
     End Sub
 
-    Private Sub Recommended_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Recommended_MouseMove(sender As Object, e As MouseEventArgs) Handles PicRec1.MouseMove, PicRec2.MouseMove, PicRec3.MouseMove, PicRec4.MouseMove, PicRec5.MouseMove
         Try
             If sender IsNot Nothing Then
                 Cursor = Cursors.Hand
@@ -101,7 +341,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub Recommended_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Recommended_MouseDown(sender As Object, e As MouseEventArgs) Handles PicRec1.MouseDown, PicRec2.MouseDown, PicRec3.MouseDown, PicRec4.MouseDown, PicRec5.MouseDown
         Try
             'Puts the focus in the listview, without this, we can scroll with mousewheel without putting the focus in the listview
             FilmView.Focus()
@@ -109,7 +349,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub PicFilm_Click(sender As Object, e As EventArgs)
+    Private Sub PicFilm_Click(sender As Object, e As EventArgs) Handles PicFilm.Click
         'Display Last Film selected in current treeview
         Try
             Cursor = Cursors.Default
@@ -128,7 +368,7 @@ Partial Public Class Main
         ShrinkRatings()
     End Sub
 
-    Private Sub PicFilm_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub PicFilm_MouseLeave(sender As Object, e As EventArgs) Handles PicFilm.MouseLeave
         Try
             Cursor = Cursors.Default
         Catch ex As Exception 'just in case image has been removed
@@ -247,7 +487,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub LblDirector_Click(sender As Object, e As EventArgs)
+    Private Sub LblDirector_Click(sender As Object, e As EventArgs) Handles LblDirector.Click
         Try
             ' The hand cursor acts as the availability flag. The MouseEnter handler sets it only
             ' when the lookup found the name, so a click on an unknown name does nothing.
@@ -329,7 +569,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub LblDirector_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub LblDirector_MouseEnter(sender As Object, e As EventArgs) Handles LblDirector.MouseEnter
         Dim ViewHelper = New ViewHelper
         Try
             If (ViewHelper.IsDirectorAvailable(LblDirector.Text)) Then
@@ -341,7 +581,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub LblDirector_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub LblDirector_MouseLeave(sender As Object, e As EventArgs) Handles LblDirector.MouseLeave
         Try
             Cursor = Cursors.Default
         Catch ex As Exception 'just in case image has been removed
@@ -688,18 +928,24 @@ Partial Public Class Main
                 ' A nonzero rating marks the film as rated and a zero rating unmarks it. The Title
                 ' returned by Rate, not the node text, is what gets sent to the node service.
                 If Rater1.CurrentRating <> 0 Then
-                    FilmTitle = ViewHelper.Rate(FilmView.SelectedNode.Text, True).Title
+                    MyRating = ViewHelper.Rate(FilmView.SelectedNode.Text, True)
+                    FilmTitle = MyRating.Title
                     'Send to Node for notification and update ratings
                     If NodeService.IsRunning() Then
                         NodeService.IncreaseTitleRating(FilmTitle)
                     End If
                 Else
-                    FilmTitle = ViewHelper.Rate(FilmView.SelectedNode.Text, False).Title
+                    MyRating = ViewHelper.Rate(FilmView.SelectedNode.Text, False)
+                    FilmTitle = MyRating.Title
                     'Send to Node for notification and update ratings
                     If NodeService.IsRunning() Then
                         NodeService.DecreaseTitleRating(FilmTitle)
                     End If
                 End If
+                ' Everyone's recommendations, as Rate counted them.
+                LblURating.Text = MyRating.LblURatingText
+                LblURating.Visible = MyRating.LblURatingVisible
+                PicURating.Visible = MyRating.PicURatingVisbile
             Else
                 ' With no film selected nothing is stored, so the stars are reset and do not show
                 ' a rating that was never saved.

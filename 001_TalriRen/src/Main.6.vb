@@ -15,7 +15,7 @@ Partial Public Class Main
     ' throws here and the empty Catch ends the call.
     Try
       If PicFilm.Tag.ToString = "Original" Then Exit Sub
-      Using OPic As New Bitmap(TFilmPic)
+      Using OPic As New Bitmap(Statics.SystemPath(TFilmPic))
         Dim DbOpacity As Double = 0.1
         ' Ten 15 ms frames at opacity 0.1, 0.2 … 1.0. Rounding leaves the tenth sum just under
         ' 1, so it still passes the test.
@@ -35,7 +35,7 @@ Partial Public Class Main
   End Sub
 
   ''' <summary>
-  ''' Fade Out Large Pic
+  ''' Fade Out Large Pic, then hide it, so the cast and the recommendations show again.
   ''' </summary>
   ''' <remarks></remarks>
   Public Async Sub FadeOutLargePic()
@@ -53,13 +53,14 @@ Partial Public Class Main
           DbOpacity -= 0.1
         End While
       End Using
+      PicLarge.Visible = False
     Catch
     End Try
   End Sub
 
 #End Region
 
-  Private Async Sub PicFilm_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+  Private Async Sub PicFilm_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles PicFilm.MouseEnter
 
     Try
 
@@ -92,7 +93,7 @@ Partial Public Class Main
 
   End Sub
 
-  Private Async Sub TxtPlot_Click(sender As Object, e As System.EventArgs) Handles TxtPlot.Click
+  Private Async Sub TxtPlot_Click(sender As Object, e As System.EventArgs) Handles TxtPlot.Click, ButExpand.Click
     Try
       ' finished blocks a second click while an Await is pending.
       If Not String.IsNullOrEmpty(TxtPlot.Text) And finished = True Then

@@ -50,7 +50,7 @@ Partial Public Class Main
     Private _PassGuard As Boolean
     Private _Hour As Integer
     Private _CurrentFilm As String
-    Private _Shrinked As Boolean
+    Private _Shrinked As Boolean = True
     Private _Maximized As Boolean
     Private _ExpandInProgress As Boolean
 
@@ -540,6 +540,7 @@ Partial Public Class Main
                     Next
                     ' CType rounds and does not truncate, so 9 * 1.5 = 13.5 becomes 14.
                     FontSize = CType(FilmView.Font.Size * mWidth, Integer)
+                    ChangeNodesFonts(False)
                     FilmView.Font = BoldFont
 
                     For Each n As TreeNode In FilmView.Nodes

@@ -277,6 +277,15 @@ Module Statics
 
     End Function
 
+    ''' <summary>
+    ''' The path with every "\" turned into the system's separator, for System.Drawing's own file
+    ''' calls (Image.FromFile, New Bitmap(path), Image.Save), which do not take Windows-style paths
+    ''' the way MONO_IOMAP lets File and Directory take them.
+    ''' </summary>
+    Public Function SystemPath(path As String) As String
+        Return path.Replace("\"c, IO.Path.DirectorySeparatorChar)
+    End Function
+
 #End Region
 
 End Module
