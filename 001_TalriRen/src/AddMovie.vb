@@ -106,18 +106,18 @@ Public Class AddMovie
             End If
 
             ' Creates an empty Manual.txt so the ReadAllText below finds a file.
-            If Not File.Exists(Application.StartupPath & "\Manual.txt") Then
-                Call New FileStream(Application.StartupPath & "\Manual.txt", FileMode.Create, FileAccess.Write).Close()
+            If Not File.Exists(My.Settings.GraphicsPath & "\Manual.txt") Then
+                Call New FileStream(My.Settings.GraphicsPath & "\Manual.txt", FileMode.Create, FileAccess.Write).Close()
             End If
 
             ' The node is added to the main tree and logged only when AddManualFilm returns False.
             If reother = False Then
-                Dim content As String = File.ReadAllText(Application.StartupPath & "\Manual.txt")
+                Dim content As String = File.ReadAllText(My.Settings.GraphicsPath & "\Manual.txt")
                 ' Contains is a substring test. If "Aliens" is already listed, "Alien" is not
                 ' appended.
                 If Not content.Contains(movie) Then
                     content += movie & vbNewLine
-                    File.WriteAllText(Application.StartupPath & "\Manual.txt", content)
+                    File.WriteAllText(My.Settings.GraphicsPath & "\Manual.txt", content)
                 End If
 
                 Dim film As Integer

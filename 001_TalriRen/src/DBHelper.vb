@@ -70,6 +70,61 @@ Public Class DBHelper
         mfilm = Nothing
         favourit = Nothing
     End Sub
+    ''' <summary>
+    ''' Takes the film out of the favourites, saves Favourits.db and removes the selected node,
+    ''' as AddToViewed does when it hides a film.
+    ''' </summary>
+    Protected Friend Sub RemoveFromFavourits(ByVal FilmName As String)
+        Dim favourit As TalriRenData.FavouritsRow = Nothing
+        Try
+            favourit = Statics.TalriRenDB.Favourits.FindByFilmName(FilmName)
+            If favourit IsNot Nothing Then
+                Statics.TalriRenDB.Favourits.Rows.Remove(favourit)
+                SaveEncoded(My.Settings.GraphicsPath & "\Favourits.db", Statics.TalriRenDB.Favourits)
+                Main.FilmView.SelectedNode.Remove()
+            End If
+        Catch ex As Exception
+
+        End Try
+        favourit = Nothing
+    End Sub
+    ''' <summary>
+    ''' Takes the film out of the viewed list, saves Viewed.db and removes the selected node. The
+    ''' film's WatchedVisble stays as it is: IsVisible sets it back to "FALSE" for a film that is
+    ''' no longer in Viewed.
+    ''' </summary>
+    Protected Friend Sub RemoveFromViewed(ByVal FilmName As String)
+        Dim watched As TalriRenData.ViewedRow = Nothing
+        Try
+            watched = Statics.TalriRenDB.Viewed.FindByFilmName(FilmName)
+            If watched IsNot Nothing Then
+                Statics.TalriRenDB.Viewed.Rows.Remove(watched)
+                SaveEncoded(My.Settings.GraphicsPath & "\Viewed.db", Statics.TalriRenDB.Viewed)
+                Main.FilmView.SelectedNode.Remove()
+            End If
+        Catch ex As Exception
+
+        End Try
+        watched = Nothing
+    End Sub
+    ''' <summary>
+    ''' Sets the film's Visible to "FALSE", saves TalriRen.db and removes the selected node. Only
+    ''' a film with a row in the main table can be hidden; the Hidden form lists such rows.
+    ''' </summary>
+    Protected Friend Sub HideFilm(ByVal FilmName As String)
+        Dim mfilm As TalriRenData.FilmsTableRow = Nothing
+        Try
+            mfilm = Statics.TalriRenDB.FilmsTable.FindByFilmName(FilmName)
+            If mfilm IsNot Nothing Then
+                mfilm.Visible = "FALSE"
+                SaveEncoded(My.Settings.GraphicsPath & "\TalriRen.db", Statics.TalriRenDB.FilmsTable)
+                Main.FilmView.SelectedNode.Remove()
+            End If
+        Catch ex As Exception
+
+        End Try
+        mfilm = Nothing
+    End Sub
     Protected Friend Function GetTrailerLink(ByVal FilmName As String) As String
         Dim sTrailer As String = String.Empty
         Dim mfilm As TalriRenData.FilmsTableRow = Nothing

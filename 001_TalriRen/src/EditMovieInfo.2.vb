@@ -47,14 +47,14 @@ Partial Public Class EditMovieInfo
                     ' the placeholder image and a blank path.
                     Try
                         ' For a film named "Alien" this reads
-                        ' StartupPath\Graphics\Alien\Alien.jpg.
-                        Dim bytes As Byte() = File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
+                        ' GraphicsPath\Graphics\Alien\Alien.jpg.
+                        Dim bytes As Byte() = File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
                         ' The bytes are loaded into memory so the image is not read straight from
                         ' the file. The stream is left open because Image.FromStream needs it for
                         ' the life of the image.
                         Dim ms As New MemoryStream(bytes)
                         PicFilm.Image = Image.FromStream(ms)
-                        TxtPicPath.Text = (Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
+                        TxtPicPath.Text = (My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
                     Catch ex As Exception
                         PicFilm.Image = My.Resources.niet
                         TxtPicPath.Text = String.Empty
@@ -204,10 +204,10 @@ Partial Public Class EditMovieInfo
                     LblHeader.Text = FilmName.Replace("&", "And")
 
                     Try
-                        Dim bytes As Byte() = File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
+                        Dim bytes As Byte() = File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
                         Dim ms As New MemoryStream(bytes)
                         PicFilm.Image = Image.FromStream(ms)
-                        TxtPicPath.Text = (Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
+                        TxtPicPath.Text = (My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
                     Catch ex As Exception
                         PicFilm.Image = My.Resources.niet
                         TxtPicPath.Text = String.Empty

@@ -31,15 +31,15 @@ Partial Public Class EditMovieInfo
             ' picture box, ends the poster step only, and the database save below still runs. If
             ' the old file was already deleted it is not restored, and the main window keeps the
             ' Deleted image.
-            If File.Exists(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg") Then
-                File.Delete(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
+            If File.Exists(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg") Then
+                File.Delete(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
             End If
             ' The picture is copied into a new Bitmap and the copy is saved, so the dialog's own
             ' image is not tied to the file written here.
             Dim bmp_new As New Bitmap(PicFilm.Image)
-            bmp_new.Save(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+            bmp_new.Save(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
             bmp_new.Dispose()
-            Main.PicFilm.Image = Bitmap.FromFile(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
+            Main.PicFilm.Image = Bitmap.FromFile(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
             Main.PicFilm.Refresh()
         Catch ex As Exception
             a = ex

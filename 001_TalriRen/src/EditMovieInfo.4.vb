@@ -100,11 +100,11 @@ Partial Public Class EditMovieInfo
                 ' The file's bytes are read into memory before decoding, so the image does not
                 ' keep the .jpg open. The same file can then be overwritten while the picture is
                 ' shown.
-                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\Directors\" & DirRow.DirectorName & ".jpg"))
+                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\Directors\" & DirRow.DirectorName & ".jpg"))
                 PicDirector.Image = Bitmap.FromStream(ImgStream)
                 ' The path is recorded only after the picture decodes. An empty path means "no
                 ' picture", and SaveDirector writes it to the row as it stands.
-                DirectorPicPath = Application.StartupPath & "\Graphics\Directors\" & DirRow.DirectorName & ".jpg"
+                DirectorPicPath = My.Settings.GraphicsPath & "\Graphics\Directors\" & DirRow.DirectorName & ".jpg"
             Catch ex As Exception
                 PicDirector.Image = My.Resources.niet
                 DirectorPicPath = String.Empty
@@ -114,34 +114,34 @@ Partial Public Class EditMovieInfo
             ' The pictures for the director's known films use the name plus a slot number, such as
             ' "<name>1.jpg" to "<name>4.jpg". Each slot fails on its own and gets the placeholder.
             Try
-                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\Directors\" & DirRow.DirectorName & "1.jpg"))
+                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\Directors\" & DirRow.DirectorName & "1.jpg"))
                 PicDKnown1.Image = Bitmap.FromStream(ImgStream)
-                PicDKnown1Path = Application.StartupPath & "\Graphics\Directors\" & DirRow.DirectorName & "1.jpg"
+                PicDKnown1Path = My.Settings.GraphicsPath & "\Graphics\Directors\" & DirRow.DirectorName & "1.jpg"
             Catch ex As Exception
                 PicDKnown1.Image = My.Resources.niet
                 PicDKnown1Path = String.Empty
             End Try
             Try
-                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\Directors\" & DirRow.DirectorName & "2.jpg"))
+                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\Directors\" & DirRow.DirectorName & "2.jpg"))
                 PicDKnown2.Image = Bitmap.FromStream(ImgStream)
-                PicDKnown2Path = Application.StartupPath & "\Graphics\Directors\" & DirRow.DirectorName & "2.jpg"
+                PicDKnown2Path = My.Settings.GraphicsPath & "\Graphics\Directors\" & DirRow.DirectorName & "2.jpg"
             Catch ex As Exception
                 PicDKnown2.Image = My.Resources.niet
                 PicDKnown2Path = String.Empty
             End Try
 
             Try
-                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\Directors\" & DirRow.DirectorName & "3.jpg"))
+                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\Directors\" & DirRow.DirectorName & "3.jpg"))
                 PicDKnown3.Image = Bitmap.FromStream(ImgStream)
-                PicDKnown3Path = Application.StartupPath & "\Graphics\Directors\" & DirRow.DirectorName & "3.jpg"
+                PicDKnown3Path = My.Settings.GraphicsPath & "\Graphics\Directors\" & DirRow.DirectorName & "3.jpg"
             Catch ex As Exception
                 PicDKnown3.Image = My.Resources.niet
                 PicDKnown3Path = String.Empty
             End Try
             Try
-                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\Directors\" & DirRow.DirectorName & "4.jpg"))
+                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\Directors\" & DirRow.DirectorName & "4.jpg"))
                 PicDKnown4.Image = Bitmap.FromStream(ImgStream)
-                PicDKnown4Path = Application.StartupPath & "\Graphics\Directors\" & DirRow.DirectorName & "4.jpg"
+                PicDKnown4Path = My.Settings.GraphicsPath & "\Graphics\Directors\" & DirRow.DirectorName & "4.jpg"
             Catch ex As Exception
                 PicDKnown4.Image = My.Resources.niet
                 PicDKnown4Path = String.Empty
@@ -191,7 +191,7 @@ Partial Public Class EditMovieInfo
         Dim Vh As New ViewHelper
 
         ' The whole Directors table is written on every save, not just this row. It is written
-        ' under the GraphicsPath setting, while pictures are read from StartupPath\Graphics.
+        ' under the GraphicsPath setting, like the pictures under GraphicsPath\Graphics.
         Vh.SaveEncoded((My.MySettings.Default.GraphicsPath & "\" & "Directors.db"), Statics.TalriRenDB.Directors)
         Vh.Dispose()
         Dim PicList As New ArrayList
@@ -358,7 +358,7 @@ Partial Public Class EditMovieInfo
         For i As Integer = 0 To Actors.Count - 1
 
             Try
-                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath + "\Graphics\Actors\" & CType(Actors(i), Actor).ActorName & ".jpg"))
+                Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath + "\Graphics\Actors\" & CType(Actors(i), Actor).ActorName & ".jpg"))
                 Select Case i
                     Case 0
                         PicCast1.Image = Bitmap.FromStream(ImgStream)
@@ -367,7 +367,7 @@ Partial Public Class EditMovieInfo
                     Case 2
                         PicCast3.Image = Bitmap.FromStream(ImgStream)
                 End Select
-                CType(Actors(i), Actor).ActorPic = Application.StartupPath + "\Graphics\Actors\" & CType(Actors(i), Actor).ActorName & ".jpg"
+                CType(Actors(i), Actor).ActorPic = My.Settings.GraphicsPath + "\Graphics\Actors\" & CType(Actors(i), Actor).ActorName & ".jpg"
 
             Catch ex As Exception
                 Select Case i
@@ -395,34 +395,34 @@ Partial Public Class EditMovieInfo
     Private Sub LoadPhotoStrips(ByVal FilmName As String)
 
         Try
-            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip1.jpg"))
+            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip1.jpg"))
             PicPhotostrip1.Image = Bitmap.FromStream(ImgStream)
-            PhotoStrip1 = Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip1.jpg"
+            PhotoStrip1 = My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip1.jpg"
         Catch ex As Exception
             PicPhotostrip1.Image = My.Resources.niet
             PhotoStrip1 = String.Empty
         End Try
         Try
-            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip2.jpg"))
+            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip2.jpg"))
             PicPhotostrip2.Image = Bitmap.FromStream(ImgStream)
-            PhotoStrip2 = Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip2.jpg"
+            PhotoStrip2 = My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip2.jpg"
         Catch ex As Exception
             PicPhotostrip2.Image = My.Resources.niet
             PhotoStrip2 = String.Empty
         End Try
 
         Try
-            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip3.jpg"))
+            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip3.jpg"))
             PicPhotostrip3.Image = Bitmap.FromStream(ImgStream)
-            PhotoStrip3 = Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip3.jpg"
+            PhotoStrip3 = My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip3.jpg"
         Catch ex As Exception
             PicPhotostrip3.Image = My.Resources.niet
             PhotoStrip3 = String.Empty
         End Try
         Try
-            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip4.jpg"))
+            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip4.jpg"))
             PicPhotostrip4.Image = Bitmap.FromStream(ImgStream)
-            PhotoStrip4 = Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip4.jpg"
+            PhotoStrip4 = My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "PhotoStrip4.jpg"
         Catch ex As Exception
             PicPhotostrip4.Image = My.Resources.niet
             PhotoStrip4 = String.Empty
@@ -440,9 +440,9 @@ Partial Public Class EditMovieInfo
 
 
         Try
-            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec1.jpg"))
+            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec1.jpg"))
             PicRec1.Image = Bitmap.FromStream(ImgStream)
-            Rec1 = Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec1.jpg"
+            Rec1 = My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec1.jpg"
         Catch ex As Exception
             PicRec1.Image = My.Resources.niet
             Rec1 = String.Empty
@@ -450,9 +450,9 @@ Partial Public Class EditMovieInfo
         TxtRec1.Text = TRecTxt1
 
         Try
-            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec2.jpg"))
+            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec2.jpg"))
             PicRec2.Image = Bitmap.FromStream(ImgStream)
-            Rec2 = Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec2.jpg"
+            Rec2 = My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec2.jpg"
         Catch ex As Exception
             PicRec2.Image = My.Resources.niet
             Rec2 = String.Empty
@@ -460,18 +460,18 @@ Partial Public Class EditMovieInfo
         TxtRec2.Text = TRecTxt2
 
         Try
-            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec3.jpg"))
+            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec3.jpg"))
             PicRec3.Image = Bitmap.FromStream(ImgStream)
-            Rec3 = Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec3.jpg"
+            Rec3 = My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec3.jpg"
         Catch ex As Exception
             PicRec3.Image = My.Resources.niet
             Rec3 = String.Empty
         End Try
         TxtRec3.Text = TRecTxt3
         Try
-            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec4.jpg"))
+            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec4.jpg"))
             PicRec4.Image = Bitmap.FromStream(ImgStream)
-            Rec4 = Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec4.jpg"
+            Rec4 = My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec4.jpg"
         Catch ex As Exception
             PicRec4.Image = My.Resources.niet
             Rec4 = String.Empty
@@ -479,9 +479,9 @@ Partial Public Class EditMovieInfo
         TxtRec4.Text = TRecTxt4
 
         Try
-            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec5.jpg"))
+            Dim ImgStream As New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec5.jpg"))
             PicRec5.Image = Bitmap.FromStream(ImgStream)
-            Rec5 = Application.StartupPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec5.jpg"
+            Rec5 = My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & "Rec5.jpg"
         Catch ex As Exception
             PicRec5.Image = My.Resources.niet
             Rec5 = String.Empty

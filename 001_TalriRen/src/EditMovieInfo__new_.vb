@@ -61,12 +61,12 @@ Partial Public Class EditMovieInfo
                 PicCKnown1.Image = Image.FromStream(MemStream)
             Else
                 ' Fallback name is the actor name plus the slot number, for example
-                ' StartupPath\Graphics\Actors\<ActorName>1.jpg for slot 1 and ...4.jpg for slot 4.
-                Dim MemStream As New MemoryStream(File.ReadAllBytes(Application.StartupPath + "\Graphics\Actors\" + res.ActorName + "1.jpg"))
+                ' GraphicsPath\Graphics\Actors\<ActorName>1.jpg for slot 1 and ...4.jpg for slot 4.
+                Dim MemStream As New MemoryStream(File.ReadAllBytes(My.Settings.GraphicsPath + "\Graphics\Actors\" + res.ActorName + "1.jpg"))
                 PicCKnown1.Image = Image.FromStream(MemStream)
                 ' Storing the fallback path means the next load of this actor takes the
                 ' stored-path branch.
-                CType(Actors(Index), Actor).ActorKnown(0) = Application.StartupPath + "\Graphics\Actors\" + res.ActorName + "1.jpg"
+                CType(Actors(Index), Actor).ActorKnown(0) = My.Settings.GraphicsPath + "\Graphics\Actors\" + res.ActorName + "1.jpg"
             End If
         Catch
             ' On any failure the placeholder is shown. The slot is blanked so the fallback is
@@ -81,9 +81,9 @@ Partial Public Class EditMovieInfo
                 Dim MemStream As New MemoryStream(File.ReadAllBytes(CType(Actors(ActorIndex), Actor).ActorKnown.Item(1).ToString()))
                 PicCKnown2.Image = Image.FromStream(MemStream)
             Else
-                Dim MemStream As New MemoryStream(File.ReadAllBytes(Application.StartupPath + "\Graphics\Actors\" + res.ActorName + "2.jpg"))
+                Dim MemStream As New MemoryStream(File.ReadAllBytes(My.Settings.GraphicsPath + "\Graphics\Actors\" + res.ActorName + "2.jpg"))
                 PicCKnown2.Image = Image.FromStream(MemStream)
-                CType(Actors(Index), Actor).ActorKnown(1) = Application.StartupPath + "\Graphics\Actors\" + res.ActorName + "2.jpg"
+                CType(Actors(Index), Actor).ActorKnown(1) = My.Settings.GraphicsPath + "\Graphics\Actors\" + res.ActorName + "2.jpg"
             End If
         Catch
             PicCKnown2.Image = My.Resources.niet
@@ -95,9 +95,9 @@ Partial Public Class EditMovieInfo
                 Dim MemStream As New MemoryStream(File.ReadAllBytes(CType(Actors(ActorIndex), Actor).ActorKnown.Item(2).ToString()))
                 PicCKnown3.Image = Image.FromStream(MemStream)
             Else
-                Dim MemStream As New MemoryStream(File.ReadAllBytes(Application.StartupPath + "\Graphics\Actors\" + res.ActorName + "3.jpg"))
+                Dim MemStream As New MemoryStream(File.ReadAllBytes(My.Settings.GraphicsPath + "\Graphics\Actors\" + res.ActorName + "3.jpg"))
                 PicCKnown3.Image = Image.FromStream(MemStream)
-                CType(Actors(Index), Actor).ActorKnown(2) = Application.StartupPath + "\Graphics\Actors\" + res.ActorName + "3.jpg"
+                CType(Actors(Index), Actor).ActorKnown(2) = My.Settings.GraphicsPath + "\Graphics\Actors\" + res.ActorName + "3.jpg"
             End If
         Catch
             PicCKnown3.Image = My.Resources.niet
@@ -109,9 +109,9 @@ Partial Public Class EditMovieInfo
                 Dim MemStream As New MemoryStream(File.ReadAllBytes(CType(Actors(ActorIndex), Actor).ActorKnown.Item(3).ToString()))
                 PicCKnown4.Image = Image.FromStream(MemStream)
             Else
-                Dim MemStream As New MemoryStream(File.ReadAllBytes(Application.StartupPath + "\Graphics\Actors\" + res.ActorName + "4.jpg"))
+                Dim MemStream As New MemoryStream(File.ReadAllBytes(My.Settings.GraphicsPath + "\Graphics\Actors\" + res.ActorName + "4.jpg"))
                 PicCKnown4.Image = Image.FromStream(MemStream)
-                CType(Actors(Index), Actor).ActorKnown(3) = Application.StartupPath + "\Graphics\Actors\" + res.ActorName + "4.jpg"
+                CType(Actors(Index), Actor).ActorKnown(3) = My.Settings.GraphicsPath + "\Graphics\Actors\" + res.ActorName + "4.jpg"
             End If
         Catch
             PicCKnown4.Image = My.Resources.niet

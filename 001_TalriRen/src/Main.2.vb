@@ -359,7 +359,7 @@ Partial Public Class Main
 
 #Region "Click Event"
 
-    Private Sub ButSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButSearch.Click
         Try
             StartIndex = 1
             ' A cancelled search leaves the tree and label as they were.

@@ -90,11 +90,14 @@ Partial Public Class Main
 
             For Each row As LocalFiles.FilesTableRow In LocalFiles1.FilesTable.Rows
                 Try
+                    ' A film the user renamed is listed under its new name (Renamed.db).
+                    Dim shownName As String = view.FindRenamed(row.RealName)
+                    If String.IsNullOrEmpty(shownName) Then shownName = row.RealName
                     ' Hidden films are left out, and so are films made manual, which
                     ' LoadAllManual lists.
-                    Dim film As TalriRenData.FilmsTableRow = TalriRenDB.FilmsTable.FindByFilmName(row.RealName)
-                    If view.IsVisible(row.RealName) AndAlso (film Is Nothing OrElse film._Auto <> "FALSE") Then
-                        Dim node As New TreeNode(row.RealName)
+                    Dim film As TalriRenData.FilmsTableRow = TalriRenDB.FilmsTable.FindByFilmName(shownName)
+                    If view.IsVisible(shownName) AndAlso (film Is Nothing OrElse film._Auto <> "FALSE") Then
+                        Dim node As New TreeNode(shownName)
                         node.Nodes.Add("Files").ForeColor = Color.Gold
                         If row.IsSeries Then
                             For Each serfile As String In row.SeriesFiles.Split(New Char() {"@"c}, StringSplitOptions.RemoveEmptyEntries)
@@ -110,7 +113,7 @@ Partial Public Class Main
                             subs.Nodes.Add(subfile)
                         Next
                         If subs.Nodes.Count > 0 Then node.Nodes.Add(subs)
-                        If view.CheckIfSearched(row.RealName) Then node.NodeFont = BoldFont
+                        If view.CheckIfSearched(shownName) Then node.NodeFont = BoldFont
                         FilmView.Nodes.Add(node)
                         count += 1
                     End If
@@ -152,14 +155,19 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' One flag for each item of CMenu, in the designer's order: FindManual, separator,
-    ''' AddMovieMenu, AddToFavouritsMenu, AddToViewed, separator, EditMenu, RenameMovieMenu,
-    ''' RemoveFromFavouritsMenu, RemoveFromViewedMenu, ClearMenu, separator, HideFilm, UnHideFilm,
-    ''' separator, DeleteGraphicsMenu, DeleteMenu, separator, OpenFileLocation.
+    ''' One flag for each item of CMenu, in the order the callers' flags give: FindManual,
+    ''' separator, AddMovieMenu, AddToFavouritsMenu, AddToViewed, separator,
+    ''' RemoveFromFavouritsMenu, RemoveFromViewedMenu, ClearMenu, EditMenu, RenameMovieMenu,
+    ''' separator, HideFilm, UnHideFilm, separator, DeleteGraphicsMenu, DeleteMenu, separator,
+    ''' OpenFileLocation. The designer shows EditMenu and RenameMovieMenu before the three
+    ''' removing items.
     ''' </summary>
     Private Sub RightClickMenuVisible(ByVal ParamArray visible() As Boolean)
+        Dim items() As ToolStripItem = {FindManual, ToolStripSeparator6, AddMovieMenu, AddToFavouritsMenu, AddToViewed, ToolStripSeparator1,
+                                        RemoveFromFavouritsMenu, RemoveFromViewedMenu, ClearMenu, EditMenu, RenameMovieMenu, ToolStripSeparator4,
+                                        HideFilm, UnHideFilm, ToolStripSeparator5, DeleteGraphicsMenu, DeleteMenu, ToolStripSeparator7, OpenFileLocation}
         For i As Integer = 0 To visible.Length - 1
-            CMenu.Items(i).Visible = visible(i)
+            items(i).Visible = visible(i)
         Next
     End Sub
 
@@ -173,7 +181,14 @@ Partial Public Class Main
         But09.ForeColor = Color.OrangeRed
     End Sub
 
+    ''' <summary>
+    ''' After a search the tree holds films of the whole collection, so the window takes the
+    ''' all-films state: the right-click menu and the editor then act on FilmsTable.
+    ''' </summary>
     Friend Sub btnCopy()
+        State(0) = True
+        State(1) = False
+        State(2) = False
     End Sub
 
     Private Sub LoadLetter(ByVal Letter As String)

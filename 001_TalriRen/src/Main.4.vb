@@ -611,7 +611,7 @@ Partial Public Class Main
         End
     End Sub
 
-    Private Sub DeleteGraphicsMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteGraphicsMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteGraphicsMenu.Click
         Dim deleteHelper As New ViewHelper()
 
         ' The item stays disabled while DeleteGraphics runs and is enabled again afterwards, even
@@ -656,7 +656,7 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub EditMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditMenu.Click
         Try
             ' The editor opens only from the all-films or viewed list; in any other view the click
             ' does nothing.
@@ -675,7 +675,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub AddToViewed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddToViewed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddToViewed.Click
 
         Dim addHelper As New ViewHelper()
 
@@ -689,11 +689,14 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub ClearMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ClearMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearMenu.Click
         Dim addHelper As New ViewHelper()
 
         Try
             addHelper.ClearFavourits()
+            ' The favourites view returns at once on an empty table, so the old list goes first.
+            FilmView.Nodes.Clear()
+            LblTotal.Text = String.Empty
             ' Runs the favourites view again after clearing.
             TSFavourites_Click(Nothing, Nothing)
         Catch ex As Exception
@@ -703,7 +706,7 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub RenameMovieMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RenameMovieMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameMovieMenu.Click
 
         Try
             Rename.ShowDialog()
@@ -712,13 +715,95 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub AddMovieMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddMovieMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddMovieMenu.Click
 
         Try
             AddMovie.ShowDialog()
         Catch ex As Exception
         End Try
 
+
+    End Sub
+
+    Private Sub AddToFavouritsMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddToFavouritsMenu.Click
+
+        Dim addHelper As New ViewHelper()
+
+        Try
+            addHelper.AddToFavourits(FilmView.SelectedNode.Text)
+        Catch ex As Exception
+        Finally
+            addHelper.Dispose()
+        End Try
+
+    End Sub
+
+    Private Sub RemoveFromFavouritsMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveFromFavouritsMenu.Click
+
+        Dim removeHelper As New ViewHelper()
+
+        Try
+            removeHelper.RemoveFromFavourits(FilmView.SelectedNode.Text)
+        Catch ex As Exception
+        Finally
+            removeHelper.Dispose()
+        End Try
+
+    End Sub
+
+    Private Sub RemoveFromViewedMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveFromViewedMenu.Click
+
+        Dim removeHelper As New ViewHelper()
+
+        Try
+            removeHelper.RemoveFromViewed(FilmView.SelectedNode.Text)
+        Catch ex As Exception
+        Finally
+            removeHelper.Dispose()
+        End Try
+
+    End Sub
+
+    Private Sub HideFilm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HideFilm.Click
+
+        Dim hideHelper As New ViewHelper()
+
+        Try
+            hideHelper.HideFilm(FilmView.SelectedNode.Text)
+        Catch ex As Exception
+        Finally
+            hideHelper.Dispose()
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' The Hidden form lists the hidden films; its OK runs View All again.
+    ''' </summary>
+    Private Sub UnHideFilm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnHideFilm.Click
+
+        Try
+            Hidden.ShowDialog()
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Takes the film's row out of TalriRen.db and its node out of the list. A film of the movie
+    ''' folders comes back, without its information, at the next View All.
+    ''' </summary>
+    Private Sub DeleteMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteMenu.Click
+
+        Dim deleteHelper As New ViewHelper()
+
+        Try
+            deleteHelper.RemoveMovieFromDb(FilmView.SelectedNode.Text)
+            FilmView.SelectedNode.Remove()
+        Catch ex As Exception
+        Finally
+            deleteHelper.Dispose()
+        End Try
 
     End Sub
 

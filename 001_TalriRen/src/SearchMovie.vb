@@ -388,7 +388,9 @@ Public Class SearchMovie
         Main.StarRater.CurrentRating = 0
         Main.Rater1.CurrentRating = 0
         Main.LblURating.Visible = False
-        ' The dialog closes after every completed search, whether or not anything matched.
+        ' The dialog closes after every completed search, whether or not anything matched, with
+        ' OK, so that ButSearch_Click in Main selects the first hit.
+        Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
 

@@ -46,7 +46,7 @@ Public Class Share
                             ' Poster path comes from the node text, so "Alien" reads
                             ' Graphics\Alien\Alien.jpg; a missing or unreadable file falls back to
                             ' the niet image.
-                            Dim posterFilm = File.ReadAllBytes(Application.StartupPath & "\Graphics\" & Main.FilmView.SelectedNode.Text & "\" & Main.FilmView.SelectedNode.Text & ".jpg")
+                            Dim posterFilm = File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & Main.FilmView.SelectedNode.Text & "\" & Main.FilmView.SelectedNode.Text & ".jpg")
                             ' Reading the bytes first leaves the file unlocked; the stream stays
                             ' open because GDI+ needs it for the image's lifetime.
                             Dim poster As New IO.MemoryStream(posterFilm)
@@ -107,7 +107,7 @@ Public Class Share
                     drFilm = TalriRenDB.Viewed.FindByFilmName(Main.FilmView.SelectedNode.Text)
                     If drFilm IsNot Nothing Then
                         Try
-                            Dim posterFilm = File.ReadAllBytes(Application.StartupPath & "\Graphics\" & Main.FilmView.SelectedNode.Text & "\" & Main.FilmView.SelectedNode.Text & ".jpg")
+                            Dim posterFilm = File.ReadAllBytes(My.Settings.GraphicsPath & "\Graphics\" & Main.FilmView.SelectedNode.Text & "\" & Main.FilmView.SelectedNode.Text & ".jpg")
                             Dim poster As New IO.MemoryStream(posterFilm)
                             PicFilm.Image = Image.FromStream(poster)
                         Catch ex As Exception

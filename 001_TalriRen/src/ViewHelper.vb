@@ -20,6 +20,18 @@ Public Class ViewHelper
         DB.AddToFavourits(FilmName)
 
     End Sub
+
+    Public Sub RemoveFromFavourits(ByVal FilmName As String)
+        DB.RemoveFromFavourits(FilmName)
+    End Sub
+
+    Public Sub RemoveFromViewed(ByVal FilmName As String)
+        DB.RemoveFromViewed(FilmName)
+    End Sub
+
+    Public Sub HideFilm(ByVal FilmName As String)
+        DB.HideFilm(FilmName)
+    End Sub
     Public Function IsEmpty(ByVal From As EnumDB) As Boolean
         Return DB.IsEmpty(From)
     End Function
