@@ -800,9 +800,11 @@ Public Class DBHelper
                     Try
 
                         ' Column 5 holds the poster URL; a failed load leaves no poster file.
-                        LoadWebImageToPictureBox(myImage, mfilm(5).ToString(), False, True, "", False, False)
+                        Dim loaded As Boolean = True
+                        LoadWebImageToPictureBox(myImage, mfilm(5).ToString(), False, loaded, "", False, False)
+                        If Not loaded Then myImage.Image = Nothing
                         Using bmp As New System.Drawing.Bitmap(myImage.Image)
-                            bmp.Save(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                            bmp.Save(SystemPath(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                             bmp.Dispose()
                         End Using
                     Catch ex As Exception
@@ -825,7 +827,7 @@ Public Class DBHelper
 
                                                    LoadWebImageToPictureBox(myImage, mfilm(8 + i).ToString(), False, True, "", False, False)
                                                    Using bmp As New System.Drawing.Bitmap(myImage.Image)
-                                                       bmp.Save(fullFilmName, System.Drawing.Imaging.ImageFormat.Jpeg)
+                                                       bmp.Save(SystemPath(fullFilmName), System.Drawing.Imaging.ImageFormat.Jpeg)
                                                        bmp.Dispose()
                                                    End Using
                                                Catch ex As Exception
@@ -847,7 +849,7 @@ Public Class DBHelper
 
                                                        LoadWebImageToPictureBox(myImage, mfilm(33 + i).ToString(), False, True, "", False, False)
                                                        Using bmp As New Bitmap(myImage.Image)
-                                                           bmp.Save(stripFullName, ImageFormat.Jpeg)
+                                                           bmp.Save(SystemPath(stripFullName), ImageFormat.Jpeg)
                                                            bmp.Dispose()
                                                        End Using
                                                    Catch ex As Exception

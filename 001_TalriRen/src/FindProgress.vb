@@ -85,7 +85,9 @@ Public Class FindProgress
     Private Sub ShowProgress(e As ProgressEventArgs)
         ' The search runs inside Task.Run, so progress reports arrive off the UI thread and are
         ' marshalled with a blocking Invoke.
-        If Me.FindProg.InvokeRequired Then
+        ' The form is asked, not the bar: under Mono a bar whose handle does not exist yet says no,
+        ' and the report would then create it on this thread.
+        If Me.InvokeRequired Then
             Dim d As New Action(Of ProgressEventArgs)(AddressOf ShowProgress)
             Me.Invoke(d, New Object() {e})
         Else

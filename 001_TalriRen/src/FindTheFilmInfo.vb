@@ -173,7 +173,7 @@ Public Class FindTheFilmInfo
 
             If _finalFilm.RecomendedTxt.Count >= 5 AndAlso _finalFilm.Recomended.Count < 5 Then
                 NyRecommendedSearch = New NyRecommended(_finalFilm.GetSearchCriteria)
-                NyRecommendedSearch.RecomendedTxt.Add(_finalFilm.RecomendedTxt.Clone)
+                NyRecommendedSearch.RecomendedTxt.AddRange(_finalFilm.RecomendedTxt)
                 ' LongRunning makes the default scheduler give this search a dedicated thread
                 ' instead of a pool thread.
                 nyTimesSearch = Task.Factory.StartNew(Sub() NyRecommendedSearch.SearchFilm(), TaskCreationOptions.LongRunning)

@@ -590,7 +590,9 @@ NextCard:
         Dim TimeOutd As TimeSpan = TimeSpan.FromMilliseconds(10000)
 
         If Uri.TryCreate(Link, UriKind.Absolute, LinkUri) Then
-            Using client As New HttpClient()
+            ' With UseProxy on, the system proxy (the one the WebRequest-based fetches use) carries
+            ' https requests too.
+            Using client As New HttpClient(New HttpClientHandler With {.Proxy = If(My.Settings.UseProxy, Net.WebRequest.DefaultWebProxy, Nothing)})
 
                 client.MaxResponseContentBufferSize = 256000
                 ' 200000000 ticks is 20 seconds, while Wait gives up after 10. Result then

@@ -66,7 +66,8 @@ Partial Public Class FindUtils
             End Try
             _encoding = Nothing
             BrowserRequest = Nothing
-            BrowserResponse = Nothing
+            ' Closed, or the connection stays taken and later requests to the host wait for it.
+            If BrowserResponse IsNot Nothing Then BrowserResponse.Close()
             sR = Nothing
             Return sBuffer
         Catch ex As Exception

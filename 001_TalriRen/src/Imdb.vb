@@ -29,6 +29,9 @@ Public Class Imdb
             ' otherwise the page already held in FindUtils.GoogleImdbSourcePage is parsed.
             If Not String.IsNullOrEmpty(ImdbPath) AndAlso ImdbPath.Contains("/title") AndAlso Not ImdbPath.Contains("Ignore ") Then ' go directly to the movie page if we know the link
                 If FindUtils.IsTop10 Then Html = FindUtils.GetHtml(ImdbPath) Else Html = FindUtils.GoogleImdbSourcePage
+                ' The held page is used only when its own address names this title; otherwise the
+                ' title page is fetched.
+                If Not FindUtils.IsTop10 AndAlso Not FindUtils.FindImdbPath(If(Html, String.Empty)).Contains(Regex.Match(ImdbPath, "tt[0-9]+").Value) Then Html = FindUtils.GetHtml(ImdbPath)
                 If Not String.IsNullOrEmpty(Html) Then
                     If FindUtils.IsTop10 Then IMDBTop10Web2FindInfo(Html) Else IMDBWeb2FindInfo(Html)
                 End If

@@ -51,7 +51,7 @@ Public Class Kinopoisk
 
             If Not String.IsNullOrEmpty(Link) Then
                 ' Result links can come without a scheme.
-                If Not Link.Contains("https://") Then Link = "https://" & Link
+                If Not Link.Contains("://") Then Link = "https://" & Link
                 WebSource = FindUtils.GetSource(Link)
             End If
 

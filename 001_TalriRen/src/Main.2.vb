@@ -406,7 +406,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub FindManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FindManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindManual.Click
 
         Try
             Dim strMovieName As String = String.Empty
@@ -442,6 +442,37 @@ Partial Public Class Main
             SemiAuto.selectedNode = SelectNode
             SemiAuto.ShowDialog(Me)
         Catch ex As Exception
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Scan For Film Info: each film in the list that has not been searched yet is found online, one
+    ''' after another, with the files and subtitles of its node. Abort in a progress dialog stops the
+    ''' scan. Films found turn bold.
+    ''' </summary>
+    Private Sub TSFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSFind.Click
+        Dim view As New ViewHelper
+        Try
+            Abort = False
+            For Each filmNode As TreeNode In FilmView.Nodes
+                If Abort Then Exit For
+                If Not view.CheckIfSearched(filmNode.Text) Then
+                    ' GetPaths reads the paths from the selected node's children.
+                    FilmView.SelectedNode = filmNode
+                    FindUtils.GoogleSwitch = True
+                    Dim SearchFrm As New FindProgress(filmNode.Text, "0", String.Empty, _Utils.GetPaths(), EnumFromForm.FindFilm)
+                    AddHandler SearchFrm.Abort, AddressOf DoAbort
+                    SearchFrm.ShowDialog(Me)
+                    RemoveHandler SearchFrm.Abort, AddressOf DoAbort
+                    SearchFrm.Dispose()
+                    If view.CheckIfSearched(filmNode.Text) Then filmNode.NodeFont = BoldFont
+                End If
+            Next
+            FilmView_AfterSelect(Nothing, Nothing)
+        Catch ex As Exception
+        Finally
+            view.Dispose()
         End Try
 
     End Sub

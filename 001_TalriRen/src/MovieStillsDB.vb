@@ -32,8 +32,9 @@ Public Class MovieStillsDB
         If Not String.IsNullOrEmpty(Link) Then
             If Uri.TryCreate(Link, UriKind.Absolute, UrlUri) AndAlso UrlUri IsNot Nothing Then
                 WebSource = FindUtils.GetPageAsString(UrlUri)
+            Else
+                WebSource = String.Empty
             End If
-            WebSource = String.Empty
         End If
 
         If Not String.IsNullOrEmpty(WebSource) Then

@@ -5,7 +5,7 @@ Public Class NodeService
     ''' <summary>
     ''' Endpoint paths are appended directly after this value, so it must keep its trailing slash.
     ''' </summary>
-    Dim Server As String = "http://203.0.113.10/"
+    Dim Server As String = My.Settings.NodeServer
     Public _Utils As Utils = Utils.GetSingleton
 
     ''' <summary>
@@ -234,8 +234,8 @@ Public Class NodeService
     Public Function IsRunning() As Boolean
         Try
             Dim ping As Net.NetworkInformation.Ping = New Net.NetworkInformation.Ping()
-            ' This host must stay in step with the address in Server.
-            Dim result As Net.NetworkInformation.PingReply = ping.Send("203.0.113.10")
+            ' The host pinged is the one in Server.
+            Dim result As Net.NetworkInformation.PingReply = ping.Send(New Uri(Server).Host)
             If result.Status <> Net.NetworkInformation.IPStatus.Success Then
                 Return False
             End If
@@ -252,6 +252,9 @@ Public Class NodeService
                 response.Close()
                 Return False
             Else
+                ' Closed, or the open connection counts against the host's limit of two and
+                ' the third request to the server waits until it times out.
+                response.Close()
                 Return True
             End If
         Catch ex As Exception

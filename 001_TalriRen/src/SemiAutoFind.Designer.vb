@@ -58,6 +58,7 @@ Partial Class SemiAuto
         '
         'LstMovies
         '
+        Me.LstMovies.BackColor = System.Drawing.SystemColors.Window
         Me.LstMovies.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold)
         Me.LstMovies.FormattingEnabled = True
         Me.LstMovies.ItemHeight = 16

@@ -184,7 +184,7 @@ Module Statics
                     Using bmp As New Bitmap(pb.Image)
 
                         Try
-                            bmp.Save(filepath, ImageFormat.Jpeg)
+                            bmp.Save(SystemPath(filepath), ImageFormat.Jpeg)
                         Catch ex As Exception
                         End Try
 
@@ -275,6 +275,15 @@ Module Statics
             Return String.Empty
         End Try
 
+    End Function
+
+    ''' <summary>
+    ''' The path with every "\" turned into the system's separator, for System.Drawing's own file
+    ''' calls (Image.FromFile, New Bitmap(path), Image.Save), which do not take Windows-style paths
+    ''' the way MONO_IOMAP lets File and Directory take them.
+    ''' </summary>
+    Public Function SystemPath(path As String) As String
+        Return path.Replace("\"c, IO.Path.DirectorySeparatorChar)
     End Function
 
 #End Region

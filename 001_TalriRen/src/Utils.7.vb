@@ -392,9 +392,9 @@ Partial Public Class Utils
         If Not Path.GetFullPath(filePath).StartsWith(root, StringComparison.OrdinalIgnoreCase) Then
             Throw New UnauthorizedAccessException(filePath)
         End If
-        ' The unresolved path is returned, not the full one; the check only decides whether it may
-        ' be used.
-        Return filePath
+        ' The unresolved path is returned (with the system's separators), not the full one; the
+        ' check only decides whether it may be used.
+        Return SystemPath(filePath)
     End Function
 
 End Class

@@ -81,6 +81,8 @@ Public Class Rovi
             ' fails for a non-empty Year.
             webresponse = DirectCast(wrGETURL.GetResponse(), HttpWebResponse)
             sFilm.Load(webresponse.GetResponseStream())
+            ' Closed, or the connection stays taken and later requests to the host wait for it.
+            webresponse.Close()
         Catch ex As Exception
         End Try
         Try
@@ -194,6 +196,7 @@ Public Class Rovi
                         wrGETURL = DirectCast(WebRequest.Create(imgages), HttpWebRequest)
                         webresponse = DirectCast(wrGETURL.GetResponse(), HttpWebResponse)
                         sFilm_media.Load(webresponse.GetResponseStream())
+                        webresponse.Close()
 
                         Dim cast_media As Integer
 

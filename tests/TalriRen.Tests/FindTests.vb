@@ -1,0 +1,139 @@
+Imports TalriRen
+Imports System.Threading
+
+''' <summary>
+''' Finding film information online, against the web stand-in started on a free port and reached as
+''' the http proxy, with Use Proxy ticked.
+''' </summary>
+Public Class FindTests
+    Implements IDisposable
+
+    Private ReadOnly _web As New WebStandIn.Server(0)
+    Private ReadOnly _systemProxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+    Private ReadOnly _folder As String = TestFolders.NewFolder()
+
+    Public Sub New()
+        _web.Start()
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", _web.Port)
+        TalriRen.My.Settings.UseProxy = True
+        TalriRen.My.Settings.GraphicsPath = _folder
+        TalriRen.My.Settings.FirstTime = False
+        ' Saved, as the Settings form saves them: the main window's Load reads them back.
+        TalriRen.My.Settings.Save()
+        Statics.TalriRenDB.FilmsTable.Clear()
+        Statics.TalriRenDB.Actors.Clear()
+        Statics.TalriRenDB.Directors.Clear()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Net.WebRequest.DefaultWebProxy = _systemProxy
+        _web.Stop()
+    End Sub
+
+    ''' <summary>
+    ''' Find Movie Semi-Auto on a film: the candidates of IMDb's find page are offered, and the one
+    ''' picked is found and written with its details and poster.
+    ''' </summary>
+    <Fact>
+    Public Sub SemiAutoFindOffersTheCandidatesAndWritesThePickedFilm()
+        Dim form As Main = ShowMainWith("Tidewater Lamps")
+        form.FilmView.SelectedNode = form.FilmView.Nodes(0)
+        Dim semi As SemiAuto = AppForms.Forms.SemiAuto
+        Dim offered As New List(Of String)
+        Dim pickFirst As EventHandler = Sub(sender, e)
+                                            If semi.Visible Then semi.BeginInvoke(Sub()
+                                                                                      offered.AddRange(semi.LstMovies.Items.Cast(Of String)())
+                                                                                      semi.LstMovies.SelectedIndex = 0
+                                                                                      semi.ButOk.PerformClick()
+                                                                                  End Sub)
+                                        End Sub
+        AddHandler semi.VisibleChanged, pickFirst
+        Try
+            OnWindowsFormsContext(AddressOf form.FindManual.PerformClick)
+        Finally
+            RemoveHandler semi.VisibleChanged, pickFirst
+        End Try
+
+        Assert.Equal({"Tidewater Lamps (2004)", "Tidewater Lamps Return (2009)"}, offered)
+        Dim film As TalriRenData.FilmsTableRow = Statics.TalriRenDB.FilmsTable.FindByFilmName("Tidewater Lamps")
+        Assert.Equal("2004", film.FilmYear)
+        Assert.Equal("Drama", film.Genre)
+        Assert.StartsWith("A harbour pilot keeps the old lamps burning", film.Plot)
+        Assert.Equal("Tomas Reyl", film.Director)
+        Assert.Contains("Wren Hollis - Mara Venn", film.Cast)
+        Assert.Equal("/films/Tidewater Lamps.avi", film.FilmPath)
+        Assert.True(File.Exists(Path.Combine(_folder, "Graphics", "Tidewater Lamps", "Tidewater Lamps.jpg")))
+    End Sub
+
+    ''' <summary>
+    ''' Scan For Film Info finds the films not searched yet, one after another, leaves a searched one
+    ''' alone and shows the found ones bold.
+    ''' </summary>
+    <Fact>
+    Public Sub ScanFindsEveryUnsearchedFilm()
+        Dim searched As TalriRenData.FilmsTableRow = Statics.TalriRenDB.FilmsTable.NewFilmsTableRow()
+        searched.FilmName = "Gull Street"
+        searched.Genre = "Kept"
+        searched.Searched = "TRUE"
+        Statics.TalriRenDB.FilmsTable.AddFilmsTableRow(searched)
+        Dim form As Main = ShowMainWith("Copper Orchard", "Paper Kites", "Gull Street")
+
+        form.TSFind.Enabled = True
+        OnWindowsFormsContext(AddressOf form.TSFind.PerformClick)
+
+        Dim orchard As TalriRenData.FilmsTableRow = Statics.TalriRenDB.FilmsTable.FindByFilmName("Copper Orchard")
+        Assert.Equal("2007", orchard.FilmYear)
+        Assert.Equal("Ilse Varga", orchard.Director)
+        Assert.Equal("/films/Copper Orchard.avi", orchard.FilmPath)
+        Assert.Equal("2015", Statics.TalriRenDB.FilmsTable.FindByFilmName("Paper Kites").FilmYear)
+        Assert.Equal("Kept", Statics.TalriRenDB.FilmsTable.FindByFilmName("Gull Street").Genre)
+        Assert.True(form.FilmView.Nodes(0).NodeFont.Bold)
+        Assert.True(form.FilmView.Nodes(1).NodeFont.Bold)
+    End Sub
+
+    ''' <summary>
+    ''' A source that fails (the picture host has no poster for this film) does not stop the find:
+    ''' the record is written from the other sources, the poster marked "niet".
+    ''' </summary>
+    <Fact>
+    Public Sub AFailedSourceStillLetsTheRecordBeWritten()
+        Using find As New FindTheFilmInfo
+            Assert.True(find.FindFilmInfo("Cinder Lane", 0, String.Empty, Sub(p) Exit Sub, Nothing, CancellationToken.None))
+        End Using
+
+        Dim film As TalriRenData.FilmsTableRow = Statics.TalriRenDB.FilmsTable.FindByFilmName("Cinder Lane")
+        Assert.Equal("TRUE", film.Searched)
+        Assert.Equal("2012", film.FilmYear)
+        Assert.Equal("Ilse Varga", film.Director)
+        Assert.Equal("niet", film.PicturePath)
+        Assert.False(File.Exists(Path.Combine(_folder, "Graphics", "Cinder Lane", "Cinder Lane.jpg")))
+    End Sub
+
+    ''' <summary>
+    ''' Runs a click as the program's window thread runs it: an Await inside comes back through the
+    ''' Windows Forms context (xunit gives test methods a context of its own).
+    ''' </summary>
+    Private Sub OnWindowsFormsContext(ByVal click As Action)
+        Dim testContext As SynchronizationContext = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Try
+            click()
+        Finally
+            SynchronizationContext.SetSynchronizationContext(testContext)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The main window with one node per film, each with its "Files" child holding the film's file.
+    ''' </summary>
+    Private Function ShowMainWith(ParamArray films As String()) As Main
+        Dim form As Main = AppForms.Forms.Main
+        form.Show()
+        form.FilmView.Nodes.Clear()
+        For Each film As String In films
+            form.FilmView.Nodes.Add(film).Nodes.Add("Files").Nodes.Add("/films/" & film & ".avi")
+        Next
+        Return form
+    End Function
+
+End Class
