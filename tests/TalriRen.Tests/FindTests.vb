@@ -26,6 +26,7 @@ Public Class FindTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        AppForms.Forms.Main = Nothing
         Net.WebRequest.DefaultWebProxy = _systemProxy
         _web.Stop()
     End Sub
@@ -87,8 +88,9 @@ Public Class FindTests
         Assert.Equal("/films/Copper Orchard.avi", orchard.FilmPath)
         Assert.Equal("2015", Statics.TalriRenDB.FilmsTable.FindByFilmName("Paper Kites").FilmYear)
         Assert.Equal("Kept", Statics.TalriRenDB.FilmsTable.FindByFilmName("Gull Street").Genre)
-        Assert.True(form.FilmView.Nodes(0).NodeFont.Bold)
-        Assert.True(form.FilmView.Nodes(1).NodeFont.Bold)
+        For Each node As TreeNode In form.FilmView.Nodes
+            Assert.Equal(node.Text <> "Gull Street", node.NodeFont IsNot Nothing AndAlso node.NodeFont.Bold)
+        Next
     End Sub
 
     ''' <summary>
@@ -124,9 +126,11 @@ Public Class FindTests
     End Sub
 
     ''' <summary>
-    ''' The main window with one node per film, each with its "Files" child holding the film's file.
+    ''' A new main window with one node per film, each with its "Files" child holding the film's
+    ''' file.
     ''' </summary>
     Private Function ShowMainWith(ParamArray films As String()) As Main
+        AppForms.Forms.Main = Nothing
         Dim form As Main = AppForms.Forms.Main
         form.Show()
         form.FilmView.Nodes.Clear()
