@@ -184,7 +184,7 @@ Module Statics
                     Using bmp As New Bitmap(pb.Image)
 
                         Try
-                            bmp.Save(filepath, ImageFormat.Jpeg)
+                            bmp.Save(SystemPath(filepath), ImageFormat.Jpeg)
                         Catch ex As Exception
                         End Try
 
