@@ -70,6 +70,8 @@ Public Class GetInformation
                             Dim imdbSearch As Imdb = New Imdb(CType(_FilmsArray(i), Film).GetSearchCriteria)
                             imdbSearch.SearchFilm()
                             CType(_FilmsArray(i), Film).UpdateFilm(EnumSource.IMDB, imdbSearch)
+                            ' Its own cast: every Film hears every film's AddToActors, so AllCast mixes the ten.
+                            CType(_FilmsArray(i), Film).Cast = imdbSearch.Cast
                             AdvanceProgressBar(2, "Gathering Information ...")
                             Application.DoEvents()
 

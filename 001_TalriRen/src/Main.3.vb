@@ -615,7 +615,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub TSTop_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSTop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSTop.Click
         Try
             TopTen.ShowDialog(Me)
         Catch ex As Exception

@@ -17,24 +17,25 @@ Public Class TopTen
     Private PicsPaths As New List(Of String)
     Public LoadPicsTaskList As Task()
     Private prog As Top10Progress = Nothing
+    Private _FindTrailer As Boolean
 
 #Region "Form Stuff"
 
     Private Sub TopTen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This stays True until the form closes.
         _FindUtils.IsTop10 = True
-        ' The upper bound of Parallel.For is exclusive, so this adds 11 placeholder Films to each
-        ' list. LoadPics reads indexes 1 to 10, so at least 11 entries are needed and index 0 is
-        ' never used.
-        Parallel.For(1, 12, Sub(i As Integer)
-                                _PostersArray.Add(New Film)
-                                _TheMovieDBsArray.Add(New Film)
-                                _ImdbFilmsArray.Add(New Film)
-                                _YouTubeFilmsArray.Add(New Film)
-                            End Sub)
+        ' This adds 11 placeholder Films to each list, one after another (an ArrayList takes no
+        ' adds from several threads). LoadPics reads indexes 1 to 10, so at least 11 entries are
+        ' needed and index 0 is never used.
+        For i As Integer = 1 To 11
+            _PostersArray.Add(New Film)
+            _TheMovieDBsArray.Add(New Film)
+            _ImdbFilmsArray.Add(New Film)
+            _YouTubeFilmsArray.Add(New Film)
+        Next
 
         MajorResults.Clear()
-        My.Settings.FindTrailer = True
+        _FindTrailer = My.Settings.FindTrailer : My.Settings.FindTrailer = True
         Colors.Instance.LoadTopTenColors()
 
         Me.AdvanceProgressBar(Me, New ProgressEventArgs("Fetching Top 10 List ...", 10))
@@ -126,6 +127,7 @@ Public Class TopTen
     ''' </summary>
     Private Sub TopTen_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         _FindUtils.IsTop10 = False
+        My.Settings.FindTrailer = _FindTrailer
         Me.Dispose()
     End Sub
 
@@ -159,8 +161,8 @@ Public Class TopTen
                 ' The task reports back through ReceiveThreadMessage5 with the 1-based index i.
                 LoadPicsTaskList(i - 1) = Threading.Tasks.Task.Factory.StartNew(AddressOf _LoadPic.LoadPics)
                 ' A non-zero count converts to True, so this runs when there is at least one cast
-                ' name.
-                If ImdbItem.AllCast.Count Then
+                ' name and the film has no cast of its own.
+                If ImdbItem.AllCast.Count AndAlso ImdbItem.Cast = String.Empty Then
                     'Cast
                     For Each name As String In ImdbItem.AllCast.Keys
                         ImdbItem.Cast += name & vbCrLf
@@ -170,7 +172,7 @@ Public Class TopTen
                         End If
                     Next
                 End If
-                ImdbItem.Cast.TrimEnd(CChar(vbCrLf))
+                ImdbItem.Cast = ImdbItem.Cast.TrimEnd(vbCrLf.ToCharArray)
                 'Director
                 If String.IsNullOrEmpty(ImdbItem.Director) Then
                     ImdbItem.Director = MovieDBItem.Director
@@ -246,7 +248,7 @@ Public Class TopTen
         My.Forms.Top10Progress.Close()
         ' This shows the first film once loading ends.
         PicFilm1_Click(Nothing, Nothing)
-        My.Settings.FindTrailer = My.Settings.FindTrailer
+        My.Settings.FindTrailer = _FindTrailer
     End Sub
 
     ''' <summary>
@@ -285,7 +287,7 @@ Public Class TopTen
                 Dim newPicture As New Bitmap(CType(pics(i), PictureBox).Image)
                 Dim tmpName As String = My.Settings.GraphicsPath & "\Graphics\" & newpic & "Top10" & ".jpg"
                 Try
-                    newPicture.Save(tmpName, Imaging.ImageFormat.Jpeg)
+                    newPicture.Save(Statics.SystemPath(tmpName), Imaging.ImageFormat.Jpeg)
                 Catch ex As Exception
                 End Try
                 newPicture.Dispose()
@@ -426,7 +428,7 @@ Public Class TopTen
                 Dim row As TalriRenData.Top10Row = TalriRenData1.Top10.FindByFilmIndex(CStr(i))
                 If Not row Is Nothing Then
                     MajorResults.Add(New Film())
-                    CType(pics(i - 1), PictureBox).Image = Image.FromFile(row.PicturePath)
+                    CType(pics(i - 1), PictureBox).Image = Image.FromFile(Statics.SystemPath(row.PicturePath))
                     CType(pics(i - 1), PictureBox).Refresh()
                     CType(MajorResults(i - 1), Film).FilmName = row.FilmName
                     CType(MajorResults(i - 1), Film).Cast = row.Cast
