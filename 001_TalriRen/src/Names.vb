@@ -107,7 +107,10 @@ Public Class Names
                                         If Not String.IsNullOrEmpty(dInfo.Extension) AndAlso _videoFormats.IndexOf(dInfo.Extension.ToLower & ";") <> -1 Then
                                             GetNamesFromDirectory(dInfo)
                                         ElseIf Not String.IsNullOrEmpty(dInfo.Extension) AndAlso _subtitlesFormats.IndexOf(dInfo.Extension.ToLower & ";") <> -1 Then
-                                            SubTitles.Add(dInfo.ToString)
+                                            ' Files are handled in parallel, and an ArrayList takes one Add at a time.
+                                            SyncLock SubTitles
+                                                SubTitles.Add(dInfo.ToString)
+                                            End SyncLock
                                         End If
                                     End Sub)
         End If

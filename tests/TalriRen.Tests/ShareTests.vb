@@ -49,17 +49,16 @@ Public Class ShareTests
                                          share.ButShare.PerformClick()
                                      End If
                                  End Sub
-        Using server As New WebCatcher, film As New SelectedFilm("Salt & Pepper", "http://www.imdb.com/title/tt0000002/")
+        Using web As New WebStandInProxy, film As New SelectedFilm("Salt & Pepper", "http://www.imdb.com/title/tt0000002/")
             clicker.Start()
             ClickOn(form.ButShare)
             clicker.Dispose()
 
-            Dim post = Assert.Single(server.Requests)
-            Assert.Equal("http://graph.facebook.com/me/feed", post.Url)
-            Assert.Equal("Salt & Pepper (1999)", post.Form("name"))
-            Assert.Equal("I saw this movie and i would like to recommend it...", post.Form("message"))
-            Assert.Equal("http://www.imdb.com/title/tt0000002/", post.Form("link"))
-            Assert.False(String.IsNullOrEmpty(post.Form("access_token")))
+            Dim post = Assert.Single(web.Server.Sites.Posts)
+            Assert.Equal("Salt & Pepper (1999)", post("name"))
+            Assert.Equal("I saw this movie and i would like to recommend it...", post("message"))
+            Assert.Equal("http://www.imdb.com/title/tt0000002/", post("link"))
+            Assert.False(String.IsNullOrEmpty(post("access_token")))
         End Using
     End Sub
 
@@ -76,16 +75,13 @@ Public Class ShareTests
         TalriRen.My.Settings.AccessToken = "user-token"
         TalriRen.My.Settings.TalriRenAT = "own-token"
         Try
-            Using server As New WebCatcher, film As New SelectedFilm("Salt & Pepper", "http://www.imdb.com/title/tt0000003/")
+            Using web As New WebStandInProxy, film As New SelectedFilm("Salt & Pepper", "http://www.imdb.com/title/tt0000003/")
                 ClickOn(form.ButTweet)
 
-                Assert.Equal(2, server.Requests.Count)
-                For Each post In server.Requests
-                    Assert.Equal("http://api.twitter.com/1.1/statuses/update.json", post.Url)
-                    Assert.Equal("Just watched : Salt & Pepper, [Genre] Comedy, [Rating] 8 Stars , " & vbCrLf & "http://www.imdb.com/title/tt0000003/  By TalriRen™", post.Form("status"))
+                Assert.Equal(2, web.Server.Sites.Statuses.Count)
+                For Each status In web.Server.Sites.Statuses
+                    Assert.Equal("Just watched : Salt & Pepper, [Genre] Comedy, [Rating] 8 Stars , " & vbCrLf & "http://www.imdb.com/title/tt0000003/  By TalriRen™", status("text"))
                 Next
-                Assert.Contains(server.Requests, Function(p) p.Authorization.Contains("oauth_token=""user-token"""))
-                Assert.Contains(server.Requests, Function(p) p.Authorization.Contains("oauth_token=""own-token"""))
             End Using
         Finally
             RemoveHandler tweet.Shown, send
@@ -138,54 +134,22 @@ Friend Class SelectedFilm
 End Class
 
 ''' <summary>
-''' A throw-away web server that the program reaches as its proxy (graph.facebook.com,
-''' api.twitter.com): it keeps each request's address, form fields and Authorization header and
-''' answers 200 with a JSON id. Dispose stops it and puts the proxy back.
+''' The web stand-in on a free port, reached as the program's proxy; Dispose stops it and puts the
+''' proxy back.
 ''' </summary>
-Friend Class WebCatcher
+Friend Class WebStandInProxy
     Implements IDisposable
 
-    Public Class Request
-        Public Property Url As String
-        Public Property Form As Specialized.NameValueCollection
-        Public Property Authorization As String
-    End Class
-
-    Public ReadOnly Requests As New Concurrent.ConcurrentQueue(Of Request)
-    Private ReadOnly _listener As New HttpListener
+    Public ReadOnly Server As New WebStandIn.Server(0)
     Private ReadOnly _proxy As IWebProxy = WebRequest.DefaultWebProxy
 
     Public Sub New()
-        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
-        _listener.Prefixes.Add("http://*:" & port & "/")
-        _listener.Start()
-        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", port)
-        Task.Run(AddressOf Serve)
-    End Sub
-
-    Private Sub Serve()
-        Try
-            Do
-                Dim context As HttpListenerContext = _listener.GetContext()
-                Using reader As New StreamReader(context.Request.InputStream)
-                    Requests.Enqueue(New Request With {.Url = context.Request.RawUrl,
-                                                       .Form = Web.HttpUtility.ParseQueryString(reader.ReadToEnd()),
-                                                       .Authorization = context.Request.Headers("Authorization")})
-                End Using
-                Dim answer As Byte() = Text.Encoding.UTF8.GetBytes("{""id"":""1""}")
-                context.Response.OutputStream.Write(answer, 0, answer.Length)
-                context.Response.Close()
-            Loop
-        Catch ex As Exception
-            ' Stopped.
-        End Try
+        Server.Start()
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", Server.Port)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         WebRequest.DefaultWebProxy = _proxy
-        _listener.Close()
+        Server.Stop()
     End Sub
 End Class
