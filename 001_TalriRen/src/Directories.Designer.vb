@@ -36,6 +36,7 @@ Partial Class Directories
         '
         'LstDirectories
         '
+        Me.LstDirectories.BackColor = System.Drawing.SystemColors.Window
         Me.LstDirectories.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.LstDirectories.FormattingEnabled = True
         Me.LstDirectories.ItemHeight = 15

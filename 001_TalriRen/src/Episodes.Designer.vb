@@ -58,6 +58,7 @@ Partial Class Episodes
         '
         'LstEpisodes
         '
+        Me.LstEpisodes.BackColor = System.Drawing.SystemColors.Window
         Me.LstEpisodes.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold)
         Me.LstEpisodes.FormattingEnabled = True
         Me.LstEpisodes.HorizontalScrollbar = True

@@ -193,6 +193,7 @@ Partial Class Report
         '
         'LstReportFields
         '
+        Me.LstReportFields.BackColor = System.Drawing.SystemColors.Window
         Me.LstReportFields.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold)
         Me.LstReportFields.FormattingEnabled = True
         Me.LstReportFields.ItemHeight = 16
@@ -203,6 +204,7 @@ Partial Class Report
         '
         'LstFields
         '
+        Me.LstFields.BackColor = System.Drawing.SystemColors.Window
         Me.LstFields.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LstFields.FormattingEnabled = True
         Me.LstFields.ItemHeight = 16
