@@ -1,5 +1,3 @@
-Imports TalriRen
-
 ''' <summary>
 ''' The jobs of the film list's right-click menu and of Search, on a made-up collection of three
 ''' films, each clicked as a user would: right-click the film, then the menu item, then the

@@ -1,5 +1,3 @@
-Imports TalriRen
-
 ''' <summary>
 ''' The film's details: what selecting a film shows, and the panels, stills, ratings and poster
 ''' wall around them.

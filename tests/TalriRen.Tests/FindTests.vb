@@ -1,6 +1,3 @@
-Imports TalriRen
-Imports System.Threading
-
 ''' <summary>
 ''' Finding film information online, against the web stand-in started on a free port and reached as
 ''' the http proxy, with Use Proxy ticked.
@@ -100,7 +97,7 @@ Public Class FindTests
     <Fact>
     Public Sub AFailedSourceStillLetsTheRecordBeWritten()
         Using find As New FindTheFilmInfo
-            Assert.True(find.FindFilmInfo("Cinder Lane", 0, String.Empty, Sub(p) Exit Sub, Nothing, CancellationToken.None))
+            Assert.True(find.FindFilmInfo("Cinder Lane", 0, String.Empty, Sub(p) Exit Sub, Nothing, Threading.CancellationToken.None))
         End Using
 
         Dim film As TalriRenData.FilmsTableRow = Statics.TalriRenDB.FilmsTable.FindByFilmName("Cinder Lane")
@@ -116,12 +113,12 @@ Public Class FindTests
     ''' Windows Forms context (xunit gives test methods a context of its own).
     ''' </summary>
     Private Sub OnWindowsFormsContext(ByVal click As Action)
-        Dim testContext As SynchronizationContext = SynchronizationContext.Current
-        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Dim testContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Try
             click()
         Finally
-            SynchronizationContext.SetSynchronizationContext(testContext)
+            Threading.SynchronizationContext.SetSynchronizationContext(testContext)
         End Try
     End Sub
 

@@ -1,5 +1,3 @@
-Imports TalriRen
-
 Public Class LicenceTests
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports TalriRen
-
 ''' <summary>
 ''' Two made-up films in the shared database, listed in Main's film list by the program's own
 ''' ViewHelper, with their files and subtitles in a fresh folder.

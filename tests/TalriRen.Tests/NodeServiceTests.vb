@@ -1,5 +1,3 @@
-Imports TalriRen
-
 ''' <summary>
 ''' The shared film server's jobs, against the stand-in (stubs/NodeStandIn) started on a free port
 ''' with the NodeServer setting pointed at it.

@@ -1,5 +1,3 @@
-Imports TalriRen
-
 Public Class ReportTests
     Inherits MadeUpCollectionTests
 

@@ -1,5 +1,3 @@
-Imports TalriRen
-
 ''' <summary>
 ''' Main's Share, Tweet and QR code buttons on the film selected in the list.
 ''' </summary>
