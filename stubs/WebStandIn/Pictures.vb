@@ -7,11 +7,21 @@
 ''' </summary>
 Public Module Pictures
 
+    Private ReadOnly Drawn As New Dictionary(Of String, Byte())
+
     ''' <summary>
     ''' The JPEG bytes for the key, or Nothing when the catalogue has no such film, still or person
-    ''' (or the film has poster="none").
+    ''' (or the film has poster="none"). Each picture is drawn once, one at a time: libgdiplus
+    ''' crashes when several threads draw text at once.
     ''' </summary>
     Public Function Jpeg(ByVal key As String) As Byte()
+        SyncLock Drawn
+            If Not Drawn.ContainsKey(key) Then Drawn(key) = Draw(key)
+            Return Drawn(key)
+        End SyncLock
+    End Function
+
+    Private Function Draw(ByVal key As String) As Byte()
         Dim still As Integer = 0
         Dim id As String = key
         If key.Contains("-s") Then

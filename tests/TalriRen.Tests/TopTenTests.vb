@@ -81,25 +81,35 @@ Public Class TopTenTests
     End Sub
 
     ''' <summary>
-    ''' Clicks Top 10 as the user does and, once the window shows, reads the first film's name,
-    ''' plot and cast and counts the posters, then closes it. The click runs on the Windows Forms
-    ''' context, as the program's window thread runs it (the progress window awaits on it).
+    ''' Clicks Top 10 as the user does and, once the window has loaded and shows, reads the first
+    ''' film's name, plot and cast and counts the posters, then closes it from the window's own
+    ''' loop. The click runs on the Windows Forms context, as the program's window thread runs it
+    ''' (the progress window awaits on it).
     ''' </summary>
     Private Function OpenTopTen(ByVal form As Main) As String()
         Dim shown As String() = Nothing
         Dim topTen As TopTen = AppForms.Forms.TopTen
-        AddHandler topTen.Shown, Sub(sender, e)
-                                     Dim posters As Integer = {topTen.PicFilm1, topTen.PicFilm2, topTen.PicFilm3, topTen.PicFilm4, topTen.PicFilm5,
-                                         topTen.PicFilm6, topTen.PicFilm7, topTen.PicFilm8, topTen.PicFilm9, topTen.PicFilm10}.Count(Function(p) p.Image IsNot Nothing)
-                                     shown = {topTen.LblFilmName.Text, topTen.TxtPlot.Text, topTen.LblCast.Text, posters & " posters"}
-                                     topTen.Close()
-                                 End Sub
+        Dim loaded As Boolean = False
+        ' Added after the window's own Load handler, so this runs once the list is loaded (the
+        ' load pumps messages, so Shown may come before it ends).
+        AddHandler topTen.Load, Sub(sender, e) loaded = True
+        Dim poll As New Timer With {.Interval = 100}
+        AddHandler poll.Tick, Sub(sender, e)
+                                  If Not loaded OrElse Not topTen.Visible Then Return
+                                  poll.Stop()
+                                  Dim posters As Integer = {topTen.PicFilm1, topTen.PicFilm2, topTen.PicFilm3, topTen.PicFilm4, topTen.PicFilm5,
+                                      topTen.PicFilm6, topTen.PicFilm7, topTen.PicFilm8, topTen.PicFilm9, topTen.PicFilm10}.Count(Function(p) p.Image IsNot Nothing)
+                                  shown = {topTen.LblFilmName.Text, topTen.TxtPlot.Text, topTen.LblCast.Text, posters & " posters"}
+                                  topTen.Close()
+                              End Sub
+        poll.Start()
         Dim testContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Try
             form.TSTop.PerformClick()
         Finally
             Threading.SynchronizationContext.SetSynchronizationContext(testContext)
+            poll.Dispose()
         End Try
         Return shown
     End Function
