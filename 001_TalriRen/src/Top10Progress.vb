@@ -15,6 +15,9 @@ Public Class Top10Progress
     End Sub
 
     Public Async Sub SetProgressEvent(sender As Object, e As ProgressEventArgs)
+        ' Once the window has closed itself, later steps are dropped, as .NET drops them (its
+        ' InvokeRequired is False without a handle); Mono's BeginInvoke throws instead.
+        If IsDisposed Then Return
         If LblSearching.InvokeRequired Or ProgBarAll.InvokeRequired Then
             Dim d As New ProgressEvent(AddressOf SetProgressEvent)
             ' Re-posts this call on the UI thread without waiting for it to run.
