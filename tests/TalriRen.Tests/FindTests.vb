@@ -109,20 +109,6 @@ Public Class FindTests
     End Sub
 
     ''' <summary>
-    ''' Runs a click as the program's window thread runs it: an Await inside comes back through the
-    ''' Windows Forms context (xunit gives test methods a context of its own).
-    ''' </summary>
-    Private Sub OnWindowsFormsContext(ByVal click As Action)
-        Dim testContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
-        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-        Try
-            click()
-        Finally
-            Threading.SynchronizationContext.SetSynchronizationContext(testContext)
-        End Try
-    End Sub
-
-    ''' <summary>
     ''' A new main window with one node per film, each with its "Files" child holding the film's
     ''' file.
     ''' </summary>

@@ -23,3 +23,22 @@ Friend Module AppForms
         End Get
     End Property
 End Module
+
+''' <summary>
+''' The Windows Forms context the program's window thread runs on.
+''' </summary>
+Friend Module WindowsFormsContext
+    ''' <summary>
+    ''' Runs a click as the program's window thread runs it: an Await inside comes back through the
+    ''' Windows Forms context (xunit gives test methods a context of its own).
+    ''' </summary>
+    Friend Sub OnWindowsFormsContext(ByVal click As Action)
+        Dim testContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Try
+            click()
+        Finally
+            Threading.SynchronizationContext.SetSynchronizationContext(testContext)
+        End Try
+    End Sub
+End Module

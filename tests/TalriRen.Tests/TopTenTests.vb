@@ -103,12 +103,9 @@ Public Class TopTenTests
                                   topTen.Close()
                               End Sub
         poll.Start()
-        Dim testContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
-        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Try
-            form.TSTop.PerformClick()
+            OnWindowsFormsContext(AddressOf form.TSTop.PerformClick)
         Finally
-            Threading.SynchronizationContext.SetSynchronizationContext(testContext)
             poll.Dispose()
         End Try
         Return shown
