@@ -274,7 +274,7 @@ Public Class CollectionTests
     ''' </summary>
     Private Sub RightClick(name As String)
         Dim args As New TreeNodeMouseClickEventArgs(Node(name), MouseButtons.Right, 1, 0, 0)
-        form.FilmView.GetType().GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.FilmView, {args})
+        Raise(form.FilmView, "OnNodeMouseClick", args)
     End Sub
 
     ''' <summary>

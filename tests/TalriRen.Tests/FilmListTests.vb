@@ -181,12 +181,4 @@ Public Class FilmListTests
         AppForms.Forms.Main = Nothing
     End Sub
 
-    ''' <summary>
-    ''' Raises a control's event the way a mouse action would, through its protected On... method.
-    ''' </summary>
-    Private Sub Raise(target As Control, method As String, args As EventArgs)
-        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance,
-                                   Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
-    End Sub
-
 End Class

@@ -111,7 +111,7 @@ Public Class NodeServiceTests
         form.FilmView.SelectedNode = form.FilmView.Nodes.Add("Quiet Tide")
 
         form.Rater1.CurrentRating = 1
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.Rater1, {EventArgs.Empty})
+        Raise(form.Rater1, "OnClick", EventArgs.Empty)
 
         Assert.Equal("1", New NodeService().GetTitleRating("tt0000104"))
         Assert.Equal("1", film.TotalRatings)

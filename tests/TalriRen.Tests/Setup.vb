@@ -25,9 +25,9 @@ Friend Module AppForms
 End Module
 
 ''' <summary>
-''' The Windows Forms context the program's window thread runs on.
+''' The program's window thread: its Windows Forms context and the mouse actions on its controls.
 ''' </summary>
-Friend Module WindowsFormsContext
+Friend Module WindowThread
     ''' <summary>
     ''' Runs a click as the program's window thread runs it: an Await inside comes back through the
     ''' Windows Forms context (xunit gives test methods a context of its own).
@@ -40,5 +40,13 @@ Friend Module WindowsFormsContext
         Finally
             Threading.SynchronizationContext.SetSynchronizationContext(testContext)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Raises a control's event the way a mouse action would, through its protected On... method.
+    ''' </summary>
+    Friend Sub Raise(target As Object, method As String, args As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance,
+                                   Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
     End Sub
 End Module

@@ -17,7 +17,7 @@ Public Class ShareTests
                                       End Sub
         AddHandler qr.Shown, closeQr
         Using film As New SelectedFilm("Salt & Pepper", "http://www.imdb.com/title/tt0000001/")
-            ClickOn(form.PicQRCode)
+            Raise(form.PicQRCode, "OnClick", EventArgs.Empty)
         End Using
         RemoveHandler qr.Shown, closeQr
 
@@ -49,7 +49,7 @@ Public Class ShareTests
                                  End Sub
         Using web As New WebStandInProxy, film As New SelectedFilm("Salt & Pepper", "http://www.imdb.com/title/tt0000002/")
             clicker.Start()
-            ClickOn(form.ButShare)
+            Raise(form.ButShare, "OnClick", EventArgs.Empty)
             clicker.Dispose()
 
             Dim post = Assert.Single(web.Server.Sites.Posts)
@@ -74,7 +74,7 @@ Public Class ShareTests
         TalriRen.My.Settings.TalriRenAT = "own-token"
         Try
             Using web As New WebStandInProxy, film As New SelectedFilm("Salt & Pepper", "http://www.imdb.com/title/tt0000003/")
-                ClickOn(form.ButTweet)
+                Raise(form.ButTweet, "OnClick", EventArgs.Empty)
 
                 Assert.Equal(2, web.Server.Sites.Statuses.Count)
                 For Each status In web.Server.Sites.Statuses
@@ -86,13 +86,6 @@ Public Class ShareTests
             TalriRen.My.Settings.AccessToken = String.Empty
             TalriRen.My.Settings.TalriRenAT = String.Empty
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' Raises the control's Click as a mouse click would.
-    ''' </summary>
-    Private Shared Sub ClickOn(ByVal control As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
 End Class
