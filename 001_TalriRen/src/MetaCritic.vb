@@ -77,8 +77,8 @@ Public Class MetaCritic
         ' Critics is set whenever this runs.
         Me.Critics = FindUtils.FindCritics(EnumSource.MetaCritic, WebSource)
 
-        If Not WebSource.Contains("metascore_w user larger movie positive") Then
-            Critic = FindUtils.FindUsers(EnumSource.MetaCritic, WebSource)
+        If WebSource.Contains("metascore_w user larger movie positive") Then
+            Me.Users = FindUtils.FindUsers(EnumSource.MetaCritic, WebSource)
         End If
 
         Return True

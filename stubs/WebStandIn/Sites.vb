@@ -51,6 +51,8 @@ Public Class Sites
                 If path = "/me/feed" Then Return FeedAnswer(request)
             Case "api.twitter.com"
                 Return TwitterAnswer(request)
+            Case "www.youtube.com", "www.amazon.com", "www.cduniverse.com", "www.metacritic.com"
+                If get_ Then Return ExtraSites.Reply(request)
         End Select
         Return Answer.NotFound()
     End Function

@@ -109,6 +109,23 @@ Public Class FindTests
     End Sub
 
     ''' <summary>
+    ''' A find writes the film's trailer page, its soundtrack's tracks (read from the MP3 album, each
+    ''' with its sample link) and its critics' and users' scores.
+    ''' </summary>
+    <Fact>
+    Public Sub AFindWritesTheTrailerPageTracksAndScores()
+        Using find As New FindTheFilmInfo
+            find.FindFilmInfo("Cinder Lane", 0, String.Empty, Sub(p) Exit Sub, Nothing, Threading.CancellationToken.None)
+        End Using
+
+        Dim film As TalriRenData.FilmsTableRow = Statics.TalriRenDB.FilmsTable.FindByFilmName("Cinder Lane")
+        Assert.Contains("http://www.youtube.com/v/cL9xQ2rT7vK?", File.ReadAllText(film.TrailerLink))
+        Dim sample As String = "|http://www.amazon.com/gp/dmusic/get_sample_url.html/ref=pd_ams_mp3?ie=UTF8&ASIN=B9100011T"
+        Assert.Equal("1. Orla Fenn - Coal Yard Morning" & sample & "1@2. Hettie Crane - Somebody Remembers" & sample & "2@3. Orla Fenn - Cinder Lane" & sample & "3", film.Tracks)
+        Assert.Equal({"B-", "B"}, {film.Critics, film.Users})
+    End Sub
+
+    ''' <summary>
     ''' A new main window with one node per film, each with its "Files" child holding the film's
     ''' file.
     ''' </summary>
