@@ -7,7 +7,7 @@
 ''' one request at a time, and answers from what it has received while it runs: the films sent to
 ''' insert (get/{id} returns them), the films sent to insert/notfound (kept apart, as they are not
 ''' complete), the week's top ten, one count per title, and the users logged (written to the
-''' console). An unknown path, or a film the server does not hold, gets 404.
+''' console, as is each request). An unknown path, or a film the server does not hold, gets 404.
 ''' </summary>
 Module NodeStandIn
     ' Film JSON by its _id (the IMDb title id).
@@ -23,6 +23,7 @@ Module NodeStandIn
         listener.Start()
         Do
             Dim context As HttpListenerContext = listener.GetContext()
+            Console.WriteLine(Date.Now.ToString("s") & " " & context.Request.HttpMethod & " " & context.Request.Url.AbsolutePath)
             Try
                 Dim reply As String = Answer(context.Request)
                 If reply Is Nothing Then

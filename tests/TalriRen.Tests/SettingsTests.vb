@@ -53,4 +53,22 @@ Public Class SettingsTests
         form.DoViewAll = False
     End Sub
 
+    ''' <summary>
+    ''' The first-run wizard's save, on a fresh profile, keeps the settings it does not set at their
+    ''' shipped values.
+    ''' </summary>
+    <Fact>
+    Public Sub WizardSaveKeepsShippedValues()
+        For Each config As String In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories)
+            If config.Contains("TalriRen.Tests") Then File.Delete(config)
+        Next
+        TalriRen.My.Settings.Reload()
+
+        AppForms.Forms.Settings.ButSave_Click(AppForms.Forms.Directories, Nothing)
+
+        TalriRen.My.Settings.Reload()
+        Assert.Equal("http://127.0.0.1:8481/", TalriRen.My.Settings.NodeServer)
+        Assert.True(TalriRen.My.Settings.KeepInfo)
+    End Sub
+
 End Class
