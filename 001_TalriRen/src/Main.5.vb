@@ -68,6 +68,8 @@ Partial Public Class Main
             LblRating.Text = fv.Gold
             LblCriticsRating.Text = fv.Critics
             LblUsersRating.Text = fv.Users
+            ' SoundTrack shows only for a film whose record holds tracks (its dialog closes itself on none).
+            ButSoundtrack.Visible = Not String.IsNullOrEmpty(fv.Tracks)
             LblParental.Text = fv.Parental
             TxtComment.Text = fv.Comments
 

@@ -33,6 +33,7 @@ Public Class FilmDetailsTests
         Assert.NotNull(form.PicStar10.Image)
         Assert.Equal(3, form.StarRater.CurrentRating)
         Assert.Equal("2", form.LblURating.Text)
+        Assert.True(form.ButSoundtrack.Visible)
     End Sub
 
     ''' <summary>
@@ -48,6 +49,7 @@ Public Class FilmDetailsTests
         Assert.Equal("None", form.PicFilm.Tag)
         Assert.Equal("", form.LblYear.Text)
         Assert.Null(form.PicStrip1.Image)
+        Assert.False(form.ButSoundtrack.Visible)
     End Sub
 
     ''' <summary>
@@ -233,6 +235,7 @@ Public Class FilmDetailsTests
         row.BoxOffice = "$12,400,000" : row.Critics = "b+" : row.Gold = "7" : row.MyRating = "3" : row.RecTxt5 = "Copper Hill"
         row.TotalRatings = "2" : row.Quotes = "Mara : The light stays on." & vbCrLf & "Tom : Until spring." & vbCrLf
         row.ImdbLink = "http://www.imdb.com/title/tt0000101/"
+        row.Tracks = "1. Sea Song|http://127.0.0.1/sea.mp3"
         AddFilm("Amber Road")
         Picture("Harbour Lights", "Harbour Lights.jpg", Color.Blue)
         For Each name As String In {"Cast1", "PhotoStrip1", "Rec5"}
