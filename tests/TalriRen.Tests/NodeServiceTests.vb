@@ -96,6 +96,46 @@ Public Class NodeServiceTests
     End Sub
 
     ''' <summary>
+    ''' A find of a catalogue film through the web stand-in sends the film whole (insert, which
+    ''' get/{id} answers); a find in a fresh database then takes the record from the server,
+    ''' asking the web only for the film's IMDb page, not for its trailer, tracks or scores.
+    ''' </summary>
+    <Fact>
+    Public Sub AFoundFilmIsSentWholeAndAFreshDatabaseTakesItBack()
+        Dim requests As New StringWriter
+        Dim web As New WebStandIn.Server(0) With {.Log = requests}
+        Dim systemProxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        web.Start()
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", web.Port)
+        TalriRen.My.Settings.UseProxy = True
+        TalriRen.My.Settings.FindQuotes = True ' shipped True; a test profile saved before the settings fix may hold False
+        Dim findInAFreshDatabase As Action = Sub()
+                                                 TalriRen.My.Settings.GraphicsPath = TestFolders.NewFolder()
+                                                 Statics.TalriRenDB.FilmsTable.Clear()
+                                                 Using find As New FindTheFilmInfo
+                                                     find.FindFilmInfo("Cinder Lane", 0, String.Empty, Sub(p) Exit Sub, Nothing, Threading.CancellationToken.None)
+                                                 End Using
+                                             End Sub
+        Try
+            findInAFreshDatabase()
+            Dim sent As NodeService.NodeFilm = New NodeService().GetFromWeb("tt9100011")
+            Assert.Equal({"Cinder Lane", "B-", "B"}, {sent.FilmName, sent.Critics, sent.Users})
+            Assert.Contains("cL9xQ2rT7vK", sent.TrailerLink)
+
+            requests.GetStringBuilder().Clear()
+            findInAFreshDatabase()
+            Assert.Contains("www.imdb.com", requests.ToString())
+            Assert.DoesNotContain("www.youtube.com", requests.ToString())
+            Dim film As TalriRenData.FilmsTableRow = Statics.TalriRenDB.FilmsTable.FindByFilmName("Cinder Lane")
+            Assert.Equal({sent.Tracks, "B-", "B"}, {film.Tracks, film.Critics, film.Users})
+            Assert.True(File.Exists(film.TrailerLink))
+        Finally
+            Net.WebRequest.DefaultWebProxy = systemProxy
+            web.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' "Recommend Others" (Rater1, disabled in the trial): its click, raised on the control as the
     ''' program's Handles clause joins it, counts the film on the server. The film was just scanned,
     ''' so its own TotalRatings is still empty.
