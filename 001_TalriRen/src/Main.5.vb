@@ -70,6 +70,7 @@ Partial Public Class Main
             LblUsersRating.Text = fv.Users
             ' SoundTrack shows only for a film whose record holds tracks (its dialog closes itself on none).
             ButSoundtrack.Visible = Not String.IsNullOrEmpty(fv.Tracks)
+            ButSoundtrack.BringToFront() ' Mono stacks it, first shown here, under LblParental's row
             LblParental.Text = fv.Parental
             TxtComment.Text = fv.Comments
 
