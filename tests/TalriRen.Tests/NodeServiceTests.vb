@@ -108,7 +108,7 @@ Public Class NodeServiceTests
         web.Start()
         Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", web.Port)
         TalriRen.My.Settings.UseProxy = True
-        TalriRen.My.Settings.FindQuotes = True ' shipped True; a test profile saved before the settings fix may hold False
+        TalriRen.My.Settings.FindQuotes = True ' shipped True; a Settings save in another test may leave False
         Dim findInAFreshDatabase As Action = Sub()
                                                  TalriRen.My.Settings.GraphicsPath = TestFolders.NewFolder()
                                                  Statics.TalriRenDB.FilmsTable.Clear()
