@@ -57,6 +57,7 @@ Partial Class AddMovie
         '
         'LstMovies
         '
+        Me.LstMovies.BackColor = System.Drawing.SystemColors.Window
         Me.LstMovies.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
         Me.LstMovies.FormattingEnabled = True
         Me.LstMovies.HorizontalScrollbar = True

@@ -71,7 +71,8 @@ Partial Public Class Main
             LblParental.Text = fv.Parental
             TxtComment.Text = fv.Comments
 
-            ' Cast lines are "Name - Role", the form IsActorAvailable and FindActor cut at " -".
+            ' Cast lines are "Name - Role", the form IsActorAvailable and FindActor cut at " -";
+            ' each actor's portrait is kept as Graphics\Actors\<Name>.jpg.
             Dim castLabels() As Label = {LblMainCast1, LblMainCast2, LblMainCast3}
             Dim castPics() As PictureBox = {PCast1, PCast2, PCast3}
             For i As Integer = 0 To 2
@@ -79,7 +80,7 @@ Partial Public Class Main
                 castPics(i).Image = Nothing
                 If fv.CastNames IsNot Nothing AndAlso i < fv.CastNames.Length Then castLabels(i).Text = fv.CastNames(i).Trim(ControlChars.Cr, ControlChars.Lf, " "c)
                 If castLabels(i).Text <> String.Empty Then
-                    LoadDetailPic(castPics(i), My.Settings.GraphicsPath & "\Graphics\" & CurrentFilm & "\" & CurrentFilm & "Cast" & (i + 1).ToString & ".jpg", My.Resources.NoCast)
+                    LoadDetailPic(castPics(i), My.Settings.GraphicsPath & "\Graphics\Actors\" & Split(castLabels(i).Text, " -")(0) & ".jpg", My.Resources.NoCast)
                 End If
             Next
 
@@ -128,6 +129,7 @@ Partial Public Class Main
                 TxtQuote.Text = "                   QUOTE" & vbLf & "   " & vbLf & fv.Quotes.TrimEnd(ControlChars.Cr, ControlChars.Lf)
             End If
             TxtQuote.Visible = TxtQuote.Text <> String.Empty
+            TxtQuote.BringToFront()
 
             ' My rating, my recommendation and everyone's recommendations.
             StarRater.CurrentRating = CInt(Val(fv.MyRating))
@@ -182,6 +184,7 @@ Partial Public Class Main
             End If
             PicLarge.Image = New Bitmap(still.Image)
             PicLarge.Visible = True
+            PicLarge.BringToFront()
         Catch ex As Exception
         End Try
     End Sub
@@ -415,6 +418,7 @@ Partial Public Class Main
                 TxtQuote.Visible = False
                 GrpQuote.Visible = True
             End If
+            GrpQuote.BringToFront()
         Catch ex As Exception
         End Try
     End Sub

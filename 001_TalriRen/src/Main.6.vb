@@ -15,11 +15,13 @@ Partial Public Class Main
     ' throws here and the empty Catch ends the call.
     Try
       If PicFilm.Tag.ToString = "Original" Then Exit Sub
-      Using OPic As New Bitmap(Statics.SystemPath(TFilmPic))
+      Dim pic As String = TFilmPic
+      Using OPic As New Bitmap(Statics.SystemPath(pic))
         Dim DbOpacity As Double = 0.1
         ' Ten 15 ms frames at opacity 0.1, 0.2 … 1.0. Rounding leaves the tenth sum just under
-        ' 1, so it still passes the test.
-        While DbOpacity <= 1
+        ' 1, so it still passes the test. A fade stops when another film's poster is asked for
+        ' (Mono selects each node FilmView.Nodes.Clear removes), so the last film's stays.
+        While DbOpacity <= 1 AndAlso pic = TFilmPic
           PicFilm.Image = _Utils.FadeBitmap(OPic, DbOpacity)
           ' Set inside the loop because the Await lets a second call start before the fade ends,
           ' and that call must hit the guard above.

@@ -678,6 +678,7 @@ Partial Class Main
         'ToolTip
         '
         Me.ToolTip.AutomaticDelay = 0
+        Me.ToolTip.AutoPopDelay = 5000
         Me.ToolTip.ShowAlways = True
         '
         'PictureBox4

@@ -16,6 +16,12 @@ Partial Public Class Utils
                 Directory.CreateDirectory(My.Settings.GraphicsPath + "\Graphics\Actors")
             End If
 
+            ' The three actors' portraits, <ActorName>.jpg, from their ActorPic.
+            Dim portraits As New ActorImageSaver(Nothing) With {.Actors = Actors}
+            Task.Run(AddressOf portraits.SaveFirstActorPicture)
+            Task.Run(AddressOf portraits.SaveSecondActorPicture)
+            Task.Run(AddressOf portraits.SaveThirdActorPicture)
+
             ' Twelve tasks cover only the first three actors, four pictures each. t1, t6, t11 and
             ' t16 handle actor 0; t2, t7, t12 and t17 handle actor 1; t3, t8, t13 and t18 handle
             ' actor 2. Each task starts as soon as it is built, so the downloads run concurrently

@@ -6,7 +6,8 @@ Namespace Global.FirstFacebookApplication
 
     ''' <summary>
     ''' Asks the user to sign in to the application for the permissions given. OK sets
-    ''' FacebookOAuthResult with a token made here (a new GUID); Cancel or closing leaves it Nothing.
+    ''' FacebookOAuthResult with a token made here (a new GUID); Cancel or closing leaves a result
+    ''' with no token, as a cancelled sign-in gives.
     ''' </summary>
     Public Class FacebookLoginDialog
         Inherits Form
@@ -28,7 +29,7 @@ Namespace Global.FirstFacebookApplication
             ClientSize = New Size(320, 105)
         End Sub
 
-        Public Property FacebookOAuthResult As Facebook.FacebookOAuthResult
+        Public Property FacebookOAuthResult As New Facebook.FacebookOAuthResult(Nothing)
 
         Private Sub Ok_Click(ByVal sender As Object, ByVal e As EventArgs)
             FacebookOAuthResult = New Facebook.FacebookOAuthResult(Guid.NewGuid().ToString("N"))

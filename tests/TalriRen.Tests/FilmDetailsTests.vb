@@ -109,6 +109,43 @@ Public Class FilmDetailsTests
     End Sub
 
     ''' <summary>
+    ''' On a fresh window a clicked still shows in front of the controls that share its place.
+    ''' </summary>
+    <Fact>
+    Public Sub AStillShowsInFrontOnAFreshWindow()
+        Dim form As Main = ShowMain()
+
+        Raise(form.PicStrip1, "OnClick", EventArgs.Empty)
+        Settle()
+
+        Using shot As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(shot)
+            g.CopyFromScreen(form.PicLarge.PointToScreen(New Point(form.PicLarge.Width \ 2, form.PicLarge.Height \ 2)), Point.Empty, shot.Size)
+            Assert.InRange(shot.GetPixel(0, 0).G, 200, 255)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Switched to Favourites, the list shows the selected film's own poster, though the films its
+    ''' clearing selects on the way start their posters' fades too.
+    ''' </summary>
+    <Fact>
+    Public Sub FavouritesShowTheSelectedFilmsOwnPoster()
+        AddFilm("Lantern Bay")
+        Picture("Amber Road", "Amber Road.jpg", Color.Red)
+        Picture("Lantern Bay", "Lantern Bay.jpg", Color.Lime)
+        For Each name As String In {"Amber Road", "Lantern Bay"}
+            Statics.TalriRenDB.Favourits.Rows.Add(Statics.TalriRenDB.FilmsTable.FindByFilmName(name).ItemArray)
+        Next
+        Dim form As Main = ShowMain()
+
+        form.TSFavourites.PerformClick()
+        Settle()
+
+        Assert.Equal("Amber Road", form.FilmView.SelectedNode.Text)
+        Assert.InRange(DirectCast(form.PicFilm.Image, Bitmap).GetPixel(20, 30).R, 250, 255)
+    End Sub
+
+    ''' <summary>
     ''' A recommendation shows in the poster's place with its title under it, until a click on the
     ''' poster brings the film's own poster and box office back.
     ''' </summary>
@@ -235,7 +272,7 @@ Public Class FilmDetailsTests
         row.ImdbLink = "http://www.imdb.com/title/tt0000101/"
         AddFilm("Amber Road")
         Picture("Harbour Lights", "Harbour Lights.jpg", Color.Blue)
-        For Each name As String In {"Cast1", "PhotoStrip1", "Rec5"}
+        For Each name As String In {"PhotoStrip1", "Rec5"}
             Picture("Harbour Lights", "Harbour Lights" & name & ".jpg", Color.Lime)
         Next
         Picture("Actors", "Ada Quill.jpg", Color.Red)

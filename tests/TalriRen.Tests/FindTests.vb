@@ -91,6 +91,26 @@ Public Class FindTests
     End Sub
 
     ''' <summary>
+    ''' A film found by Scan For Film Info shows its first actor's portrait once the portrait is kept.
+    ''' </summary>
+    <Fact>
+    Public Sub AFoundFilmsFirstCastPictureShowsItsPortrait()
+        Dim form As Main = ShowMainWith("Tidewater Lamps")
+        form.TSFind.Enabled = True
+        OnWindowsFormsContext(AddressOf form.TSFind.PerformClick)
+        Dim until As Date = Date.Now.AddSeconds(10)
+        Do Until File.Exists(Path.Combine(_folder, "Graphics", "Actors", "Wren Hollis.jpg")) OrElse Date.Now > until
+            Application.DoEvents()
+        Loop
+
+        form.FilmView.SelectedNode = form.FilmView.Nodes(0)
+        form.FilmView_AfterSelect(Nothing, Nothing)
+
+        Assert.Equal("Wren Hollis - Mara Venn", form.LblMainCast1.Text)
+        Assert.Equal(New Size(200, 300), form.PCast1.Image.Size)
+    End Sub
+
+    ''' <summary>
     ''' A source that fails (the picture host has no poster for this film) does not stop the find:
     ''' the record is written from the other sources, the poster marked "niet".
     ''' </summary>
