@@ -18,9 +18,9 @@ Partial Public Class Utils
 
             ' The three actors' portraits, <ActorName>.jpg, from their ActorPic.
             Dim portraits As New ActorImageSaver(Nothing) With {.Actors = Actors}
-            Task.Run(AddressOf portraits.SaveFirstActorPicture)
-            Task.Run(AddressOf portraits.SaveSecondActorPicture)
-            Task.Run(AddressOf portraits.SaveThirdActorPicture)
+            Dim t4 = Task.Run(AddressOf portraits.SaveFirstActorPicture)
+            Dim t5 = Task.Run(AddressOf portraits.SaveSecondActorPicture)
+            Dim t9 = Task.Run(AddressOf portraits.SaveThirdActorPicture)
 
             ' Twelve tasks cover only the first three actors, four pictures each. t1, t6, t11 and
             ' t16 handle actor 0; t2, t7, t12 and t17 handle actor 1; t3, t8, t13 and t18 handle
