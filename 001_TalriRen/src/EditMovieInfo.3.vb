@@ -37,9 +37,9 @@ Partial Public Class EditMovieInfo
             ' The picture is copied into a new Bitmap and the copy is saved, so the dialog's own
             ' image is not tied to the file written here.
             Dim bmp_new As New Bitmap(PicFilm.Image)
-            bmp_new.Save(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+            bmp_new.Save(Statics.SystemPath(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
             bmp_new.Dispose()
-            Main.PicFilm.Image = Bitmap.FromFile(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg")
+            Main.PicFilm.Image = Bitmap.FromFile(Statics.SystemPath(My.Settings.GraphicsPath & "\Graphics\" & FilmName & "\" & FilmName & ".jpg"))
             Main.PicFilm.Refresh()
         Catch ex As Exception
             a = ex

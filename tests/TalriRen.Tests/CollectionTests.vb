@@ -181,7 +181,7 @@ Public Class CollectionTests
 
     ''' <summary>
     ''' Edit movie information opens on the film's data and its poster under GraphicsPath, and
-    ''' Save writes a changed field to TalriRen.db.
+    ''' Save writes a changed field to TalriRen.db and the poster back in its place.
     ''' </summary>
     <Fact>
     Public Sub EditMovieInfoSavesAChangedField()
@@ -205,6 +205,7 @@ Public Class CollectionTests
         Assert.Equal("Ada Vale", shownDirector)
         Assert.Equal(poster, shownPoster)
         Assert.Equal("112", SavedFilm("Lantern Bay").Time)
+        Assert.True(File.Exists(Path.Combine(data, "Graphics", "Lantern Bay", "Lantern Bay.jpg")))
     End Sub
 
     ''' <summary>
