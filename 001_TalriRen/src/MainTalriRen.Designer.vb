@@ -2226,9 +2226,9 @@ Partial Class Main
         '
         Me.LblUsersRating.Font = New System.Drawing.Font("Verdana", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblUsersRating.ForeColor = System.Drawing.Color.OrangeRed
-        Me.LblUsersRating.Location = New System.Drawing.Point(663, 545)
+        Me.LblUsersRating.Location = New System.Drawing.Point(663, 542)
         Me.LblUsersRating.Name = "LblUsersRating"
-        Me.LblUsersRating.Size = New System.Drawing.Size(59, 23)
+        Me.LblUsersRating.Size = New System.Drawing.Size(59, 26)
         Me.LblUsersRating.TabIndex = 162
         Me.LblUsersRating.Text = "C+"
         Me.LblUsersRating.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -2248,9 +2248,9 @@ Partial Class Main
         '
         Me.LblCriticsRating.Font = New System.Drawing.Font("Verdana", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblCriticsRating.ForeColor = System.Drawing.Color.OrangeRed
-        Me.LblCriticsRating.Location = New System.Drawing.Point(613, 545)
+        Me.LblCriticsRating.Location = New System.Drawing.Point(613, 542)
         Me.LblCriticsRating.Name = "LblCriticsRating"
-        Me.LblCriticsRating.Size = New System.Drawing.Size(59, 23)
+        Me.LblCriticsRating.Size = New System.Drawing.Size(59, 26)
         Me.LblCriticsRating.TabIndex = 160
         Me.LblCriticsRating.Text = "C+"
         Me.LblCriticsRating.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
