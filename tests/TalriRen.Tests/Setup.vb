@@ -1,6 +1,7 @@
 ' The program's shared state (Statics.TalriRenDB, My.Settings, the forms' default instances)
 ' is one per process, so the tests run one after another.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: SettleWindowThread>
 
 ''' <summary>
 ''' A fresh folder under the system's temp folder for one test's files.
@@ -50,3 +51,45 @@ Friend Module WindowThread
                                    Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
     End Sub
 End Module
+
+''' <summary>
+''' Before each test, the window thread runs its queue until the fades and slides that earlier tests left
+''' running (loops that await delays of 5 to 50 ms) have ended: 100 ms without a step. Left running, a
+''' step comes back inside a later test method, on the context xunit gives it, and xunit waits for the
+''' step's next one after the method has returned, when nothing runs the queue any more: the run hangs.
+''' </summary>
+Friend Class SettleWindowThreadAttribute
+    Inherits Xunit.Sdk.BeforeAfterTestAttribute
+
+    Public Overrides Sub Before(ByVal methodUnderTest As Reflection.MethodInfo)
+        Dim steps As New StepsContext
+        Dim testContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(steps)
+        Try
+            Do
+                Application.DoEvents()
+            Loop While Date.Now < steps.LastStep.AddMilliseconds(100)
+        Finally
+            Threading.SynchronizationContext.SetSynchronizationContext(testContext)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The Windows Forms context, noting when a step was last posted to it.
+    ''' </summary>
+    Private Class StepsContext
+        Inherits Threading.SynchronizationContext
+
+        Private ReadOnly _windows As New WindowsFormsSynchronizationContext
+        Public LastStep As Date = Date.Now
+
+        Public Overrides Sub Post(ByVal d As Threading.SendOrPostCallback, ByVal state As Object)
+            LastStep = Date.Now
+            _windows.Post(d, state)
+        End Sub
+
+        Public Overrides Sub Send(ByVal d As Threading.SendOrPostCallback, ByVal state As Object)
+            _windows.Send(d, state)
+        End Sub
+    End Class
+End Class
