@@ -31,11 +31,12 @@ End Module
 Friend Module WindowThread
     ''' <summary>
     ''' Runs a click as the program's window thread runs it: an Await inside comes back through the
-    ''' Windows Forms context (xunit gives test methods a context of its own).
+    ''' Windows Forms context (xunit gives test methods a context of its own), or through the
+    ''' context given, which passes its steps on to a Windows Forms one.
     ''' </summary>
-    Friend Sub OnWindowsFormsContext(ByVal click As Action)
+    Friend Sub OnWindowsFormsContext(ByVal click As Action, Optional ByVal context As Threading.SynchronizationContext = Nothing)
         Dim testContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
-        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Threading.SynchronizationContext.SetSynchronizationContext(If(context, New WindowsFormsSynchronizationContext()))
         Try
             click()
         Finally
@@ -63,15 +64,11 @@ Friend Class SettleWindowThreadAttribute
 
     Public Overrides Sub Before(ByVal methodUnderTest As Reflection.MethodInfo)
         Dim steps As New StepsContext
-        Dim testContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
-        Threading.SynchronizationContext.SetSynchronizationContext(steps)
-        Try
-            Do
-                Application.DoEvents()
-            Loop While Date.Now < steps.LastStep.AddMilliseconds(100)
-        Finally
-            Threading.SynchronizationContext.SetSynchronizationContext(testContext)
-        End Try
+        OnWindowsFormsContext(Sub()
+                                  Do
+                                      Application.DoEvents()
+                                  Loop While Date.Now < steps.LastStep.AddMilliseconds(100)
+                              End Sub, steps)
     End Sub
 
     ''' <summary>
