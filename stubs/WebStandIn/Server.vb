@@ -55,7 +55,10 @@ Public Class Server
         While _running
             Try
                 Dim client As TcpClient = _listener.AcceptTcpClient()
-                ThreadPool.QueueUserWorkItem(Sub() Serve(client))
+                ' A thread of its own, not the pool's: in the tests the stand-in shares the pool with
+                ' the program's picture tasks, which block until it answers.
+                Dim serveThread As New Thread(Sub() Serve(client)) With {.IsBackground = True}
+                serveThread.Start()
             Catch ex As Exception
                 ' Stop closes the listener, which ends the wait with an exception.
             End Try
