@@ -777,7 +777,6 @@ Partial Public Class Main
     End Sub
 
     Private Sub TSFavourites_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSFavourites.Click
-        TSFind.Enabled = False
         Dim count As Integer = 0
 
         Dim view As New ViewHelper
@@ -786,6 +785,7 @@ Partial Public Class Main
             ' With no favourites, the handler returns before anything is cleared, so the current
             ' view stays.
             If view.IsEmpty(EnumDB.Favorits) Then Exit Sub
+            TSFind.Enabled = False
             MainPanel.Visible = False
             CustomPanel1.Visible = False
             Dim centerProgress As New Point(Me.Width / 2 - PicProgress.Width / 2, (Me.Height - 59) / 2 - PicProgress.Height / 2)
@@ -842,7 +842,7 @@ Partial Public Class Main
                         FilmView.Nodes.Add(node)
                         ' Bold marks favourites for which IsInDB(name, True, False) holds.
                         If view.IsInDB(row.FilmName, True, False) Then
-                            FilmView.Nodes(FilmView.Nodes.Count - 1).NodeFont = Statics.BoldFont
+                            node.NodeFont = Statics.BoldFont
                         End If
                         count += 1
                     End If

@@ -510,6 +510,7 @@ Partial Public Class Main
     Private Sub LoadDirector(ByVal DirectorName As String)
         Dim DoView = New DirectorView
         Dim ViewHelper = New ViewHelper
+        GrpDirector.BringToFront()
         Try
             DoView = ViewHelper.FindDirector(DirectorName)
             If Not (IsNothing(DoView)) Then
@@ -626,6 +627,7 @@ Partial Public Class Main
     Private Sub LoadActor(ByVal ActorName As String)
         Dim DoView = New Actor
         Dim ViewHelper = New ViewHelper
+        GrpDirector.BringToFront()
         Try
             DoView = ViewHelper.FindActor(ActorName)
             If Not (IsNothing(DoView)) Then

@@ -41,11 +41,23 @@ Public Class CollectionTests
         Assert.Equal({"Lantern Bay", "Copper Hill"}, SavedNames("Favourits.db", Statics.TalriRenDB.Favourits))
 
         form.TSFavourites.PerformClick()
+        Assert.All(form.FilmView.Nodes.Cast(Of TreeNode), Sub(n) Assert.Same(Statics.BoldFont, n.NodeFont))
         RightClick("Lantern Bay")
         form.RemoveFromFavouritsMenu.PerformClick()
 
         Assert.Equal({"Copper Hill"}, ListedNames())
         Assert.Equal({"Copper Hill"}, SavedNames("Favourits.db", Statics.TalriRenDB.Favourits))
+    End Sub
+
+    ''' <summary>
+    ''' With no favourites, Favourites keeps the list on show and Scan usable.
+    ''' </summary>
+    <Fact>
+    Public Sub FavouritesWithNoneKeepTheListAndScan()
+        form.TSFavourites.PerformClick()
+
+        Assert.Equal({"Copper Hill", "Lantern Bay", "Quiet Room"}, ListedNames())
+        Assert.True(form.TSFind.Enabled)
     End Sub
 
     ''' <summary>

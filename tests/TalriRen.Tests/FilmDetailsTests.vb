@@ -182,8 +182,29 @@ Public Class FilmDetailsTests
         Raise(form.LblDirector, "OnClick", EventArgs.Empty)
 
         Assert.True(form.GrpDirector.Visible)
+        Assert.Equal(0, form.GrpDirector.Parent.Controls.GetChildIndex(form.GrpDirector))
         Assert.Equal("Nell Varga", form.LblGrpDirector.Text)
         Assert.Equal("Films about the sea.", form.TxtBio.Text)
+    End Sub
+
+    ''' <summary>
+    ''' On a fresh window a known actor's name opens the actor panel in front of its siblings.
+    ''' </summary>
+    <Fact>
+    Public Sub ACastNameOpensTheActorPanelInFront()
+        Statics.TalriRenDB.Actors.Clear()
+        Dim actor As TalriRenData.ActorsRow = Statics.TalriRenDB.Actors.NewActorsRow()
+        actor.ActorName = "Ada Quill"
+        actor.ActorBio = "Born by the sea."
+        Statics.TalriRenDB.Actors.AddActorsRow(actor)
+        Dim form As Main = ShowMain()
+
+        Raise(form.LblMainCast1, "OnMouseEnter", EventArgs.Empty)
+        Raise(form.LblMainCast1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+
+        Assert.Equal("Actor", form.GrpDirector.Text)
+        Assert.Equal("Born by the sea.", form.TxtBio.Text)
+        Assert.Equal(0, form.GrpDirector.Parent.Controls.GetChildIndex(form.GrpDirector))
     End Sub
 
     ''' <summary>
