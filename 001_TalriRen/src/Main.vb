@@ -304,6 +304,13 @@ Partial Public Class Main
         ' steps reach them.
         AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf MYExnHandler
         AddHandler Application.ThreadException, AddressOf MYThreadHandler
+        ' Under Mono a request that times out keeps its connection counted against the host's
+        ' limit (two) for the rest of the session, so two timeouts would block a site for good.
+        Net.ServicePointManager.DefaultConnectionLimit = Integer.MaxValue
+        ' Mono's synchronous web calls wait on pool threads of their own, and the finders block
+        ' dozens of threads in them at once; a pool that grows from four threads a step at a time
+        ' stalls every request for seconds, long enough for the short timeouts to expire.
+        Threading.ThreadPool.SetMinThreads(100, 100)
 
         GenerateArchitecture()
         Me.DoubleBuffered = True

@@ -186,6 +186,38 @@ Public Class NodeServiceTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Under Mono a request that times out keeps its connection for good; after the program's start,
+    ''' two IsRunning calls that time out on a server holding its answers leave it reachable for a third.
+    ''' </summary>
+    <Fact>
+    Public Sub TwoTimedOutRequestsDoNotBlockTheServerAfterTheStart()
+        TalriRen.My.Settings.GraphicsPath = TestFolders.NewFolder()
+        TalriRen.My.Settings.FirstTime = False
+        AppForms.Forms.Main = Nothing
+        AppForms.Forms.Main.Show()
+        AppForms.Forms.Main = Nothing
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        TalriRen.My.Settings.NodeServer = $"http://127.0.0.1:{CType(listener.LocalEndpoint, Net.IPEndPoint).Port}/"
+        Dim held As New List(Of Net.Sockets.TcpClient)
+        Dim server As New Threading.Thread(Sub()
+                                               For i As Integer = 1 To 3
+                                                   Dim client As Net.Sockets.TcpClient = listener.AcceptTcpClient()
+                                                   If i < 3 Then held.Add(client) : Continue For
+                                                   client.GetStream().Read(New Byte(4095) {}, 0, 4096)
+                                                   Dim ok As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 0" & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                                                   client.GetStream().Write(ok, 0, ok.Length)
+                                                   client.Close()
+                                               Next
+                                           End Sub) With {.IsBackground = True}
+        server.Start()
+
+        Dim ns As New NodeService
+        Assert.Equal({False, False, True}, {ns.IsRunning(), ns.IsRunning(), ns.IsRunning()})
+        held.ForEach(Sub(c) c.Close())
+    End Sub
+
     <Fact>
     Public Sub GetFromWebGivesNothingForAFilmTheServerLacks()
         Assert.Null(New NodeService().GetFromWeb("tt0000198"))
