@@ -62,9 +62,9 @@ Public Class Allocine
 
   Private Sub AllocineWeb2FindInfo(ByVal UrlContent As String)
     Critics = FindUtils.FindCritics(EnumSource.Allocine, UrlContent)
-    If Not String.IsNullOrEmpty(Critics) Then Critics = FindUtils.Replace5RatingToLetter(CDbl(Critics))
+    If Not String.IsNullOrEmpty(Critics) Then Critics = FindUtils.Replace5RatingToLetter(Double.Parse(Critics, System.Globalization.CultureInfo.InvariantCulture))
     Users = FindUtils.FindUsers(EnumSource.Allocine, UrlContent)
-    If Not String.IsNullOrEmpty(Users) Then Users = FindUtils.Replace5RatingToLetter(CDbl(Users))
+    If Not String.IsNullOrEmpty(Users) Then Users = FindUtils.Replace5RatingToLetter(Double.Parse(Users, System.Globalization.CultureInfo.InvariantCulture))
 
     FindUtils.FindCast(EnumSource.Allocine, UrlContent, True)
   End Sub
@@ -78,6 +78,7 @@ Public Class Allocine
       Dim ResGoogle As New Dictionary(Of String, String)
       ResGoogle = FindUtils.GetGoogleResults(WebSource)
       For Each kvp As KeyValuePair(Of String, String) In ResGoogle
+        If kvp.Key.IndexOf("- AlloCin") < 0 Then Continue For
         tmpName = kvp.Key.Substring(0, kvp.Key.IndexOf("- AlloCin"))
         If tmpName.Contains("19") OrElse tmpName.Contains("20") Then
           Dim rYear As New Regex("(?<Year>[0-9]{4})", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
@@ -168,7 +169,8 @@ Public Class Allocine
 
       '-- Search with AlternativeTitle --
       '----------------------------------
-    ElseIf AlternativeName.Count <> 0 Then
+    End If
+    If AlternativeName.Count <> 0 Then
       For Each AltName As String In AlternativeName
         If FindUtils.AreTheSame(name, AltName) OrElse FindUtils.AreTheSame(name.Replace(":", "").Replace("-", ""), AltName.Replace(":", "").Replace("-", "")) Then
           If Not FindUtils.Is0OrEmpty(Year) AndAlso (Year = tmpYear OrElse Above = tmpYear OrElse Under = tmpYear) Then Return Link
