@@ -76,7 +76,7 @@ Public Class Amazon
         Try
             usersRating = FindUtils.FindUsers(EnumSource.Amazon, UrlContent)
             If Not String.IsNullOrEmpty(usersRating) Then
-                Users = FindUtils.Replace5RatingToLetter(CDbl(usersRating))
+                Users = FindUtils.Replace5RatingToLetter(Double.Parse(usersRating, System.Globalization.CultureInfo.InvariantCulture))
             End If
         Catch ex As Exception
         End Try
@@ -162,7 +162,7 @@ Public Class Amazon
                 SName = SName.Replace(" Five", " 5")
             End If
 
-            If FindUtils.AreTheSame(SName, SearchName) OrElse FindUtils.AreTheSame(SName.Replace(":", "").Replace("-", ""), SearchName.Replace(":", "").Replace("-", "")) Then
+            If FindUtils.AreTheSame(name, SName) OrElse FindUtils.AreTheSame(name.Replace(":", "").Replace("-", ""), SName.Replace(":", "").Replace("-", "")) Then
                 ' The year window runs from two years before Year to one year after. For example,
                 ' Year "2004" accepts 2002, 2003, 2004 and 2005. An empty or zero Year accepts any
                 ' result.
@@ -174,7 +174,7 @@ Public Class Amazon
                 ' The WebName check runs only when WebName is set. Alternative names are tried
                 ' only when it is not.
                 If Not String.IsNullOrEmpty(WebName) Then
-                    If FindUtils.AreTheSame(SName, WebName) OrElse FindUtils.AreTheSame(SName.Replace(":", "").Replace("-", ""), WebName.Replace(":", "").Replace("-", "")) Then
+                    If FindUtils.AreTheSame(name, WebName) OrElse FindUtils.AreTheSame(name.Replace(":", "").Replace("-", ""), WebName.Replace(":", "").Replace("-", "")) Then
                         If FindUtils.Is0OrEmpty(Year) OrElse (Year = siteYear OrElse yearPlus1 = siteYear OrElse yearLess2 = siteYear OrElse yearLess1 = siteYear) Then
                             n = Link
                             Return n
@@ -186,7 +186,7 @@ Public Class Amazon
                     If AlternativeName.Count = 0 Then Continue For
 
                     For Each alter As String In AlternativeName
-                        If FindUtils.AreTheSame(SName, alter) OrElse FindUtils.AreTheSame(SName.Replace(":", "").Replace("-", ""), alter.Replace(":", "").Replace("-", "")) Then
+                        If FindUtils.AreTheSame(name, alter) OrElse FindUtils.AreTheSame(name.Replace(":", "").Replace("-", ""), alter.Replace(":", "").Replace("-", "")) Then
                             ' Unlike the other branches, a match on an alternative name requires a
                             ' known Year.
                             If Not FindUtils.Is0OrEmpty(Year) Then
