@@ -119,7 +119,7 @@ Public Class AsianWiki
         Try
             usersText = FindUtils.FindUsers(EnumSource.AsianWiki, UrlContent)
             If Not String.IsNullOrEmpty(usersText) Then
-                userDouble = Math.Round(CDbl(usersText), 2)
+                userDouble = Math.Round(Double.Parse(usersText, System.Globalization.CultureInfo.InvariantCulture), 2)
                 ' Worked example: "86.456" rounds to 86.46, and 86.46 / 2 / 10 gives 4.323.
                 userDouble = userDouble / 2 / 10
             End If
@@ -130,9 +130,9 @@ Public Class AsianWiki
         Me.Users = FindUtils.Replace5RatingToLetter(userDouble)
         'END POUR LES USERS
 
-        Poster.Wait(TimeOut) : Me.Pic = Poster.Result
-        Plot.Wait(TimeOut) : Me.Plot = Plot.Result
-        Time.Wait(TimeOut) : Me.Time = Time.Result
+        If Poster.Wait(TimeOut) Then Me.Pic = Poster.Result
+        If Plot.Wait(TimeOut) Then Me.Plot = Plot.Result
+        If Time.Wait(TimeOut) Then Me.Time = Time.Result
         Return True
     End Function
 
