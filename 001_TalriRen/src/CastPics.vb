@@ -110,7 +110,7 @@ Public Class CastPics : Inherits SearchEngine
                                                 Dim Match As Match = matches.Item(0)
                                                 If Not Match.Groups("Pic").ToString.Contains("nopicture") Then castActor.ActorPic = Match.Groups("Pic").ToString
                                             Else
-                                                Regex = New Regex(matchActorName & ".*Picture\x22[\s\S]*?(?<Pic>http.*jpg)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
+                                                Regex = New Regex(Regex.Escape(matchActorName) & ".*Picture\x22[\s\S]*?(?<Pic>http.*jpg)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
                                                 matches = Regex.Matches(load)
                                                 If matches.Count <> 0 Then
                                                     Dim Match As Match = matches.Item(0)
@@ -169,9 +169,12 @@ Public Class CastPics : Inherits SearchEngine
                                             If load.IndexOf("<h2>Known For</h2>") > 0 Then
                                                 ' Cuts the page down to the section between the
                                                 ' Known For and Filmography headings. If Filmography
-                                                ' is missing, the length goes negative, Substring
-                                                ' throws, and `load` is cleared.
-                                                load = load.Substring(load.IndexOf("<h2>Known For</h2>"), load.IndexOf("<h2>Filmography</h2>") - load.IndexOf("<h2>Known For</h2>"))
+                                                ' is missing, the rest of the page is kept.
+                                                If load.IndexOf("<h2>Filmography</h2>") > load.IndexOf("<h2>Known For</h2>") Then
+                                                    load = load.Substring(load.IndexOf("<h2>Known For</h2>"), load.IndexOf("<h2>Filmography</h2>") - load.IndexOf("<h2>Known For</h2>"))
+                                                Else
+                                                    load = load.Substring(load.IndexOf("<h2>Known For</h2>"))
+                                                End If
                                             End If
                                         Catch ex As Exception
                                             load = String.Empty
@@ -184,10 +187,11 @@ Public Class CastPics : Inherits SearchEngine
                                                 ' Pictures whose URL contains "verdenab" are skipped
                                                 ' and not counted toward the four.
                                                 If Not Match.Groups("Pic").ToString.Contains("verdenab") Then
+                                                    ' Stops at four, the number CheckIfActorFull needs.
+                                                    If castActor.ActorKnown.Count >= 4 Then Exit For
                                                     castActor.ActorKnown.Add(Match.Groups("Pic").ToString)
                                                     castActor.ActorKnownTxt.Add(FindUtils.CleanName(Match.Groups("Name").ToString.Replace("&#x22;", "")))
-                                                    ' Stops at four, the number CheckIfActorFull needs.
-                                                    If castActor.ActorKnown.Count = 4 Then Exit For
+                                                    If castActor.ActorKnown.Count >= 4 Then Exit For
                                                 End If
                                             Next
                                         Catch ex As Exception
@@ -263,8 +267,8 @@ Public Class CastPics : Inherits SearchEngine
 
                                                 ' Removes markup one tag at a time, from the first
                                                 ' "<" through the first ">".
-                                                While bioText.Contains("<") AndAlso bioText.Contains(">")
-                                                    bioText = bioText.Remove(bioText.IndexOf("<"), (bioText.IndexOf(">") + 1) - bioText.IndexOf("<"))
+                                                While bioText.IndexOf("<") <> -1 AndAlso bioText.IndexOf(">", bioText.IndexOf("<")) <> -1
+                                                    bioText = bioText.Remove(bioText.IndexOf("<"), (bioText.IndexOf(">", bioText.IndexOf("<")) + 1) - bioText.IndexOf("<"))
                                                 End While
                                                 bioText = FindUtils.CleanName(bioText)
                                                 ' Run twice so alternating leading spaces and line
@@ -304,8 +308,8 @@ Public Class CastPics : Inherits SearchEngine
                                                     End If
                                                 Catch ex As Exception
                                                 End Try
-                                                While bioText.Contains("<") AndAlso bioText.Contains(">")
-                                                    bioText = bioText.Remove(bioText.IndexOf("<"), (bioText.IndexOf(">") + 1) - bioText.IndexOf("<"))
+                                                While bioText.IndexOf("<") <> -1 AndAlso bioText.IndexOf(">", bioText.IndexOf("<")) <> -1
+                                                    bioText = bioText.Remove(bioText.IndexOf("<"), (bioText.IndexOf(">", bioText.IndexOf("<")) + 1) - bioText.IndexOf("<"))
                                                 End While
                                                 bioText = FindUtils.CleanName(bioText)
                                                 castActor.ActorBio = bioText
@@ -334,8 +338,8 @@ Public Class CastPics : Inherits SearchEngine
                                                         End If
                                                     Catch ex As Exception
                                                     End Try
-                                                    While bioText.Contains("<") AndAlso bioText.Contains(">")
-                                                        bioText = bioText.Remove(bioText.IndexOf("<"), (bioText.IndexOf(">") + 1) - bioText.IndexOf("<"))
+                                                    While bioText.IndexOf("<") <> -1 AndAlso bioText.IndexOf(">", bioText.IndexOf("<")) <> -1
+                                                        bioText = bioText.Remove(bioText.IndexOf("<"), (bioText.IndexOf(">", bioText.IndexOf("<")) + 1) - bioText.IndexOf("<"))
                                                     End While
                                                     bioText = FindUtils.CleanName(bioText)
                                                     bioText = bioText.TrimStart("<")
