@@ -56,7 +56,7 @@ Public Class Cinemagia : Inherits SearchEngine
 
             ' Name runs from the image tag to the first ")", so it can still hold the year and
             ' markup; both are dealt with below.
-            Dim fCinemagiaLinks As New Regex("(?<Link>http://www.cinemagia.ro/filme/.*?)\x22.*?\.[jpg|png].*?>(?<Name>.*?)\)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
+            Dim fCinemagiaLinks As New Regex("(?<Link>http://www.cinemagia.ro/filme/.*?)\x22.*?\.(?:jpg|png).*?>(?<Name>.*?)\)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
 
             Dim FullListMatch As MatchCollection = fCinemagiaLinks.Matches(WebSource)
             Dim Loop1 As Integer = 0
@@ -71,6 +71,8 @@ Public Class Cinemagia : Inherits SearchEngine
 
                 If uYear.Success Then
                     aYear = uYear.Value.ToString
+                Else
+                    aYear = String.Empty
                 End If
 
                 ' A result's year is accepted if it is Year+1, Year, Year-1 or Year-2; for
@@ -117,7 +119,8 @@ Public Class Cinemagia : Inherits SearchEngine
                         Return Link
                     End If
 
-                ElseIf AlternativeName.Count <> 0 Then
+                End If
+                If AlternativeName.Count <> 0 Then
                     'Not found the exact entry, let's try the alternative names that we stored previously
 
                     For Each AlternativeCleanName As String In AlternativeName
@@ -191,7 +194,7 @@ Public Class Cinemagia : Inherits SearchEngine
         Try
             Dim cUser As String = FindUtils.FindUsers(EnumSource.Cinemagia, UrlContent)
             If Not String.IsNullOrEmpty(cUser) Then
-                UserRating = Math.Round(CType(cUser, System.Double), 2)
+                UserRating = Math.Round(Double.Parse(cUser, System.Globalization.CultureInfo.InvariantCulture), 2)
                 ' The site rating is rounded to two decimals and then halved to fit a 5-point
                 ' scale; for example, "7.46" becomes 3.73.
                 UserRating = UserRating / 2
@@ -214,17 +217,13 @@ Public Class Cinemagia : Inherits SearchEngine
 
         ' The results are read only after the rating and cast work, so that work overlaps with the
         ' tasks.
-        taskPoster.Wait(TimeOutTaks)
-        Me.Pic = taskPoster.Result
+        If taskPoster.Wait(TimeOutTaks) Then Me.Pic = taskPoster.Result
 
-        taskPlot.Wait(TimeOutTaks)
-        Me.Plot = taskPlot.Result
+        If taskPlot.Wait(TimeOutTaks) Then Me.Plot = taskPlot.Result
 
-        taskPhotoStrip.Wait(TimeOutTaks)
-        Me.PhotoStrip = taskPhotoStrip.Result
+        If taskPhotoStrip.Wait(TimeOutTaks) Then Me.PhotoStrip = taskPhotoStrip.Result
 
-        taskRuntime.Wait(TimeOutTaks)
-        Me.Time = taskRuntime.Result
+        If taskRuntime.Wait(TimeOutTaks) Then Me.Time = taskRuntime.Result
 
         Return True
     End Function
