@@ -114,7 +114,7 @@ Public Class Cineuropa : Inherits SearchEngine
                     If FindUtils.AreTheSame(Film, SearchName) OrElse FindUtils.AreTheSame(Film, WebName) OrElse FindUtils.AreTheSame(Film.Replace(":", "").Replace("-", ""), SearchName.Replace(":", "").Replace("-", "")) _
                     OrElse (Not String.IsNullOrEmpty(TitleInBrackets) AndAlso (FindUtils.AreTheSame(TitleInBrackets, SearchName) OrElse FindUtils.AreTheSame(TitleInBrackets, WebName) OrElse FindUtils.AreTheSame(TitleInBrackets.Replace(":", "").Replace("-", ""), SearchName.Replace(":", "").Replace("-", "")))) Then
                         ' The returned link always starts with a scheme.
-                        If newFilm.Value.StartsWith("http://") Then
+                        If newFilm.Value.StartsWith("http://") OrElse newFilm.Value.StartsWith("https://") Then
                             Return newFilm.Value
                         Else
                             Return "http://" & newFilm.Value
