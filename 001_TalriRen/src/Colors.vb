@@ -327,9 +327,11 @@ Public Class Colors
             ' Each picture box gets its own clone, so disposing the source bitmap later leaves the
             ' displayed images intact.
             .PictureBox1.Image = bmp.Clone
+            bmp.Dispose()
             bmp = My.Resources.RightCurtain
             bmp.MakeTransparent(Color.FromArgb(255, 255, 255, 255))
             .PictureBox3.Image = bmp.Clone
+            bmp.Dispose()
             bmp = My.Resources.Stripes
             bmp.MakeTransparent(Color.FromArgb(255, 255, 255, 255))
             .PictureBox6.Image = bmp.Clone
@@ -376,10 +378,14 @@ Public Class Colors
                     ' Image.FromFile throws if the file is missing or is not an image. It keeps
                     ' the file open for as long as the image exists. Each panel loads its own
                     ' copy.
+                    Dim oldBg As Image = .CustomPanel1.BackgroundImage
                     .CustomPanel1.BackgroundImage = Image.FromFile(My.Settings.BGPath)
+                    If oldBg IsNot Nothing Then oldBg.Dispose()
 
                     .MainPanel.BackgroundImageLayout = ImageLayout.Stretch
+                    oldBg = .MainPanel.BackgroundImage
                     .MainPanel.BackgroundImage = Image.FromFile(My.Settings.BGPath)
+                    If oldBg IsNot Nothing Then oldBg.Dispose()
                 Else
                     .MainPanel.BackColor = AllBackgrounds
                     .MainPanel.GradientMode = LinearGradientMode.None
