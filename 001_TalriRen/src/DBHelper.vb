@@ -117,7 +117,12 @@ Public Class DBHelper
             mfilm = Statics.TalriRenDB.FilmsTable.FindByFilmName(FilmName)
             If mfilm IsNot Nothing Then
                 mfilm.Visible = "FALSE"
-                SaveEncoded(My.Settings.GraphicsPath & "\TalriRen.db", Statics.TalriRenDB.FilmsTable)
+                Try
+                    SaveEncoded(My.Settings.GraphicsPath & "\TalriRen.db", Statics.TalriRenDB.FilmsTable)
+                Catch
+                    mfilm.Visible = "TRUE"
+                    Throw
+                End Try
                 Main.FilmView.SelectedNode.Remove()
             End If
         Catch ex As Exception
@@ -1139,7 +1144,7 @@ Public Class DBHelper
             Try
                 If Not IsNothing(RecommendedTxt) Then
                     If RecommendedTxt.Count >= 1 Then
-                        For i As Integer = 0 To Recommended.Count - 1
+                        For i As Integer = 0 To Math.Min(RecommendedTxt.Count, 5) - 1
                             mfilm.Item(14 + i) = RecommendedTxt.Item(i)
                         Next
                     Else
