@@ -94,9 +94,12 @@ Public Class DirectorInfo : Inherits SearchEngine
                 Try
                     If Html.IndexOf("<h2>Known For</h2>") <> -1 Then
                         ' Narrows the page to the part between "Known For" and "Filmography". If
-                        ' Filmography is absent, the length is negative, Substring throws and Html
-                        ' becomes empty.
-                        Html = Html.Substring(Html.IndexOf("<h2>Known For</h2>"), Html.IndexOf("<h2>Filmography</h2>") - Html.IndexOf("<h2>Known For</h2>"))
+                        ' Filmography is absent, the rest of the page from "Known For" is kept.
+                        If Html.IndexOf("<h2>Filmography</h2>") > Html.IndexOf("<h2>Known For</h2>") Then
+                            Html = Html.Substring(Html.IndexOf("<h2>Known For</h2>"), Html.IndexOf("<h2>Filmography</h2>") - Html.IndexOf("<h2>Known For</h2>"))
+                        Else
+                            Html = Html.Substring(Html.IndexOf("<h2>Known For</h2>"))
+                        End If
                     End If
                 Catch ex As Exception
                     Html = String.Empty
@@ -129,6 +132,9 @@ Public Class DirectorInfo : Inherits SearchEngine
                             Dim fKnownFor2 As New Regex("title=\x22(?<Name>.*)\x22.*[\s\S]*?(?<Pic>http.*jpg)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
                             fList = fKnownFor2.Matches(Html)
                             If fList.Count = 0 Then
+                                If String.IsNullOrEmpty(ImdbHtml) Then
+                                    ImdbHtml = Html.Replace("  ", "").Replace(Convert.ToChar(10), "").Replace(Convert.ToChar(13), "").Replace(Convert.ToChar(9), "")
+                                End If
                                 Dim fKnownFor3 As New Regex("title=\x22(?<Name>.*?)\x22.*?(?<Pic>http.*?jpg)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
                                 fList = fKnownFor3.Matches(ImdbHtml)
                             End If
@@ -164,8 +170,8 @@ Public Class DirectorInfo : Inherits SearchEngine
                         ' Keeps only the text between the first <p> and </p>, then removes tags
                         ' one at a time until none are left.
                         BIO = BIO.Substring(BIO.IndexOf("<p>") + 3, BIO.IndexOf("</p>") - (BIO.IndexOf("<p>") + 3))
-                        While BIO.Contains("<") AndAlso BIO.Contains(">")
-                            BIO = BIO.Remove(BIO.IndexOf("<"), (BIO.IndexOf(">") + 1 - BIO.IndexOf("<")))
+                        While BIO.IndexOf("<") <> -1 AndAlso BIO.IndexOf(">", BIO.IndexOf("<")) <> -1
+                            BIO = BIO.Remove(BIO.IndexOf("<"), (BIO.IndexOf(">", BIO.IndexOf("<")) + 1 - BIO.IndexOf("<")))
                         End While
                         BIO = FindUtils.CleanName(BIO)
 
