@@ -30,7 +30,7 @@ Public Class Directories
     Private Sub ButAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButAdd.Click
         Try
             If Directory.Exists(My.Settings.MoviesDir) Then
-                FBD.SelectedPath = My.Computer.FileSystem.SpecialDirectories.Desktop
+                FBD.SelectedPath = My.Settings.MoviesDir
             End If
             If FBD.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
                 If Not String.IsNullOrEmpty(FBD.SelectedPath) Then
@@ -38,8 +38,7 @@ Public Class Directories
                     Settings.DidDirectoryChanged = True
                 End If
             Else
-                ' Cancelling clears the change flag, even if an earlier add or remove set it.
-                Settings.DidDirectoryChanged = False
+                ' Cancelling leaves the change flag as an earlier add or remove set it.
                 Return
             End If
         Catch ex As Exception
