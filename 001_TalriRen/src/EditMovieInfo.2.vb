@@ -332,8 +332,9 @@ Partial Public Class EditMovieInfo
                     LblHeader.Text = FilmName.Replace("&", "And")
                 End If
             End If
-        Catch
+        Catch ex As Exception
             ' Any exception not caught by a field's own Try closes the dialog.
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
         End Try
 
