@@ -25,7 +25,9 @@ Partial Public Class EditMovieInfo
             ' The main window's poster is swapped out before the file is deleted. The poster shown
             ' there is loaded from this file with Bitmap.FromFile, as below, which keeps the file
             ' open while the image exists.
+            Dim oldPoster As Image = Main.PicFilm.Image
             Main.PicFilm.Image = My.Resources.Deleted
+            If oldPoster IsNot Nothing Then oldPoster.Dispose()
             Main.PicFilm.Refresh()
             ' Any failure in this block, such as a missing Graphics\<FilmName> folder or an empty
             ' picture box, ends the poster step only, and the database save below still runs. If
@@ -220,7 +222,7 @@ Partial Public Class EditMovieInfo
                                     Next
                                 Catch ex As Exception
                                 End Try
-                                Main.FilmView.SelectedNode.Nodes.Add(files)
+                                Main.FilmView.SelectedNode.Nodes.Insert(0, files)
                             Else
                                 Index = 0
                             End If
@@ -343,6 +345,11 @@ Partial Public Class EditMovieInfo
                         ' the poster.
                         TalriRenDetail.SaveEncoded(My.Settings.GraphicsPath & "\TalriRen.db", TalriRenDB.FilmsTable)
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        PicProgress.Visible = False
+                        TabControl1.Visible = True
+                        TalriRenDetail.Dispose()
+                        Exit Sub
                     End Try
                     Try
                         ' This runs after the table is written and is keyed on FilmName, even for
@@ -531,6 +538,11 @@ Partial Public Class EditMovieInfo
                         ' untouched.
                         TalriRenDetail.SaveEncoded(My.Settings.GraphicsPath & "\Viewed.db", TalriRenDB.Viewed)
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        PicProgress.Visible = False
+                        TabControl1.Visible = True
+                        TalriRenDetail.Dispose()
+                        Exit Sub
                     End Try
                     Try
                         TalriRenDetail.DownloadFiles(FilmName)
@@ -545,8 +557,8 @@ Partial Public Class EditMovieInfo
             Main.FilmView.Update()
         Catch ex As Exception
         End Try
-        ' The dialog closes whether or not anything was saved, and every failure above is caught
-        ' without a message.
+        ' The dialog closes whether or not anything was saved, and every failure above except a
+        ' failed write of the library or Viewed file is caught without a message.
         TalriRenDetail.Dispose()
         Close()
     End Sub
