@@ -26,7 +26,11 @@ Partial Public Class EditMovieInfo
         ' were.
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicCast3.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicCast3.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicCast3.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicCast3.Refresh()
             ' Runs after the preview is set, so with fewer than three entries in Actors the
             ' picture changes but no actor does.
@@ -48,7 +52,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicCKnown1.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicCKnown1.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicCKnown1.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicCKnown1.Refresh()
             ' ActorIndex must be a valid Actors index here; otherwise the exception is swallowed
             ' after the preview has already changed.
@@ -66,7 +74,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicCKnown2.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicCKnown2.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicCKnown2.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicCKnown2.Refresh()
             DirectCast(Actors(ActorIndex), Actor).ActorKnown(1) = OFD.FileName
         Catch ex As Exception
@@ -82,7 +94,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicCKnown3.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicCKnown3.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicCKnown3.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicCKnown3.Refresh()
             DirectCast(Actors(ActorIndex), Actor).ActorKnown(2) = OFD.FileName
         Catch ex As Exception
@@ -98,7 +114,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicCKnown4.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicCKnown4.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicCKnown4.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicCKnown4.Refresh()
             DirectCast(Actors(ActorIndex), Actor).ActorKnown(3) = OFD.FileName
         Catch ex As Exception
@@ -118,7 +138,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicPhotostrip1.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicPhotostrip1.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicPhotostrip1.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicPhotostrip1.Refresh()
             PhotoStrip1 = OFD.FileName
         Catch ex As Exception
@@ -134,7 +158,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicPhotostrip2.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicPhotostrip2.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicPhotostrip2.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicPhotostrip2.Refresh()
             PhotoStrip2 = OFD.FileName
         Catch ex As Exception
@@ -150,7 +178,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicPhotostrip3.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicPhotostrip3.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicPhotostrip3.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicPhotostrip3.Refresh()
             PhotoStrip3 = OFD.FileName
         Catch ex As Exception
@@ -166,7 +198,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicPhotostrip4.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicPhotostrip4.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicPhotostrip4.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicPhotostrip4.Refresh()
             PhotoStrip4 = OFD.FileName
         Catch ex As Exception
@@ -182,7 +218,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicRec1.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicRec1.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicRec1.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicRec1.Refresh()
             Rec1 = OFD.FileName
         Catch ex As Exception
@@ -198,7 +238,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicRec2.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicRec2.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicRec2.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicRec2.Refresh()
             Rec2 = OFD.FileName
         Catch ex As Exception
@@ -214,7 +258,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicRec3.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicRec3.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicRec3.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicRec3.Refresh()
             Rec3 = OFD.FileName
         Catch ex As Exception
@@ -230,7 +278,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicRec4.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicRec4.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicRec4.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicRec4.Refresh()
             Rec4 = OFD.FileName
         Catch ex As Exception
@@ -246,7 +298,11 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            PicRec5.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicRec5.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicRec5.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicRec5.Refresh()
             Rec5 = OFD.FileName
         Catch ex As Exception
