@@ -45,7 +45,7 @@ Partial Public Class EditMovieInfo
             CType(Actors(Index), Actor).ActorBio = TxtCastBio.Text
         Catch ex As Exception
             TxtCastBio.Text = String.Empty
-            CType(Actors(Index), Actor).ActorBio = String.Empty
+            If Index < Actors.Count Then CType(Actors(Index), Actor).ActorBio = String.Empty
         End Try
 
         'known1
@@ -72,7 +72,7 @@ Partial Public Class EditMovieInfo
             ' On any failure the placeholder is shown. The slot is blanked so the fallback is
             ' tried again next time.
             PicCKnown1.Image = My.Resources.niet
-            CType(Actors(Index), Actor).ActorKnown.Item(0) = String.Empty
+            If Index < Actors.Count Then CType(Actors(Index), Actor).ActorKnown.Item(0) = String.Empty
         End Try
         'known2
         Try
@@ -87,7 +87,7 @@ Partial Public Class EditMovieInfo
             End If
         Catch
             PicCKnown2.Image = My.Resources.niet
-            CType(Actors(Index), Actor).ActorKnown.Item(1) = String.Empty
+            If Index < Actors.Count Then CType(Actors(Index), Actor).ActorKnown.Item(1) = String.Empty
         End Try
         'known3
         Try
@@ -101,7 +101,7 @@ Partial Public Class EditMovieInfo
             End If
         Catch
             PicCKnown3.Image = My.Resources.niet
-            CType(Actors(Index), Actor).ActorKnown.Item(2) = String.Empty
+            If Index < Actors.Count Then CType(Actors(Index), Actor).ActorKnown.Item(2) = String.Empty
         End Try
         'known4
         Try
@@ -115,7 +115,7 @@ Partial Public Class EditMovieInfo
             End If
         Catch
             PicCKnown4.Image = My.Resources.niet
-            CType(Actors(Index), Actor).ActorKnown.Item(3) = String.Empty
+            If Index < Actors.Count Then CType(Actors(Index), Actor).ActorKnown.Item(3) = String.Empty
         End Try
         ' Known-for texts follow the same precedence as the bio: form field first, database row
         ' second, empty on any exception. Unlike the bio, they are not written back to the Actor.
@@ -273,7 +273,11 @@ Partial Public Class EditMovieInfo
         Try
             ' The image loads before StartPath moves, so an unreadable file leaves the start
             ' folder as it was. Image.FromFile keeps the file locked while PicFilm shows it.
-            PicFilm.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicFilm.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicFilm.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             StartPath = Path.GetDirectoryName(OFD.FileName)
             PicFilm.Refresh()
             TxtPicPath.Text = OFD.FileName
@@ -443,7 +447,11 @@ Partial Public Class EditMovieInfo
             ' StartPath moves before the image loads. On cancel, Path.GetDirectoryName of an empty
             ' string throws and nothing changes. An unreadable file still moves the start folder.
             StartPath = Path.GetDirectoryName(OFD.FileName)
-            PicDirector.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicDirector.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicDirector.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicDirector.Refresh()
             ' The path is stored only after the image loaded, so DirectorPicPath never points at a
             ' file that failed to load here.
@@ -462,7 +470,11 @@ Partial Public Class EditMovieInfo
         Try
             ' Same order as the director picture: StartPath first, path stored last.
             StartPath = Path.GetDirectoryName(OFD.FileName)
-            PicDKnown1.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicDKnown1.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicDKnown1.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicDKnown1.Refresh()
             PicDKnown1Path = OFD.FileName
         Catch exp As Exception
@@ -479,7 +491,11 @@ Partial Public Class EditMovieInfo
         Try
             ' Same order as the director picture: StartPath first, path stored last.
             StartPath = Path.GetDirectoryName(OFD.FileName)
-            PicDKnown2.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicDKnown2.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicDKnown2.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicDKnown2.Refresh()
             PicDKnown2Path = OFD.FileName
         Catch exp As Exception
@@ -496,7 +512,11 @@ Partial Public Class EditMovieInfo
         Try
             ' Same order as the director picture: StartPath first, path stored last.
             StartPath = Path.GetDirectoryName(OFD.FileName)
-            PicDKnown3.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicDKnown3.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicDKnown3.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicDKnown3.Refresh()
             PicDKnown3Path = OFD.FileName
         Catch exp As Exception
@@ -513,7 +533,11 @@ Partial Public Class EditMovieInfo
         Try
             ' Same order as the director picture: StartPath first, path stored last.
             StartPath = Path.GetDirectoryName(OFD.FileName)
-            PicDKnown4.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicDKnown4.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicDKnown4.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicDKnown4.Refresh()
             PicDKnown4Path = OFD.FileName
         Catch exp As Exception
@@ -526,13 +550,15 @@ Partial Public Class EditMovieInfo
     Private Sub PicCast1_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles PicCast1.Paint
         MyBase.OnPaint(e)
         If IsPicCast1Selected Then
-            Dim myPen1 As New Pen(Color.Blue, 3)
-            ' DrawRectangle covers Width+1 by Height+1 pixels, so one is subtracted. A 100×150 box
-            ' gets a rectangle of 0,0,99,149 and the right and bottom edges stay visible.
-            e.Graphics.DrawRectangle(myPen1, New Rectangle(0, 0, PicCast1.Width - 1, PicCast1.Height - 1))
+            Using myPen1 As New Pen(Color.Blue, 3)
+                ' DrawRectangle covers Width+1 by Height+1 pixels, so one is subtracted. A 100×150 box
+                ' gets a rectangle of 0,0,99,149 and the right and bottom edges stay visible.
+                e.Graphics.DrawRectangle(myPen1, New Rectangle(0, 0, PicCast1.Width - 1, PicCast1.Height - 1))
+            End Using
         Else
-            Dim myPen2 As New Pen(Color.Black, 3)
-            e.Graphics.DrawRectangle(myPen2, New Rectangle(0, 0, PicCast1.Width - 1, PicCast1.Height - 1))
+            Using myPen2 As New Pen(Color.Black, 3)
+                e.Graphics.DrawRectangle(myPen2, New Rectangle(0, 0, PicCast1.Width - 1, PicCast1.Height - 1))
+            End Using
         End If
     End Sub
 
@@ -542,11 +568,13 @@ Partial Public Class EditMovieInfo
     Private Sub PicCast2_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles PicCast2.Paint
         MyBase.OnPaint(e)
         If IsPicCast2Selected Then
-            Dim myPen1 As New Pen(Color.Blue, 3)
-            e.Graphics.DrawRectangle(myPen1, New Rectangle(0, 0, PicCast2.Width - 1, PicCast2.Height - 1))
+            Using myPen1 As New Pen(Color.Blue, 3)
+                e.Graphics.DrawRectangle(myPen1, New Rectangle(0, 0, PicCast2.Width - 1, PicCast2.Height - 1))
+            End Using
         Else
-            Dim myPen2 As New Pen(Color.Black, 3)
-            e.Graphics.DrawRectangle(myPen2, New Rectangle(0, 0, PicCast2.Width - 1, PicCast2.Height - 1))
+            Using myPen2 As New Pen(Color.Black, 3)
+                e.Graphics.DrawRectangle(myPen2, New Rectangle(0, 0, PicCast2.Width - 1, PicCast2.Height - 1))
+            End Using
         End If
     End Sub
 
@@ -556,11 +584,13 @@ Partial Public Class EditMovieInfo
     Private Sub PicCast3_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles PicCast3.Paint
         MyBase.OnPaint(e)
         If IsPicCast3Selected Then
-            Dim myPen1 As New Pen(Color.Blue, 3)
-            e.Graphics.DrawRectangle(myPen1, New Rectangle(0, 0, PicCast3.Width - 1, PicCast3.Height - 1))
+            Using myPen1 As New Pen(Color.Blue, 3)
+                e.Graphics.DrawRectangle(myPen1, New Rectangle(0, 0, PicCast3.Width - 1, PicCast3.Height - 1))
+            End Using
         Else
-            Dim myPen2 As New Pen(Color.Black, 3)
-            e.Graphics.DrawRectangle(myPen2, New Rectangle(0, 0, PicCast3.Width - 1, PicCast3.Height - 1))
+            Using myPen2 As New Pen(Color.Black, 3)
+                e.Graphics.DrawRectangle(myPen2, New Rectangle(0, 0, PicCast3.Width - 1, PicCast3.Height - 1))
+            End Using
         End If
     End Sub
 
@@ -616,7 +646,11 @@ Partial Public Class EditMovieInfo
             StartPath = Path.GetDirectoryName(OFD.FileName)
             ' The photo is shown before Actors(0) is touched. If Actors is empty, the picture
             ' changes but the throw below skips storing ActorPic.
-            PicCast1.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicCast1.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicCast1.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicCast1.Refresh()
             ' Actors(0) is the first cast slot, the same one PicCast1_Click loads.
             CType(Actors(0), Actor).ActorPic = OFD.FileName
@@ -635,7 +669,11 @@ Partial Public Class EditMovieInfo
             StartPath = Path.GetDirectoryName(OFD.FileName)
             ' The photo is shown before Actors(1) is touched. With fewer than two actors, the
             ' picture changes but ActorPic is not stored.
-            PicCast2.Image = Image.FromFile(OFD.FileName)
+            Dim OldPic As Image = PicCast2.Image
+            Using Loaded As Image = Image.FromFile(OFD.FileName)
+                PicCast2.Image = New Bitmap(Loaded)
+            End Using
+            If OldPic IsNot Nothing Then OldPic.Dispose()
             PicCast2.Refresh()
             CType(Actors(1), Actor).ActorPic = OFD.FileName
         Catch exp As Exception
