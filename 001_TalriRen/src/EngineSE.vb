@@ -131,7 +131,8 @@ Public Class TheMovieSite
                                 FindTheMovieSiteFilm = tmpLink
                                 Return FindTheMovieSiteFilm
                             End If
-                        ElseIf AlternativeName.Count <> 0 Then
+                        End If
+                        If AlternativeName.Count <> 0 Then
                             For Each m As String In AlternativeName
                                 If FindUtils.AreTheSame(tmpTitle, m) OrElse _
                                     FindUtils.AreTheSame(tmpTitle.Replace(":", "").Replace("-", ""), m.Replace(":", "").Replace("-", "")) Then
@@ -353,6 +354,7 @@ Public Class YouTubeSE
                 ' For a series, an intro or preview containing the name ends the scan at once.
                 If IsSeries AndAlso tmpTitle.ToLower.Contains(OrginalName.ToLower) Then
                     If tmpTitle.ToLower.Contains("intro") OrElse tmpTitle.ToLower.Contains("preview") Then
+                        If String.IsNullOrEmpty(tmpLink) Then Continue For
                         tmpLink = "http://www.youtube.com/v/" & tmpLink & "?modestbranding=1&HD=1&fs=1&rel=0&controls=0&version=3&showinfo=0&autoplay=1"
                         Exit For
                     End If
