@@ -15,25 +15,33 @@ Public Class FindCastPics
     Public Sub FindCast()
         Try
             Dim sCastList() As String
-            If LocalTFilms.Cast.Contains("-") Then
-                Dim task() As String = LocalTFilms.Cast.Split(CType(vbCrLf, Char))
-                ' Converting vbCrLf to Char keeps only the carriage return, so the cast is split
-                ' on that. Only the first three lines are used, each cut before " -". Fewer lines
-                ' or a missing " -" throws, and the outer catch leaves three empty entries.
-                sCastList = {task(0).Substring(0, task(0).IndexOf(" -")), task(1).Substring(0, task(1).IndexOf(" -")), task(2).Substring(0, task(2).IndexOf(" -"))}
+            If LocalTFilms.Cast.Contains(" -") Then
+                Dim task() As String = LocalTFilms.Cast.Split(New String() {vbCrLf, vbCr, vbLf}, StringSplitOptions.None)
+                ' The cast is split on line breaks. Up to the first three lines are used, each cut
+                ' before " -" where it has one.
+                Dim n As Integer = Math.Min(3, task.Length)
+                ReDim sCastList(n - 1)
+                For k As Integer = 0 To n - 1
+                    sCastList(k) = If(task(k).Contains(" -"), task(k).Substring(0, task(k).IndexOf(" -")), task(k))
+                Next
             Else
-                sCastList = LocalTFilms.Cast.Split(CType(vbCrLf, Char))
+                sCastList = LocalTFilms.Cast.Split(New String() {vbCrLf, vbCr, vbLf}, StringSplitOptions.None)
             End If
 
             For Each actor As String In sCastList
                 Try
                     fullUrl_ = FindImdbUrl(actor)
+                    If String.IsNullOrEmpty(fullUrl_) Then
+                        ateamsCast.Add("")
+                        Continue For
+                    End If
                     fullUrl_ = "http://www.imdb.com" & fullUrl_
                     Dim imdbUri As New Uri(fullUrl_)
                     ' A page without "headshot" adds an empty entry. An actor whose lookup throws
-                    ' adds none, so CastResults can be shorter than the cast list.
+                    ' also adds an empty entry, so CastResults stays in step with the cast list.
                     If Not ReadImdbFile(objUtils.GetPageAsString(imdbUri, "</html>")) Then ateamsCast.Add("")
                 Catch ex As Exception
+                    ateamsCast.Add("")
                 End Try
             Next
         Catch
@@ -108,7 +116,7 @@ Public Class FindCastPics
 
     ''' <summary>
     ''' Searching runs on a lower-case copy, so sB and sC must be lower case. Text is cut from the
-    ''' original to keep its case. A missing sA, or an sC before sB, makes the result "".
+    ''' original to keep its case. A missing sA, or no sC after sB, makes the result "".
     ''' </summary>
     Private Function ParseHtmlString(ByVal actualRes As String, ByVal sA As String, ByVal sB As String, ByVal sC As String, ByVal sD As String, ByVal sE As String, ByVal sF As Boolean, Optional ByVal addLeft As Integer = 0, Optional ByVal addLeft2 As Integer = 2, Optional ByVal x As Integer = 0) As String
         Try
@@ -124,7 +132,7 @@ Public Class FindCastPics
             'Find the beginning of the string and add addLeft2 character in order to avoid the beginning symbols
             'Find the end of the string which is closing with sC, not including the last sC character string
             i = (temp.IndexOf(sB) + addLeft2)
-            result += actualRes.Substring(i, (temp.IndexOf(sC)) - i).TrimStart(" "c)
+            result += actualRes.Substring(i, (temp.IndexOf(sC, i)) - i).TrimStart(" "c)
 
             'Cut rest
             result = result.TrimEnd(CType(ControlChars.Quote, Char))
