@@ -198,8 +198,8 @@ Partial Public Class FindFilmInfo
             Application.DoEvents()
             FilmName = FilmName.TrimEnd(" "c)
             If FilmName.Contains("&") Then FilmName = FilmName.Replace("&", "%26")
-            FilmName = FilmName.Replace(" ", "%20")
             FilmName = FilmName.ToLower.Replace(" ii ", " 2 ")
+            FilmName = FilmName.Replace(" ", "%20")
 
             'Search for film
             If Main.Abort Then Exit Function
@@ -238,8 +238,8 @@ Partial Public Class FindFilmInfo
             ' SearchCastPics, whose thread reads Cast from this film.
             If CType(webFilmsList.Item(0), Film).Cast = "" Then
                 CType(webFilmsList.Item(0), Film).Cast = CType(tFilmsList.Item(0), Film).Cast
-                SearchCastPics()
             End If
+            SearchCastPics()
 
             AdvanceProgressBar(10, "Searching " + myFilmName.ToString)
             If Main.Abort Then Exit Function
@@ -262,6 +262,12 @@ Partial Public Class FindFilmInfo
             End If
 
             AdvanceProgressBar(10, "Searching " + myFilmName.ToString)
+
+            If Not YahooThreadList.Item(0) Is Nothing Then
+                While CType(YahooThreadList.Item(0), Thread).IsAlive
+                    Application.DoEvents()
+                End While
+            End If
 
             If Main.Abort Then Exit Function
 
