@@ -38,7 +38,7 @@ Public Class FindGoogle
     Public Sub FindFilmInGoogle()
         Dim exact As Boolean
         Try
-            _searchFilm = _sFilm.Name
+            _searchFilm = _sFilm.Name.Replace("&#34;", "")
             _film = _sFilm.Name.Replace("&#34;", "") 'delete the " caracters
 
             exact = _film.ToLower.Contains(",el")
