@@ -43,7 +43,7 @@ Public Class FindImdbMulti
             If sFilmName.Contains("&") Then sFilmName = sFilmName.Replace("&", "%26")
             sFilmName = sFilmName.Replace(" ", "%20") 'url encode for " "
             'when searching for Rocky 2 on the net
-            sFilmName = sFilmName.ToLower.Replace(" ii ", " 2 ")
+            sFilmName = sFilmName.ToLower.Replace("%20ii%20", "%202%20")
 
             'The movie webpage
             _myurl = New Uri(_firstPartUrlImdb & sFilmName)
@@ -120,7 +120,7 @@ Public Class FindImdbMulti
                 _webinfoMulti = ""
                 searchTitle = _sFindUtil.FindFilm(e, _sFilm.Name, d) 'finding the right movie to look for
                 If searchTitle = "" Then
-                    _sFilm.ImdbPath = _firstPartUrlImdb & _sFilm.ImdbPath 'second way to search for movies on imdb
+                    _sFilm.ImdbPath = _sFilm.ImdbPath 'second way to search for movies on imdb
                 Else
                     _sFilm.ImdbPath = _baseUrlImdb & searchTitle
                 End If
@@ -147,8 +147,12 @@ Public Class FindImdbMulti
                 If _sFilm.WebName = "" Then
                     _sFindTitle = FindTitleMulti(UrlContent) 'always find the page <title>
                     ' Keeps the title before the first "(", e.g. "Heat (1995)" gives "Heat";
-                    ' with no "(" this throws and none of the later fields are read.
-                    _sFilm.WebName = _sFindTitle.Substring(0, _sFindTitle.IndexOf("(")).TrimEnd(" ")
+                    ' with no "(" the whole title is kept.
+                    If _sFindTitle.Contains("(") Then
+                        _sFilm.WebName = _sFindTitle.Substring(0, _sFindTitle.IndexOf("(")).TrimEnd(" ")
+                    Else
+                        _sFilm.WebName = _sFindTitle.TrimEnd(" ")
+                    End If
                 End If
 
                 If _sFilm.TrailerSearchUrl = "" Then _sFilm.TrailerSearchUrl = _baseUrlImdb & FindTrailerUrlMulti(UrlContent)
