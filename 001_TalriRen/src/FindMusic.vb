@@ -273,6 +273,7 @@ Public Class FindMusic
             ' Only the first five product titles are checked. A title mentioning "motion picture"
             ' returns at once. Otherwise the first matching title's link is kept as a fallback.
             For loopcounter As Integer = 1 To 5
+                foundAlbum = False
                 ' +14 skips the 12-character marker and the two characters after it.
                 html = html.Remove(0, html.IndexOf("productTitle") + 14)
                 Dim title = html.Substring(html.IndexOf("""" & ">") + 2, html.IndexOf("</") - (html.IndexOf("""" & ">") + 2))
@@ -303,7 +304,7 @@ Public Class FindMusic
             Return createdFromCD
         Catch
 
-            Return ""
+            Return createdFromCD
         End Try
 
     End Function
@@ -369,7 +370,7 @@ Public Class FindMusic
             Else
                 For cv As Integer = 1 To 30
 
-                    If html.IndexOf(cv.ToString & ". ") > html.ToLower.IndexOf("editorial reviews") Then Exit For
+                    If html.ToLower.Contains("editorial reviews") AndAlso html.IndexOf(cv.ToString & ". ") > html.ToLower.IndexOf("editorial reviews") Then Exit For
                     trackTitle = ExtractText(html, cv.ToString & ". ", cv.ToString, "<", "/", "", False, 0, 0, 0)
                     If trackTitle = "" Then Exit For
                     html = html.Remove(0, html.IndexOf(cv.ToString & ". ") + 5)
