@@ -8,6 +8,8 @@ Partial Class FindProgress
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
+            End If
+            If disposing AndAlso tokenSource IsNot Nothing Then
                 tokenSource.Dispose()
             End If
         Finally
