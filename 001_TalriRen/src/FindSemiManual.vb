@@ -52,8 +52,9 @@ Public Class FindSemiManual
             FilmName = FilmName.TrimEnd(" "c)
 
             If FilmName.Contains("&") Then FilmName = FilmName.Replace("&", "%26")
-            FilmName = FilmName.Replace(" ", "%20")
+            FilmName = FilmName.Replace("+", "%2B").Replace("#", "%23")
             FilmName = FilmName.ToLower.Replace(" ii ", " 2 ")
+            FilmName = FilmName.Replace(" ", "%20")
             FilmName = FilmName.Replace("'", "%27")
 
             urlFilmname = logurl & FilmName
