@@ -87,13 +87,12 @@ Public Class FindTheFilmInfo
 
             args.Text = "Aborting ... Please Wait"
             args.Value = 0
-            _Progress.Invoke(args)
+            If _Progress IsNot Nothing Then _Progress.Invoke(args)
             _Token.ThrowIfCancellationRequested()
         End If
 
-        ' FindFilmInfo accepts Nothing for progress, but every Prog call invokes it, so it
-        ' must be supplied.
-        _Progress.Invoke(args)
+        ' FindFilmInfo accepts Nothing for progress, and then no report is sent.
+        If _Progress IsNot Nothing Then _Progress.Invoke(args)
 
 
     End Sub
@@ -282,8 +281,8 @@ Public Class FindTheFilmInfo
                                                  End Sub)
 
             ' Example: with only FilmAffinity and MoviePlayer queued, 6 was reported through
-            ' AddToProg and this adds 15 - 8 = 7.
-            Prog("Searching " & _finalFilm.FilmName.ToString.Replace(" & ", " && "), 15 - (SearchEngines.Count * 4))
+            ' AddToProg and this adds 15 - 6 = 9.
+            Prog("Searching " & _finalFilm.FilmName.ToString.Replace(" & ", " && "), 15 - (SearchEngines.Count * 3))
             SearchEngines.Clear()
 
             '3+------------------------------------------------------------------------------------------------------------------------
@@ -363,6 +362,7 @@ Public Class FindTheFilmInfo
             Dim CastPics As New CastPics(_finalFilm.GetSearchCriteria, Cast)
             CastPics.SearchFilm()
             _finalFilm.UpdateFilm(EnumSource.CastPics, CastPics)
+            CastPics.Dispose()
 
             If Not nyTimesSearch Is Nothing AndAlso Not NyRecommendedSearch Is Nothing Then
                 nyTimesSearch.Wait(timeout)
@@ -937,9 +937,11 @@ FINISH:
         Dim _TryPic As PictureBox = New PictureBox
         Dim Success As Boolean = True
 
-        If Not _finalFilm Is Nothing OrElse _finalFilm.FilmPosters.Count > 0 Then
+        Try
+        If Not _finalFilm Is Nothing AndAlso _finalFilm.FilmPosters.Count > 0 Then
 
             If _finalFilm.IsSeries = True AndAlso _finalFilm.FilmPosters.ContainsKey(EnumSource.TVDB) AndAlso Not String.IsNullOrEmpty(_finalFilm.FilmPosters(EnumSource.TVDB)) Then
+                _TryPic.Dispose()
                 _TryPic = New PictureBox
                 LoadWebImageToPictureBox(_TryPic, _finalFilm.FilmPosters(EnumSource.TVDB), False, Success, _orginalName, True, False)
 
@@ -950,6 +952,7 @@ FINISH:
                 End If
             End If
 
+            _TryPic.Dispose()
             _TryPic = New PictureBox
 
             If _finalFilm.FilmPosters.ContainsKey(EnumSource.Cinemagia) AndAlso Not String.IsNullOrEmpty(_finalFilm.FilmPosters(EnumSource.Cinemagia)) Then
@@ -1056,7 +1059,9 @@ FINISH:
             _finalFilm.Pic = "niet"
         End If
 
-        _TryPic.Dispose()
+        Finally
+            _TryPic.Dispose()
+        End Try
 
     End Sub
 
@@ -1211,7 +1216,7 @@ FINISH:
                             _finalFilm.Cast = _finalFilm.Cast & item & vbNewLine
                         Next
 
-                        _finalFilm.Cast = _finalFilm.Cast.TrimEnd(vbCr)
+                        _finalFilm.Cast = _finalFilm.Cast.TrimEnd(ControlChars.Cr, ControlChars.Lf)
                         _finalFilm.Genre = web.Genre
                         _finalFilm.Gold = web.Gold
                         _finalFilm.Plot = web.Plot
@@ -1256,8 +1261,8 @@ FINISH:
 
                         Prog("Saving...", 5)
 
-                        taskDownload.Dispose()
-                        taskDownloadDirector.Dispose()
+                        If taskDownload.IsCompleted Then taskDownload.Dispose()
+                        If taskDownloadDirector.IsCompleted Then taskDownloadDirector.Dispose()
 
                         Return True
                     End If
@@ -1271,6 +1276,7 @@ FINISH:
         Finally
             NodeService = Nothing
             _Utils = Nothing
+            _ViewHelper.Dispose()
         End Try
 
         Return False
@@ -1367,12 +1373,12 @@ FINISH:
 
     Private Sub GetPaths(filmP As FilmPaths)
         Try
-            _finalFilm.SeriesFiles = IIf(IsNothing(filmP), String.Empty, filmP.SeriesFiles)
-            _finalFilm.SeriesSubs = IIf(IsNothing(filmP), String.Empty, filmP.SeriesSubs)
-            _finalFilm.FilmPath = IIf(IsNothing(filmP), String.Empty, filmP.FilmPath)
-            _finalFilm.FilmPath2 = IIf(IsNothing(filmP), String.Empty, filmP.FilmPath2)
-            _finalFilm.FilmSubs = IIf(IsNothing(filmP), String.Empty, filmP.FilmSubs)
-            _finalFilm.FilmSubs2 = IIf(IsNothing(filmP), String.Empty, filmP.FilmSubs2)
+            _finalFilm.SeriesFiles = If(IsNothing(filmP), String.Empty, filmP.SeriesFiles)
+            _finalFilm.SeriesSubs = If(IsNothing(filmP), String.Empty, filmP.SeriesSubs)
+            _finalFilm.FilmPath = If(IsNothing(filmP), String.Empty, filmP.FilmPath)
+            _finalFilm.FilmPath2 = If(IsNothing(filmP), String.Empty, filmP.FilmPath2)
+            _finalFilm.FilmSubs = If(IsNothing(filmP), String.Empty, filmP.FilmSubs)
+            _finalFilm.FilmSubs2 = If(IsNothing(filmP), String.Empty, filmP.FilmSubs2)
 
 
         Catch ex As Exception
