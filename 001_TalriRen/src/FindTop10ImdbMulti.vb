@@ -46,8 +46,8 @@ Public Class FindTop10ImdbMulti
             FindTitle = FindTitle.TrimEnd(CChar(" "))
 
             If FindTitle.Contains("&") Then FindTitle = FindTitle.Replace("&", "%26")
-            FindTitle = FindTitle.Replace(" ", "%20")
             FindTitle = FindTitle.ToLower.Replace(" ii ", " 2 ")
+            FindTitle = FindTitle.Replace(" ", "%20")
 
             SearchUri = New Uri(ImdbSearchUrl & FindTitle)
 
@@ -114,7 +114,7 @@ Public Class FindTop10ImdbMulti
                 Dim sFilmUrl As String = ParseUtils.FindFilm(sPage, CurrentFilm.Name, iYear)
 
                 If sFilmUrl = "" Then
-                    CurrentFilm.ImdbPath = ImdbSearchUrl & CurrentFilm.ImdbPath
+                    CurrentFilm.ImdbPath = ""
                 Else
                     CurrentFilm.ImdbPath = ImdbBaseUrl & sFilmUrl
                 End If
