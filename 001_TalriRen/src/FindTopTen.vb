@@ -38,7 +38,7 @@ Public Class FindTopTen
 
         ' TopTen catches its own errors, so sTitle gets back whatever sFile held when parsing
         ' stopped, which is the passed-in title if the page title was never read.
-        TopTen(sPage)
+        FindNewFilms = TopTen(sPage)
         sTitle = sFile
     End Function
 
