@@ -219,6 +219,7 @@ Public Class FindTrailer
           If Trailer_PageTemp <> "" Then movies_provider = "movielist"
         Case "ultimate trailers"
           Trailer_PageTemp = getTrailer_Intro(parsedLine.ToLower, "ultimate trailers", "http", ">", "</p>", "", False, 0, 0)
+          Me.Trailer_PageTemp = Trailer_PageTemp
           ' Set even when nothing was found; an empty link is still skipped by the caller.
           movies_provider = "ultimate trailers"
         Case "alltrailers.net"
@@ -265,7 +266,7 @@ Public Class FindTrailer
         Case "ultimate trailers"
           ' Substring stops before end1, so ".mov" is appended again below.
           parsedMovieXml = getTrailer_Intro(parsedLine, """src""", "http://", ".mov", "", "", False, 0, 0, 0)
-          parsedMovieXml &= ".mov"
+          If parsedMovieXml <> "" Then parsedMovieXml &= ".mov"
         Case "virgin"
           parsedMovieXml = getTrailer_Intro(parsedLine, "URL", "/", ">", "<", "", False, 0, 0, 0)
         Case "sinematurk"
@@ -285,7 +286,7 @@ Public Class FindTrailer
           parsedMovieXml &= ".mov"
         Case "movielist"
           parsedMovieXml = getTrailer_Intro(parsedLine, "class=""trailer""", "http", ".mov", "", "", False, 0, 0, 0)
-          parsedMovieXml &= ".mov"
+          If parsedMovieXml <> "" Then parsedMovieXml &= ".mov"
           ' Keeps the last 200 characters from their first "http". If those contain no "http",
           ' IndexOf gives -1, Substring throws and the result is "".
           If parsedMovieXml.Length > 200 Then
@@ -299,7 +300,7 @@ Public Class FindTrailer
         Case "moviestrailer.org"
           parsedMovieXml = getTrailer_Intro(parsedLine, "data=""", "http", """", "", "", False, 6, 0, 0)
           parsedMovieXml = parsedMovieXml.TrimEnd(""""c)
-          Intro = CreateIntro_SWF(parsedMovieXml)
+          If parsedMovieXml <> "" Then Intro = CreateIntro_SWF(parsedMovieXml)
       End Select
       getTrailer_ChildPlayer = parsedMovieXml
     Catch
