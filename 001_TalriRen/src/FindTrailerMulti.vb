@@ -175,7 +175,7 @@ Public Class FindTrailerMulti
                     BAAAA = GetMovieBoxPlayer(posurl)
                 Case "ultimate trailers"
                     posurl = GetText(_htmltext, """src""", "http://", ".mov", "", "", False, 0, 0)
-                    posurl &= ".mov"
+                    If Not posurl = "" Then posurl &= ".mov"
                 Case "virgin"
                     posurl = GetText(_htmltext, "URL", "/", ">", "<", "", False, 0, 0)
                 Case "sinematurk"
@@ -194,7 +194,7 @@ Public Class FindTrailerMulti
                     posurl &= ".mov"
                 Case "movielist"
                     posurl = GetText(_htmltext, "class=""trailer""", "http", ".mov", "", "", False, 0, 0)
-                    posurl &= ".mov"
+                    If Not posurl = "" Then posurl &= ".mov"
                     If posurl.Length > 200 Then
                         posurl = Right(posurl, 200)
                         posurl = posurl.Substring(posurl.IndexOf("http"), posurl.Length - posurl.IndexOf("http"))
@@ -206,7 +206,7 @@ Public Class FindTrailerMulti
                 Case "moviestrailer.org"
                     posurl = GetText(_htmltext, "data=""", "http", """", "", "", False, 6, 0)
                     posurl = posurl.TrimEnd(ControlChars.Quote)
-                    BAAAA = GetSimplePlayer(posurl)
+                    If Not posurl = "" Then BAAAA = GetSimplePlayer(posurl)
             End Select
         Catch ex As Exception
             Return ""
@@ -266,6 +266,7 @@ Public Class FindTrailerMulti
                     End If
                 Case "ultimate trailers"
                     bb = GetText(_htmltext.ToLower, "ultimate trailers", "http", ">", "</p>", "", False, 0, 0, 0)
+                    CAAA0 = bb
                     sitename = "ultimate trailers"
                 Case "alltrailers.net"
                     bb = GetText(_htmltext.ToLower, "http://alltrailers.net", "http", ">", "</p>", "", False, 0, 0, 0)
