@@ -68,8 +68,8 @@ Partial Public Class FindUtils
                     m_imdbLink = m_imdbLink.Substring(0, m_imdbLink.IndexOf(""""c))
                     m_name = RemoveLineFeedsFrom(node.ChildNodes("div").ChildNodes("a").ChildNodes("span").InnerText)
                     m_role = node.ChildNodes("div").ChildNodes("span").InnerText
-                    ' Replace removes every "as " in the role text, not only a leading one.
-                    m_role = m_role.Replace("as ", "")
+                    ' Only a leading "as " is removed from the role text.
+                    m_role = Regex.Replace(m_role, "^\s*as ", "")
                     m_name = CleanName(m_name)
                     m_role = CleanName(m_role)
                     m_Actors += m_name & " - " & m_role & vbCrLf
@@ -122,9 +122,9 @@ Partial Public Class FindUtils
                     m_LinkandSub = m_LinkandSub.Remove(0, m_LinkandSub.IndexOf("https"))
                     m_LinkResult.Link = m_LinkandSub.Substring(m_LinkandSub.IndexOf("https"), m_LinkandSub.IndexOf("'") - m_LinkandSub.IndexOf("https"))
 
-                    ' Takes the first four-digit run in the title. "Alien (1979)" gives "1979",
-                    ' while "2001: A Space Odyssey (1968)" gives "2001".
-                    Dim regex As New Regex("(?<Year>[0-9]{4})", RegexOptions.IgnoreCase Or RegexOptions.Multiline)
+                    ' Takes the last four-digit run in the title. "Alien (1979)" gives "1979",
+                    ' and "2001: A Space Odyssey (1968)" gives "1968".
+                    Dim regex As New Regex("(?<Year>[0-9]{4})", RegexOptions.IgnoreCase Or RegexOptions.Multiline Or RegexOptions.RightToLeft)
                     Dim match As Match = regex.Match(m_LinkResult.Title)
                     If match.Success Then
                         m_LinkResult.Year = match.Groups("Year").ToString()
@@ -309,15 +309,16 @@ Public Class MyPictureBox
     Protected Overrides Sub OnPaint(ByVal pe As PaintEventArgs)
         Try
             If Me.BackColor = Color.LightGray Then
-                ControlPaint.DrawBorder(pe.Graphics, pe.ClipRectangle, Color.Gray, ButtonBorderStyle.Solid)
+                ControlPaint.DrawBorder(pe.Graphics, Me.ClientRectangle, Color.Gray, ButtonBorderStyle.Solid)
             Else
-                ControlPaint.DrawBorder(pe.Graphics, pe.ClipRectangle, Color.Blue, ButtonBorderStyle.Solid)
+                ControlPaint.DrawBorder(pe.Graphics, Me.ClientRectangle, Color.Blue, ButtonBorderStyle.Solid)
             End If
             MyBase.OnPaint(pe)
-            Dim pen2 As New Pen(Color.OrangeRed, 7.0F)
-            ' Width and height are reduced by 1 so the right and bottom edges fall inside the clip
-            ' rectangle.
-            pe.Graphics.DrawRectangle(pen2, pe.ClipRectangle.X, pe.ClipRectangle.Y, pe.ClipRectangle.Width - 1, pe.ClipRectangle.Height - 1)
+            Using pen2 As New Pen(Color.OrangeRed, 7.0F)
+                ' Width and height are reduced by 1 so the right and bottom edges fall inside the client
+                ' rectangle.
+                pe.Graphics.DrawRectangle(pen2, Me.ClientRectangle.X, Me.ClientRectangle.Y, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
+            End Using
         Catch ex As Exception
         End Try
     End Sub
