@@ -328,6 +328,7 @@ Partial Public Class FindUtils
                     ' throws and the loop stops with the text as it is.
                     While UserComment.IndexOf(">") > 0
                         Try
+                            If UserComment.IndexOf(">") < UserComment.IndexOf("<") Then Exit While
                             UserComment = UserComment.Remove(UserComment.IndexOf("<"), UserComment.IndexOf(">") + 1 - UserComment.IndexOf("<"))
                         Catch
                             Exit While
@@ -433,7 +434,7 @@ EndFunction:
             Case EnumSource.Criticker
         End Select
 
-        If mcc.Success Then
+        If Not IsNothing(mcc) AndAlso mcc.Success Then
 
             Dim _val As String = mcc.Value
             ' For a range such as "2005&ndash;2010", the four characters before the dash are taken
@@ -535,6 +536,7 @@ EndFunction:
                         Try
                             ' Keeps the text through the "jpg" of "jpg_" and adds the size suffix,
                             ' so "a.jpg_200x300.jpg" gives "a.jpg_716x1024_crop_q100.jpg".
+                            If StrPoster.IndexOf("jpg_") < 0 Then Return String.Empty
                             StrPoster = StrPoster.Substring(0, StrPoster.IndexOf("jpg_") + 3) & "_716x1024_crop_q100.jpg"
                         Catch
                             Return String.Empty
