@@ -18,9 +18,9 @@ Partial Public Class FindUtils : Implements IDisposable
                     If FilmName.Contains("'") Then FilmName = FilmName.Substring(0, FilmName.IndexOf("'"))
                     Dim filmsplit() As String = FilmName.Split(" "c)
                     For Each pscompo As String In filmsplit
-                        ' Every word becomes a ".*"-prefixed fragment, with "$" escaped. For
+                        ' Every word becomes a ".*"-prefixed fragment, with regex metacharacters escaped. For
                         ' example, "Star Wars" gives ".*Star.*Wars".
-                        Compos += ".*" + pscompo.Replace("$", "\$")
+                        Compos += ".*" + Regex.Escape(pscompo)
                     Next
                     Dim strrgstPS As New Regex("href=\x22.* in " + Compos + ".*src.*(?<Photostrip>http.*jpg)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
                     mc = strrgstPS.Matches(WebSource)
@@ -30,9 +30,11 @@ Partial Public Class FindUtils : Implements IDisposable
                         If mc.Count = 0 Then
                             ' Drops everything before the gallery heading, so the loose src
                             ' pattern below only sees gallery images.
+                            If WebSource.IndexOf("Photo Gallery</h1") >= 0 Then
                             WebSource = WebSource.Remove(0, WebSource.IndexOf("Photo Gallery</h1"))
                             Dim strrgstPS3 As New Regex("src=.*(?<Photostrip>http.*jpg)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
                             mc = strrgstPS3.Matches(WebSource)
+                            End If
                         End If
                     End If
                 End If
@@ -103,7 +105,7 @@ Partial Public Class FindUtils : Implements IDisposable
                     m = mc(i)
                     strPS = m.Groups("Photostrip").ToString
                     ' For these thumbnails, anything after the first ".jpg" is dropped.
-                    If strPS.Contains("x60") Then strPS = strPS.Substring(0, strPS.IndexOf(".jpg") + 4)
+                    If strPS.Contains("x60") AndAlso strPS.Contains(".jpg") Then strPS = strPS.Substring(0, strPS.IndexOf(".jpg") + 4)
                     If Not String.IsNullOrEmpty(strPS) AndAlso Not strPS.Contains("rtactor") Then np.Add(strPS)
                     If np.Count = 4 Then Exit For
                 Next
@@ -195,7 +197,7 @@ Partial Public Class FindUtils : Implements IDisposable
                     recpic2 = m.Groups("RecPic").ToString.TrimStart(" "c).TrimEnd(" "c)
                     recname2 = m.Groups("RecTxt").ToString.TrimStart(" "c)
                     recname2 = recname2.Replace("</span>", "")
-                    If recname2.IndexOf(">") >= 0 AndAlso recname2.IndexOf(">") + 1 > recname2.IndexOf("<") Then
+                    If recname2.IndexOf("<") >= 0 AndAlso recname2.IndexOf(">") >= 0 AndAlso recname2.IndexOf(">") + 1 > recname2.IndexOf("<") Then
                         ' Cuts one span from the first "<" through the first ">".
                         recname2 = recname2.Remove(recname2.IndexOf("<"), recname2.IndexOf(">") + 1 - recname2.IndexOf("<"))
                     End If
@@ -213,7 +215,7 @@ Partial Public Class FindUtils : Implements IDisposable
                     recpic2 = m.Groups("RecPic").ToString.TrimStart(" "c).TrimEnd(" "c)
                     recname2 = m.Groups("RecTxt").ToString.TrimStart(" "c)
                     recname2 = recname2.Replace("</span>", "")
-                    If recname2.IndexOf(">") >= 0 AndAlso recname2.IndexOf(">") + 1 > recname2.IndexOf("<") Then
+                    If recname2.IndexOf("<") >= 0 AndAlso recname2.IndexOf(">") >= 0 AndAlso recname2.IndexOf(">") + 1 > recname2.IndexOf("<") Then
                         recname2 = recname2.Remove(recname2.IndexOf("<"), recname2.IndexOf(">") + 1 - recname2.IndexOf("<"))
                     End If
                     If Not String.IsNullOrEmpty(recpic2) AndAlso Not String.IsNullOrEmpty(recname2) Then
@@ -274,7 +276,7 @@ Partial Public Class FindUtils : Implements IDisposable
         FilmName = FilmName.Replace("Sponge Bob", "SpongeBob")
         ' Removing "(I)" and "(II)" lets the year be the first parenthesised token after a name.
         WebSource = WebSource.Replace("(I)", "").Replace("(II)", "") 'remove those pesky I s and II s
-        WebSource = WebSource.Remove(0, WebSource.IndexOf("fn_al_tt_"))
+        If WebSource.IndexOf("fn_al_tt_") >= 0 Then WebSource = WebSource.Remove(0, WebSource.IndexOf("fn_al_tt_"))
 
         Dim n As Integer = 1
         ' With fewer than three results, IgnoreLink is dropped. If no IgnoreLink was given either,
