@@ -31,9 +31,8 @@ Partial Public Class FindUtils
         ' Dropping "(I)" keeps this tag from being the first "(" on the page, because the year
         ' test below needs the year's parenthesis to come first.
         WebSource = WebSource.Replace("(I)", "")
-        ' The page must hold at least one "fn_al_tt_" marker. With none, IndexOf gives -1, and
-        ' Remove throws before the Try below is entered.
-        WebSource = WebSource.Remove(0, WebSource.IndexOf("fn_al_tt_"))
+        ' With no "fn_al_tt_" marker the page is left as is, and the loop below finds nothing.
+        If WebSource.IndexOf("fn_al_tt_") <> -1 Then WebSource = WebSource.Remove(0, WebSource.IndexOf("fn_al_tt_"))
 
         Dim FNCounter As Integer = 1
         Try
@@ -57,7 +56,7 @@ Partial Public Class FindUtils
                     ' characters past the name's end. E.g. a name at index 100 of length 10
                     ' needs "(TV Ep" beyond index 160.
                     If WebSource.IndexOf("(TV Ep") = -1 OrElse WebSource.IndexOf(IMDBName) + IMDBName.Length + 50 < WebSource.IndexOf("(TV Ep") Then
-                        If WebSource.IndexOf("(Short") <> -1 OrElse WebSource.IndexOf(IMDBName) + IMDBName.Length + 50 > WebSource.IndexOf("(Short") Then
+                        If WebSource.IndexOf("(Short") <> -1 AndAlso WebSource.IndexOf(IMDBName) + IMDBName.Length + 50 > WebSource.IndexOf("(Short") Then
                             IMDBName = CleanName(IMDBName)
                             Dim WebSourceCopy As String = WebSource
                             ' Scans aka names only up to the next result's marker, or to the
@@ -256,7 +255,7 @@ NextCard:
         EpisodeName = EpisodeName.Replace("Sponge Bob", "SpongeBob")
 
         WebSource = WebSource.Replace("(I)", "")
-        WebSource = WebSource.Remove(0, WebSource.IndexOf("fn_al_tt_"))
+        If WebSource.IndexOf("fn_al_tt_") <> -1 Then WebSource = WebSource.Remove(0, WebSource.IndexOf("fn_al_tt_"))
 
         Dim FNCounter As Integer = 1
         Try
@@ -450,6 +449,7 @@ NextCard:
         ' ends the loop.
         While Summary.IndexOf(">") > 0
             Try
+                If Summary.IndexOf(">") < Summary.IndexOf("<") Then Exit While
                 Summary = Summary.Remove(Summary.IndexOf("<"), Summary.IndexOf(">") + 1 - Summary.IndexOf("<"))
             Catch
                 Exit While
@@ -472,7 +472,7 @@ NextCard:
         ' down, so "&#38;" ends as "&". Keep these replacements before that line.
         Summary = Summary.Replace("&#38", "&")
         Summary = Summary.Replace("&#xEF", "i")
-        Summary = Summary.Replace("&#xE1", "i")
+        Summary = Summary.Replace("&#xE1", "a")
         Summary = Summary.Replace("&#xC1", "A")
         Summary = Summary.Replace("&#xED", "i")
         Summary = Summary.Replace("&#x27", "'")
