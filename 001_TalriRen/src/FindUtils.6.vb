@@ -2,6 +2,7 @@ Imports System.Collections.Generic
 Imports System.IO
 Imports System.Net
 Imports System.Text
+Imports System.Text.RegularExpressions
 Imports System.Web
 Imports System.Linq
 Imports System.Windows.Forms
@@ -47,6 +48,8 @@ Partial Public Class FindUtils
                 ' method returns.
                 Application.DoEvents()
             Catch ex As Exception
+                If sR IsNot Nothing Then sR.Close()
+                If BrowserResponse IsNot Nothing Then BrowserResponse.Close()
                 Try
                     BrowserRequest = CType(WebRequest.Create(address), HttpWebRequest)
                     BrowserRequest.UserAgent = "Fiddler"
@@ -167,7 +170,7 @@ Partial Public Class FindUtils
 
             ' Callers passing AddToFirstTrim 8 want an image link, so anything after the first
             ' ".jpg" is cut off.
-            If AddToFirstTrim = 8 AndAlso (final.IndexOf(".jpg") + 4) <> final.Length Then
+            If AddToFirstTrim = 8 AndAlso final.IndexOf(".jpg") <> -1 AndAlso (final.IndexOf(".jpg") + 4) <> final.Length Then
                 final = final.Substring(0, final.IndexOf(".jpg") + 4)
             End If
             Return final
@@ -237,29 +240,29 @@ Partial Public Class FindUtils
             Select Case rating
                 Case 0 To 0.38
                     letter = "F"
-                Case 0.39 To 0.76
+                Case 0.38 To 0.76
                     letter = "F+"
-                Case 0.77 To 1.14
+                Case 0.76 To 1.14
                     letter = "D-"
-                Case 1.15 To 1.52
+                Case 1.14 To 1.52
                     letter = "D"
-                Case 1.53 To 1.9
+                Case 1.52 To 1.9
                     letter = "D+"
-                Case 1.91 To 2.28
+                Case 1.9 To 2.28
                     letter = "C-"
-                Case 2.29 To 2.66
+                Case 2.28 To 2.66
                     letter = "C"
-                Case 2.67 To 3.04
+                Case 2.66 To 3.04
                     letter = "C+"
-                Case 3.05 To 3.42
+                Case 3.04 To 3.42
                     letter = "B-"
                 Case 3.42 To 3.8
                     letter = "B"
-                Case 3.81 To 4.18
+                Case 3.8 To 4.18
                     letter = "B+"
-                Case 4.19 To 4.56
+                Case 4.18 To 4.56
                     letter = "A-"
-                Case 4.57 To 5
+                Case 4.56 To 5
                     letter = "A"
             End Select
         End If
@@ -273,29 +276,29 @@ Partial Public Class FindUtils
             Select Case rating
                 Case 0 To 7
                     letter = "F"
-                Case 8 To 15
+                Case 7 To 15
                     letter = "F+"
-                Case 16 To 24
+                Case 15 To 24
                     letter = "D-"
-                Case 25 To 32
+                Case 24 To 32
                     letter = "D"
-                Case 33 To 41
+                Case 32 To 41
                     letter = "D+"
-                Case 42 To 49
+                Case 41 To 49
                     letter = "C-"
-                Case 50 To 57
+                Case 49 To 57
                     letter = "C"
-                Case 58 To 66
+                Case 57 To 66
                     letter = "C+"
-                Case 67 To 74
+                Case 66 To 74
                     letter = "B-"
-                Case 75 To 82
+                Case 74 To 82
                     letter = "B"
-                Case 83 To 90
+                Case 82 To 90
                     letter = "B+"
-                Case 91 To 95
+                Case 90 To 95
                     letter = "A-"
-                Case 96 To 100
+                Case 95 To 100
                     letter = "A"
             End Select
         End If
@@ -305,7 +308,7 @@ Partial Public Class FindUtils
     Public Function ReplaceTextNumbersToNumbers(FilmName As String) As String
         ' Only capitalised words with a space before them are changed, so a number word at the
         ' very start of a title stays as it is.
-        FilmName = FilmName.Replace(" One", " 1").Replace(" Two", " 2").Replace(" Three", " 3").Replace(" Four", " 4").Replace(" Five", " 5").Replace(" Six", " 6").Replace(" Seven", " 7").Replace(" Eight", " 8").Replace(" Nine", " 9").Replace(" Ten", " 10").Replace(" @ ", " At ")
+        FilmName = Regex.Replace(FilmName, " (One|Two|Three|Four|Five|Six|Seven|Eight|Nine|Ten)\b", Function(m) " " & CStr(Array.IndexOf(New String() {"One", "Two", "Three", "Four", "Five", "Six", "Seven", "Eight", "Nine", "Ten"}, m.Groups(1).Value) + 1)).Replace(" @ ", " At ")
         Return FilmName
     End Function
 
@@ -448,7 +451,7 @@ Partial Public Class FindUtils
             If Name.Contains("&#") Then
                 Try
                     Integer.TryParse(Name.Substring(Name.IndexOf("&#") + 2, Name.IndexOf(";") - (Name.IndexOf("&#") + 2)), dCode)
-                    If dCode = 0 Then Integer.TryParse(Name.Substring(Name.IndexOf("&#x") + 3, Name.IndexOf(";") - (Name.IndexOf("&#x") + 3)), dCode)
+                    If dCode = 0 Then Integer.TryParse(Name.Substring(Name.IndexOf("&#x") + 3, Name.IndexOf(";") - (Name.IndexOf("&#x") + 3)), System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, dCode)
                 Catch ex As Exception
                 End Try
 
