@@ -22,7 +22,7 @@ Partial Public Class FindUtils
     ' edits, and some of them differ from those on CheckedName: a hyphen is removed here but
     ' becomes a space there, and an apostrophe becomes a space here but is removed there. It is
     ' compared only once, near the end, as a second candidate form.
-    Dim CheckedNameSave As String = CheckedName.ToLower
+    Dim CheckedNameSave As String = If(CheckedName, "").ToLower
 
     Try
       ' An empty or Nothing name on either side means no match, even when both are empty.
@@ -198,7 +198,7 @@ Partial Public Class FindUtils
 
       If CheckedName.ToLower.Contains("ă") AndAlso Not OrginalName.ToLower.Contains("ă") Then
         CheckedName = CheckedName.ToLower.Replace("ă", "a")
-        CheckedNameSave = CheckedNameSave.ToLower.Replace("à", "a")
+        CheckedNameSave = CheckedNameSave.ToLower.Replace("ă", "a")
       End If
 
       If OrginalName.ToLower.Contains("ă") AndAlso Not CheckedName.ToLower.Contains("ă") Then
@@ -255,13 +255,13 @@ Partial Public Class FindUtils
         CheckedNameSave = CheckedNameSave.ToLower.Replace("î", "i")
       End If
 
-      If OrginalName.ToLower.Contains("Ç") AndAlso Not CheckedName.ToLower.Contains("Ç") Then
-        OrginalName = OrginalName.ToLower.Replace("î", "i")
+      If OrginalName.ToLower.Contains("ç") AndAlso Not CheckedName.ToLower.Contains("ç") Then
+        OrginalName = OrginalName.ToLower.Replace("ç", "c")
       End If
 
-      If CheckedName.ToLower.Contains("Ç") AndAlso Not OrginalName.ToLower.Contains("Ç") Then
-        CheckedName = CheckedName.ToLower.Replace("Ç", "c")
-        CheckedNameSave = CheckedNameSave.ToLower.Replace("Ç", "c")
+      If CheckedName.ToLower.Contains("ç") AndAlso Not OrginalName.ToLower.Contains("ç") Then
+        CheckedName = CheckedName.ToLower.Replace("ç", "c")
+        CheckedNameSave = CheckedNameSave.ToLower.Replace("ç", "c")
       End If
 
       If OrginalName.ToLower.Contains("è") AndAlso Not CheckedName.ToLower.Contains("è") Then
@@ -323,7 +323,7 @@ Partial Public Class FindUtils
 
       If CheckedName.ToLower.Replace("-", " ") = OrginalName.ToLower Then Return True
 
-      If CheckedName.ToLower.Replace("All ", "") = OrginalName.ToLower Then Return True
+      If CheckedName.ToLower.Replace("all ", "") = OrginalName.ToLower Then Return True
 
       If CheckedName.ToLower.Replace("'", "") = OrginalName.ToLower Then Return True
       If CheckedName.ToLower.Replace("&", "and") = OrginalName.ToLower Then Return True
@@ -463,8 +463,8 @@ Partial Public Class FindUtils
       If CheckedName.ToLower.Replace(" pt iv", " 4").Replace("  ", " ") = OrginalName.ToLower Then Return True
       If CheckedName.ToLower = OrginalName.ToLower.Replace(" 4", " iv") Then Return True
       If CheckedName.ToLower = OrginalName.ToLower.Replace(" iv", " 4") Then Return True
-      If CheckedName.ToLower.Replace(" part iv", " 4").Replace("  ", " ") = OrginalName.ToLower.Replace(" vi", " 4").Replace("  ", " ") Then Return True
-      If CheckedName.ToLower.Replace(" pt iv", " 4").Replace("  ", " ") = OrginalName.ToLower.Replace(" vi", " 4").Replace("  ", " ") Then Return True
+      If CheckedName.ToLower.Replace(" part iv", " 4").Replace("  ", " ") = OrginalName.ToLower.Replace(" iv", " 4").Replace("  ", " ") Then Return True
+      If CheckedName.ToLower.Replace(" pt iv", " 4").Replace("  ", " ") = OrginalName.ToLower.Replace(" iv", " 4").Replace("  ", " ") Then Return True
       If CheckedName.ToLower = OrginalName.ToLower.Replace(" iv ", " ") Then Return True
       If CheckedName.ToLower = OrginalName.ToLower.Replace(" 4 ", " ") Then Return True
 
@@ -503,8 +503,8 @@ Partial Public Class FindUtils
       If CheckedName.ToLower = OrginalName.ToLower.Replace("-", ":") Then Return True
       If CheckedName.ToLower.Replace("-", ":") = OrginalName.ToLower Then Return True
 
-      If CheckedName.ToLower.Replace("Æ", "ae") = OrginalName.ToLower Then Return True
-      If CheckedName.ToLower = OrginalName.ToLower.Replace("Æ", "ae") Then Return True
+      If CheckedName.ToLower.Replace("æ", "ae") = OrginalName.ToLower Then Return True
+      If CheckedName.ToLower = OrginalName.ToLower.Replace("æ", "ae") Then Return True
 
       ' Only the catalogue name loses the part marker in these trials.
       If CheckedName.ToLower = OrginalName.ToLower.Replace(" part 1", "") Then Return True
