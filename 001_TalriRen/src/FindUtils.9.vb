@@ -115,7 +115,9 @@ Partial Public Class FindUtils
             result.TitleInfo = nd.ChildNodes(1).ChildNodes(4).InnerText
             result.isMP3 = IIf(nd.InnerText.Contains("MP3 Music"), True, False)
             result.isAudioCD = IIf(nd.InnerText.Contains("Audio CD"), True, False)
-            data = data.Substring(data.IndexOf("http"), data.IndexOf("/ref") - data.IndexOf("http"))
+            Dim linkStart As Integer = data.IndexOf("href=""") + 6
+            data = data.Substring(linkStart, data.IndexOf("/ref", linkStart) - linkStart)
+            If data.StartsWith("/") Then data = "http://www.amazon.com" & data
 
           Else
 
@@ -417,7 +419,7 @@ Partial Public Class FindUtils
           ' B4F3vKSEl1A
           Datas = nd.InnerHtml
           Datas = Datas.Remove(0, Datas.IndexOf("v="))
-          Datas = Datas.Substring(2, Datas.IndexOf("""")).Replace("""", "")
+          Datas = Datas.Substring(2, Datas.IndexOf("""") - 2).Replace("""", "")
           Dim Link As String = RemoveLineFeedsFrom(Datas.TrimEnd(""""c)).TrimEnd(" ")
           result.Link = Link 'By default to return the url
 
