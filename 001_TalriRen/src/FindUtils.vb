@@ -249,7 +249,7 @@ Partial Public Class FindUtils                                        ' implemen
 
                 ' The plot is on a separate page. The first http URL containing "synopsis", up
                 ' to the closing quote, is fetched and searched. No link means no plot.
-                RegEx = New Regex("(?<PlotLink>http.*synopsis.*?)\x22", RegexOptions.IgnoreCase Or RegexOptions.Multiline Or RegexOptions.Compiled)
+                RegEx = New Regex("(?<PlotLink>http[^\x22]*synopsis.*?)\x22", RegexOptions.IgnoreCase Or RegexOptions.Multiline Or RegexOptions.Compiled)
                 RegExMatch = RegEx.Match(WebSource)
 
                 If RegExMatch.Success Then
@@ -368,7 +368,7 @@ Partial Public Class FindUtils                                        ' implemen
         ' skip match reading and bracket stripping but still pass through the cleanup below.
         If sfrom <> EnumSource.FilmItalia AndAlso sfrom <> EnumSource.RottenTomatoes Then
 
-            If RegExMatch.Success Then
+            If RegExMatch IsNot Nothing AndAlso RegExMatch.Success Then
                 Plot = RegExMatch.Groups("Plot").ToString
 
                 ' Most Cinemagia patterns stop before the closing ".", and one stops before
@@ -394,12 +394,13 @@ Partial Public Class FindUtils                                        ' implemen
 
             Loop
 
-            ' The loop is keyed on ">" but cuts from the first "<". When ">" comes first or
-            ' there is no "<", Remove throws and the loop stops. Remaining angle brackets are
-            ' removed further down.
+            ' The loop is keyed on ">" but cuts from the first "<". When ">" comes first the
+            ' loop stops, and when there is no "<", Remove throws and ends it. Remaining angle
+            ' brackets are removed further down.
             Do While Plot.IndexOf(">") > 0
 
                 Try
+                    If Plot.IndexOf(">") < Plot.IndexOf("<") Then Exit Do
                     Plot = Plot.Remove(Plot.IndexOf("<"), Plot.IndexOf(">") + 1 - Plot.IndexOf("<"))
                 Catch ex As Exception
                     Exit Do
@@ -442,7 +443,7 @@ Partial Public Class FindUtils                                        ' implemen
             Plot = Plot.Replace("&#8220;", """")
             Plot = Plot.Replace("&#8221;", """")
             Plot = Plot.Replace("&#xC1", "A")
-            Plot = Plot.Replace("&#xE1", "i")
+            Plot = Plot.Replace("&#xE1", "a")
             Plot = Plot.Replace("&#xE7", "ח")
             Plot = Plot.Replace("&#xE9", "e")
             Plot = Plot.Replace("&#xED", "i")
@@ -493,7 +494,7 @@ Partial Public Class FindUtils                                        ' implemen
             ' becomes "end.Next".
             Plot = Plot.Replace(vbCrLf, "").Replace(vbLf, "").Replace(vbTab, "").Replace(vbCrLf, "")
             Plot = CleanName(Plot)
-            Plot = Plot.TrimEnd({"L"c, "e"c, "s"c, "s"c})
+            If Plot.EndsWith("Less") Then Plot = Plot.Substring(0, Plot.Length - "Less".Length)
             Return Plot
         End If
 
@@ -597,7 +598,7 @@ Partial Public Class FindUtils                                        ' implemen
 
         End Select
 
-        If RegExMatch.Success Then
+        If RegExMatch IsNot Nothing AndAlso RegExMatch.Success Then
 
             ' The third IMDB pattern has no Runtime group, so the hour-and-minute form is
             ' converted here: "2h 15min" splits into "2h" and "15min", giving 2 * 60 + 15 =
