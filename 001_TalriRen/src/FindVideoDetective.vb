@@ -18,7 +18,10 @@ Public Class FindVideoDetective
         cleanedName = FilmName.Replace("&#34;", "")
         If cleanedName.ToLower.Contains(",el") Then cleanedName = cleanedName.Substring(0, cleanedName.LastIndexOf(","))
         cleanedName = cleanedName.TrimEnd(" ")
+        cleanedName = cleanedName.Replace("%", "%25")
         cleanedName = cleanedName.Replace("&", "%26")
+        cleanedName = cleanedName.Replace("+", "%2B")
+        cleanedName = cleanedName.Replace("#", "%23")
         cleanedName = cleanedName.Replace("'", "%27")
         cleanedName = cleanedName.Replace(":", "%3A")
         If cleanedName.ToLower.Contains("the ") Then cleanedName = cleanedName.ToLower.Replace("the ", "")
@@ -79,8 +82,8 @@ Public Class FindVideoDetective
                 Dim largeur As String = "196"
                 search = search.Replace("""320", """" & largeur)
                 search = search.Replace("""260", """" & hauteur)
-                search = search.Replace("320", largeur)
-                search = search.Replace("260", hauteur)
+                search = search.Replace("width=320", "width=" & largeur)
+                search = search.Replace("height=260", "height=" & hauteur)
                 Dim debut As String = search.Substring(0, search.IndexOf("flashvars"))
                 debut &= "allowfullscreen=""true"" allowscriptaccess=""always"" "
                 search = debut & search.Substring(search.IndexOf("flashvars"), search.Length - search.IndexOf("flashvars"))
