@@ -85,8 +85,8 @@ Public Class FindYahoo
 
       If FoundMovies Then
 
-        ' An empty YahooSearchName2 makes New Uri throw, so the Catch below skips straight to
-        ' YahooAnswer and the second search is not tried.
+        ' FindTheMovieInResults is True only with a non-empty YahooSearchName2; otherwise the
+        ' name search below is tried.
         x = New Uri(YahooSearchName2)
 
         Html = Utils.GetPageAsString(x, "</html>")
@@ -174,7 +174,7 @@ Public Class FindYahoo
 
       End Try
 
-      FindTheMovieInResults = True
+      FindTheMovieInResults = (YahooSearchName2 <> "")
 
     Else
       FindTheMovieInResults = False
@@ -338,7 +338,7 @@ Public Class FindYahoo
             End If
 
             If YahooName.Contains(",") Then
-              YahooName.Substring(0, YahooName.IndexOf(","))
+              YahooName = YahooName.Substring(0, YahooName.IndexOf(","))
             End If
             If Not YahooName.Contains("&#34;") And Utils.AreTheSame(YahooName, MovieTemp.Name.ToLower) And ResultUrl = "" And IsTheSameYear Then
               ResultUrl = PageUrl
@@ -516,7 +516,7 @@ Public Class FindYahoo
 
     Try
       ' Get Poster URL
-      ResultPage = ResultPage.ToLower.Remove(0, ResultPage.ToLower.IndexOf(".jpg") - 200)
+      ResultPage = ResultPage.Remove(0, ResultPage.ToLower.IndexOf(".jpg") - 200)
 
       YahooMoviesName = ResultPage.Substring(ResultPage.ToLower.IndexOf("http:"), ResultPage.ToLower.IndexOf(".jpg") - ResultPage.ToLower.IndexOf("http:"))
       YahooMoviesName = YahooMoviesName & ".jpg"
@@ -524,7 +524,7 @@ Public Class FindYahoo
       ' A URL containing "rating" is not used; the image after "posterlink" is taken instead. Skip
       ' 4 drops "src=" and Offset 1 drops the opening quote.
       If YahooMoviesName.ToLower.Contains("rating") Then
-        ResultPage = ResultPage.ToLower.Remove(0, ResultPage.ToLower.IndexOf("posterlink"))
+        ResultPage = ResultPage.Remove(0, ResultPage.ToLower.IndexOf("posterlink"))
         YahooMoviesName = ToStringBetween(ResultPage, "src=", """", ".jpg", "</a>", "", False, 0, 1, 4)
         YahooMoviesName = YahooMoviesName & ".jpg"
 
