@@ -48,10 +48,11 @@ Public Class FindInNyTimes
         ' unchanged.
         If searchTitle.Contains("#") Then searchTitle = searchName
         If searchTitle.ToLower.Contains(", el") Then searchTitle = searchTitle.Substring(0, searchTitle.LastIndexOf(","))
+        Try
         If unfilm.Year = "" Then
             Year = 0
         Else
-            ' Nothing here catches a non-numeric year, so CInt's exception leaves this method.
+            ' A non-numeric year makes CInt throw, and the Catch below skips the search.
             Year = CInt(unfilm.Year)
         End If
         searchTitle = searchTitle.TrimEnd(" ")
@@ -70,6 +71,8 @@ Public Class FindInNyTimes
             Dim myUri1 As New Uri(searchUrl)
             GetNyTimesFilmInfo(Mvu.GetPageAsString(myUri1, "clipid=e"))
         End If
+        Catch ex As Exception
+        End Try
 
 
         ' The callback runs even when nothing was found, carrying unfilm as it stands.
@@ -225,7 +228,7 @@ Public Class FindInNyTimes
 
 
                 If Not Year = 0 Then
-                    If Mvu.AreTheSame(altmatched, searchName) And equalyear = Year And l_match = "" Then l_match = CrewIMDB
+                    If Mvu.AreTheSame(altmatched, searchName) And equalyear = Year.ToString And l_match = "" Then l_match = CrewIMDB
                 Else
                     If Mvu.AreTheSame(altmatched, searchName) And l_match = "" Then l_match = CrewIMDB
                 End If
@@ -244,12 +247,12 @@ Public Class FindInNyTimes
 
                 altmatched = ""
                 CrewIMDB = ""
-                e = e.Remove(0, e.IndexOf(">movie") + 1)
                 ' With no further ">movie", IndexOf gives -1 and Remove(0, 0) leaves e unchanged,
                 ' which ends the loop.
                 If e = e.Remove(0, e.IndexOf(">movie") + 1) Then
                     Exit For
                 End If
+                e = e.Remove(0, e.IndexOf(">movie") + 1)
 
             Next
 
