@@ -43,7 +43,12 @@ Public Class Hidden
         FdbUpdate.Visible = "TRUE"
         Dim helper As New ViewHelper
         ' The whole table is written after every unhide; if saving throws, the entry stays listed.
-        helper.SaveEncoded(My.Settings.GraphicsPath & "\TalriRen.db", TalriRenDB.FilmsTable)
+        Try
+          helper.SaveEncoded(My.Settings.GraphicsPath & "\TalriRen.db", TalriRenDB.FilmsTable)
+        Catch
+          FdbUpdate.Visible = "FALSE"
+          Throw
+        End Try
         helper.Dispose()
         Me.LstHidden.Items.RemoveAt(Me.LstHidden.SelectedIndex)
       End If
