@@ -360,7 +360,7 @@ Public Class Imdb
         Dim QuoteSingle As String = String.Empty
         Dim Actor As String = String.Empty
         Dim QuotesComplete As String = String.Empty
-        Html = FindUtils.GetHtml(url)
+        Dim Html As String = FindUtils.GetHtml(url)
         Try
             If Html.Contains("quote soda") Then
                 ' Everything before the first quote marker is dropped. If the marker is
@@ -379,7 +379,7 @@ Public Class Imdb
                             ' Only the first bracketed note and the space after it are
                             ' removed. For example, "Go [pause] now": "[" is at 3, "]" at 9,
                             ' so 8 characters are removed, giving "Go now".
-                            If Quote.Contains("[") Then Quote = Quote.Remove(Quote.IndexOf("["), Quote.IndexOf("]") + 2 - Quote.IndexOf("[")).TrimEnd(" "c)
+                            If Quote.Contains("[") Then Quote = Quote.Remove(Quote.IndexOf("["), Math.Min(Quote.IndexOf("]") + 2, Quote.Length) - Quote.IndexOf("[")).TrimEnd(" "c)
                             Quote = FindUtils.CleanName(Quote)
                             Quote = Quote.Replace("&';", """")
                             ' A narrator line empties this block's text, so the search moves
@@ -392,6 +392,7 @@ Public Class Imdb
                             ' When no "<" is found, Remove throws and the loop ends.
                             While Quote.IndexOf(">") > 0
                                 Try
+                                    If Quote.IndexOf(">") < Quote.IndexOf("<") Then Exit While
                                     Quote = Quote.Remove(Quote.IndexOf("<"), Quote.IndexOf(">") + 1 - Quote.IndexOf("<"))
                                 Catch ex As Exception
                                     Exit While
