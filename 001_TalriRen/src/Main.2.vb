@@ -10,7 +10,7 @@ Partial Public Class Main
 #Region "FilmView Interface"
     ''' <summary>
     ''' Rebuilds FilmView for the view named in CmbGenre: each film node gets a "Files" child (index
-    ''' 0) and a "SubTitles" child (index 1), each holding one or two entries. Any failure ends in
+    ''' 0) and a "SubTitles" child after it, each holding one or two entries. Any failure ends in
     ''' the outer Catch, and viewHelper is always disposed.
     ''' </summary>
     Private Sub CmbGenre_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbGenre.SelectedIndexChanged
@@ -39,7 +39,7 @@ Partial Public Class Main
                                 ' into an empty string instead of throwing.
                                 If Not String.IsNullOrEmpty(row.Item("FilmPath").ToString) Then
                                     ' Files must be added before SubTitles, because the later
-                                    ' lines reach them by position as Nodes(0) and Nodes(1).
+                                    ' lines reach Files by position as Nodes(0).
                                     Node.Nodes.Add("Files")
                                     Node.Nodes(0).ForeColor = Color.Gold
                                     Node.Nodes(0).Nodes.Add(row.Item("FilmPath").ToString)
@@ -56,11 +56,11 @@ Partial Public Class Main
                                 Try
                                     If Not String.IsNullOrEmpty(row.FilmSubs) Then
                                         Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(1).ForeColor = Color.Cyan
-                                        Node.Nodes(1).Nodes.Add(row.FilmSubs)
+                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
+                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs)
                                         Try
                                             If Not String.IsNullOrEmpty(row.FilmSubs2) Then
-                                                Node.Nodes(1).Nodes.Add(row.FilmSubs2)
+                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs2)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -80,12 +80,14 @@ Partial Public Class Main
                         Catch ex As Exception
                         End Try
                     Next
-                    ' With no matching rows this indexing throws. The outer Catch then skips the
-                    ' rest, so LblTotal keeps the previous view's count.
-                    FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
-                    ' The last node is scrolled into view first, then selecting node 0 scrolls
-                    ' back to the top.
-                    FilmView.SelectedNode = FilmView.Nodes(0)
+                    ' With no matching rows there is nothing to scroll to or select, so both
+                    ' steps are skipped and LblTotal still shows this view's count.
+                    If FilmView.Nodes.Count > 0 Then
+                        FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
+                        ' The last node is scrolled into view first, then selecting node 0 scrolls
+                        ' back to the top.
+                        FilmView.SelectedNode = FilmView.Nodes(0)
+                    End If
                     ' The sort runs after selection, so the selected node stays the same object
                     ' but may no longer be first.
                     FilmView.Sort()
@@ -115,11 +117,11 @@ Partial Public Class Main
                                 Try
                                     If Not String.IsNullOrEmpty(row.FilmSubs) Then
                                         Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(1).ForeColor = Color.Cyan
-                                        Node.Nodes(1).Nodes.Add(row.FilmSubs)
+                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
+                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs)
                                         Try
                                             If Not String.IsNullOrEmpty(row.FilmSubs2) Then
-                                                Node.Nodes(1).Nodes.Add(row.FilmSubs2)
+                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs2)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -135,8 +137,10 @@ Partial Public Class Main
                         Catch ex As Exception
                         End Try
                     Next
-                    FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
-                    FilmView.SelectedNode = FilmView.Nodes(0)
+                    If FilmView.Nodes.Count > 0 Then
+                        FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
+                        FilmView.SelectedNode = FilmView.Nodes(0)
+                    End If
                     FilmView.Sort()
                     LblTotal.Text = Tr.ToString & " Films"
 
@@ -171,11 +175,11 @@ Partial Public Class Main
                                 Try
                                     If Not String.IsNullOrEmpty(row.Item("FilmSubs").ToString) Then
                                         Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(1).ForeColor = Color.Cyan
-                                        Node.Nodes(1).Nodes.Add(row.Item("FilmSubs").ToString)
+                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
+                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs").ToString)
                                         Try
                                             If Not String.IsNullOrEmpty(row.Item("FilmSubs2").ToString) Then
-                                                Node.Nodes(1).Nodes.Add(row.Item("FilmSubs2").ToString)
+                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs2").ToString)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -191,8 +195,10 @@ Partial Public Class Main
                         Catch ex As Exception
                         End Try
                     Next
-                    FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
-                    FilmView.SelectedNode = FilmView.Nodes(0)
+                    If FilmView.Nodes.Count > 0 Then
+                        FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
+                        FilmView.SelectedNode = FilmView.Nodes(0)
+                    End If
                     LblTotal.Text = Tr.ToString & " Films"
 
                 Case "RECOMMENDED"
@@ -223,11 +229,11 @@ Partial Public Class Main
                                 Try
                                     If Not String.IsNullOrEmpty(row.Item("FilmSubs").ToString) Then
                                         Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(1).ForeColor = Color.Cyan
-                                        Node.Nodes(1).Nodes.Add(row.Item("FilmSubs").ToString)
+                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
+                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs").ToString)
                                         Try
                                             If Not String.IsNullOrEmpty(row.Item("FilmSubs2").ToString) Then
-                                                Node.Nodes(1).Nodes.Add(row.Item("FilmSubs2").ToString)
+                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs2").ToString)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -243,8 +249,10 @@ Partial Public Class Main
                         Catch ex As Exception
                         End Try
                     Next
-                    FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
-                    FilmView.SelectedNode = FilmView.Nodes(0)
+                    If FilmView.Nodes.Count > 0 Then
+                        FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
+                        FilmView.SelectedNode = FilmView.Nodes(0)
+                    End If
                     LblTotal.Text = Tr.ToString & " Films"
 
                 Case "MY RATING"
@@ -273,11 +281,11 @@ Partial Public Class Main
                                 Try
                                     If Not String.IsNullOrEmpty(row.Item("FilmSubs").ToString) Then
                                         Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(1).ForeColor = Color.Cyan
-                                        Node.Nodes(1).Nodes.Add(row.Item("FilmSubs").ToString)
+                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
+                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs").ToString)
                                         Try
                                             If Not String.IsNullOrEmpty(row.Item("FilmSubs2").ToString) Then
-                                                Node.Nodes(1).Nodes.Add(row.Item("FilmSubs2").ToString)
+                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs2").ToString)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -293,8 +301,10 @@ Partial Public Class Main
                         Catch ex As Exception
                         End Try
                     Next
-                    FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
-                    FilmView.SelectedNode = FilmView.Nodes(0)
+                    If FilmView.Nodes.Count > 0 Then
+                        FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
+                        FilmView.SelectedNode = FilmView.Nodes(0)
+                    End If
                     LblTotal.Text = Tr.ToString & " Films"
 
                 Case Else
@@ -323,11 +333,11 @@ Partial Public Class Main
                                 Try
                                     If Not String.IsNullOrEmpty(row.FilmSubs) Then
                                         Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(1).ForeColor = Color.Cyan
-                                        Node.Nodes(1).Nodes.Add(row.FilmSubs)
+                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
+                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs)
                                         Try
                                             If Not String.IsNullOrEmpty(row.FilmSubs2) Then
-                                                Node.Nodes(1).Nodes.Add(row.FilmSubs2)
+                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs2)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -343,8 +353,10 @@ Partial Public Class Main
                         Catch ex As Exception
                         End Try
                     Next
-                    FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
-                    FilmView.SelectedNode = FilmView.Nodes(0)
+                    If FilmView.Nodes.Count > 0 Then
+                        FilmView.Nodes(FilmView.Nodes.Count - 1).EnsureVisible()
+                        FilmView.SelectedNode = FilmView.Nodes(0)
+                    End If
                     FilmView.Sort()
                     LblTotal.Text = Tr.ToString & " Films"
             End Select
@@ -449,6 +461,7 @@ Partial Public Class Main
             ' film whatever child was clicked.
             SemiAuto.names = SearchFrm.Names
             SemiAuto.links = SearchFrm.Links
+            SearchFrm.Dispose()
             SemiAuto.selectedNode = SelectNode
             SemiAuto.ShowDialog(Me)
         Catch ex As Exception
