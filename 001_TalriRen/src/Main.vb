@@ -84,9 +84,9 @@ Partial Public Class Main
     Private Sub GenerateArchitecture()
         Try
             Dim processorIdentifier As String
-            processorIdentifier =
-                Registry.LocalMachine.OpenSubKey("Hardware\Description\System\CentralProcessor\0").GetValue("Identifier").
-                    ToString()
+            Using cpuKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Hardware\Description\System\CentralProcessor\0")
+                processorIdentifier = cpuKey.GetValue("Identifier").ToString()
+            End Using
             If processorIdentifier.Contains("x86") Then
                 Me.Is64Bit = False
             Else
@@ -349,34 +349,52 @@ Partial Public Class Main
         End If
 
         Try
-            ' The film database is copied to a .backup file before it is read, overwriting any
-            ' older backup. A failed copy does not stop the load.
+            ' The film database is copied to a .backup file only after it has been read,
+            ' overwriting any older backup. A failed copy does not stop the load.
             If File.Exists(My.Settings.GraphicsPath & "\TalriRen.db") Then
+                ' Each database load has its own Try. A file that fails to load does not stop the
+                ' files after it.
                 Try
-                    File.Copy(My.Settings.GraphicsPath & "\TalriRen.db",
-                              My.Settings.GraphicsPath & "\TalriRen.db.backup",
-                              True)
-                Catch ex As Exception
+                    h.LoadEncoded(My.Settings.GraphicsPath & "\TalriRen.db", Statics.TalriRenDB.FilmsTable)
+                    Try
+                        File.Copy(My.Settings.GraphicsPath & "\TalriRen.db",
+                                  My.Settings.GraphicsPath & "\TalriRen.db.backup",
+                                  True)
+                    Catch ex As Exception
+                    End Try
+                Catch
                 End Try
-                ' All database loads share one Try. The first file that fails to load skips every
-                ' file after it, and the tables already filled are kept.
-                h.LoadEncoded(My.Settings.GraphicsPath & "\TalriRen.db", Statics.TalriRenDB.FilmsTable)
             End If
             If File.Exists(My.Settings.GraphicsPath & "\Favourits.db") Then
-                h.LoadEncoded(My.Settings.GraphicsPath & "\Favourits.db", Statics.TalriRenDB.Favourits)
+                Try
+                    h.LoadEncoded(My.Settings.GraphicsPath & "\Favourits.db", Statics.TalriRenDB.Favourits)
+                Catch
+                End Try
             End If
             If File.Exists(My.Settings.GraphicsPath & "\Viewed.db") Then
-                h.LoadEncoded(My.Settings.GraphicsPath & "\Viewed.db", Statics.TalriRenDB.Viewed)
+                Try
+                    h.LoadEncoded(My.Settings.GraphicsPath & "\Viewed.db", Statics.TalriRenDB.Viewed)
+                Catch
+                End Try
             End If
             If File.Exists(My.Settings.GraphicsPath & "\Renamed.db") Then
                 ' Renamed.db is read as plain XML, not through LoadEncoded.
-                Rename.DsRenamed.RenamedTable.ReadXml(My.Settings.GraphicsPath & "\Renamed.db")
+                Try
+                    Rename.DsRenamed.RenamedTable.ReadXml(My.Settings.GraphicsPath & "\Renamed.db")
+                Catch
+                End Try
             End If
             If File.Exists(My.Settings.GraphicsPath & "\Directors.db") Then
-                h.LoadEncoded(My.Settings.GraphicsPath & "\Directors.db", Statics.TalriRenDB.Directors)
+                Try
+                    h.LoadEncoded(My.Settings.GraphicsPath & "\Directors.db", Statics.TalriRenDB.Directors)
+                Catch
+                End Try
             End If
             If File.Exists(My.Settings.GraphicsPath & "\Actors.db") Then
-                h.LoadEncoded(My.Settings.GraphicsPath & "\Actors.db", Statics.TalriRenDB.Actors)
+                Try
+                    h.LoadEncoded(My.Settings.GraphicsPath & "\Actors.db", Statics.TalriRenDB.Actors)
+                Catch
+                End Try
             End If
         Catch
         End Try
@@ -646,9 +664,10 @@ Partial Public Class Main
         ' returned.
         If System.IO.File.Exists(Application.StartupPath & "\Update.txt") Then
             ' The date is written and read with the current culture's short date format. If the
-            ' culture changes or the text cannot be parsed, DateTime.Parse throws out of this
-            ' method, which has no Try.
-            Dim updateDate As DateTime = DateTime.Parse(File.ReadAllText(Application.StartupPath & "\Update.txt"))
+            ' culture changes or the text cannot be parsed, the date counts as DateTime.MinValue,
+            ' so an update is due and the file is written again.
+            Dim updateDate As DateTime
+            If Not DateTime.TryParse(File.ReadAllText(Application.StartupPath & "\Update.txt"), updateDate) Then updateDate = DateTime.MinValue
             Dim updateTimeLimit As TimeSpan = TimeSpan.FromDays(14)
             ' The stored value is midnight of the day it was written, so a date written on day d
             ' first allows an update at midnight of day d+14.
