@@ -28,7 +28,7 @@ Public Class Message
             ' With a subject present the body joins with "&", giving "mailto:...?subject=TalriRen -
             ' Error&body=...".
             eMail = eMail & IIf(Subject = "", "?", "&")
-            eMail = eMail & "body=" & Body
+            eMail = eMail & "body=" & Uri.EscapeDataString(Body)
         End If
 
         ' A failure to start the mail client is swallowed, and the caller still exits the
