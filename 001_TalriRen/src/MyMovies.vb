@@ -91,8 +91,8 @@ Public Class MyMovies
                             ' FoundYear must be non-empty and equal Year. A title match with a
                             ' different year moves on to the next result.
                             If Not String.IsNullOrEmpty(FoundYear) AndAlso Year = FoundYear Then IsFound = True
-                        ElseIf Not String.IsNullOrEmpty(WebName) Then
-                            If (FindUtils.AreTheSame(Title, WebName) OrElse FindUtils.AreTheSame(Title.Replace(":", "").Replace("-", ""), WebName.Replace(":", "").Replace("-", ""))) AndAlso (Not FindUtils.Is0OrEmpty(Year) AndAlso Year = FoundYear) Then IsFound = True
+                        ElseIf Not String.IsNullOrEmpty(WebName) AndAlso (FindUtils.AreTheSame(Title, WebName) OrElse FindUtils.AreTheSame(Title.Replace(":", "").Replace("-", ""), WebName.Replace(":", "").Replace("-", ""))) AndAlso (Not FindUtils.Is0OrEmpty(Year) AndAlso Year = FoundYear) Then
+                            IsFound = True
                         ElseIf AlternativeName.Count <> 0 Then
                             For Each f As String In AlternativeName
                                 If FindUtils.AreTheSame(Title, f) OrElse FindUtils.AreTheSame(Title.Replace(":", "").Replace("-", ""), f.Replace(":", "").Replace("-", "")) Then
@@ -106,10 +106,8 @@ Public Class MyMovies
                         'without year
                     ElseIf FindUtils.AreTheSame(Title, SearchName) OrElse FindUtils.AreTheSame(Title.Replace(":", "").Replace("-", ""), SearchName.Replace(":", "").Replace("-", "")) Then 'includes ignore case
                         IsFound = True
-                    ElseIf Not String.IsNullOrEmpty(WebName) Then
-                        If FindUtils.AreTheSame(Title, WebName) OrElse FindUtils.AreTheSame(Title.Replace(":", "").Replace("-", ""), WebName.Replace(":", "").Replace("-", "")) Then
-                            IsFound = True
-                        End If
+                    ElseIf Not String.IsNullOrEmpty(WebName) AndAlso (FindUtils.AreTheSame(Title, WebName) OrElse FindUtils.AreTheSame(Title.Replace(":", "").Replace("-", ""), WebName.Replace(":", "").Replace("-", ""))) Then
+                        IsFound = True
                     ElseIf AlternativeName.Count <> 0 Then
                         For Each f As String In AlternativeName
                             If FindUtils.AreTheSame(Title, f) OrElse FindUtils.AreTheSame(Title.Replace(":", "").Replace("-", ""), f.Replace(":", "").Replace("-", "")) Then
@@ -145,7 +143,7 @@ Public Class MyMovies
             ' lookup.
             Try
                 Dim s = FindUtils.FindUsers(EnumSource.MyMovies, UrlContent)
-                If Not String.IsNullOrEmpty(s) Then myusers = CType(s, Double)
+                If Not String.IsNullOrEmpty(s) Then myusers = Double.Parse(s, System.Globalization.CultureInfo.InvariantCulture)
             Catch
                 myusers = 0
             End Try
