@@ -289,7 +289,7 @@ Public Class Names
 
         If Not String.IsNullOrEmpty(Name) Then
             ' Removes the "{...}" block and trims spaces, so "Title {x}" gives "Title".
-            If Name.IndexOf("}") >= 0 AndAlso (Name.IndexOf("}") + 1) > Name.IndexOf("{") Then
+            If Name.IndexOf("}") >= 0 AndAlso Name.IndexOf("{") >= 0 AndAlso (Name.IndexOf("}") + 1) > Name.IndexOf("{") Then
                 Name = Name.Remove(Name.IndexOf("{"), (Name.IndexOf("}") + 1) - Name.IndexOf("{")).TrimEnd(New Char() {CChar(" ")}).TrimStart(New Char() {CChar(" ")})
             End If
             ' A name starting with "0" loses everything up to its first space, so "01 Title" gives
@@ -353,7 +353,7 @@ Public Class Names
             sName = Name.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
             ' A leading number in a name of several words is always kept as the start of the
             ' title, cut before any "["; emptying sName(0) makes the loop below skip it.
-            If sName.Length <> 1 AndAlso Char.TryParse(sName(0).Substring(0, 1), res) AndAlso Char.IsDigit(res) Then
+            If sName.Length > 1 AndAlso Char.TryParse(sName(0).Substring(0, 1), res) AndAlso Char.IsDigit(res) Then
                 Simplename = sName(0) & " "
                 If Simplename.IndexOf("[") <> -1 Then Simplename = Simplename.Substring(0, Simplename.IndexOf("["))
                 sName(0) = String.Empty
