@@ -110,7 +110,8 @@ Public Class NetFlix
                 ' skip if the year is missing or outside the tolerance.
                 If (Not FindUtils.AreTheSame(title, WebName)) AndAlso (Not FindUtils.AreTheSame(title.Replace(":", "").Replace("-", ""), WebName.Replace(":", "").Replace("-", ""))) OrElse FindUtils.Is0OrEmpty(Year) OrElse (Year <> foundYear AndAlso plusONEyear <> foundYear AndAlso minusONEyear <> foundYear) Then Continue For
                 Return link
-            ElseIf AlternativeName.Count <> 0 Then
+            End If
+            If AlternativeName.Count <> 0 Then
                 For Each f As String In AlternativeName
                     If FindUtils.AreTheSame(title, f) OrElse FindUtils.AreTheSame(title.Replace(":", "").Replace("-", ""), f.Replace(":", "").Replace("-", "")) Then
                         If (Not FindUtils.Is0OrEmpty(Year)) Then
@@ -188,15 +189,14 @@ Public Class NetFlix
         Try
             Dim s = FindUtils.FindUsers(EnumSource.NetFlix, WebSource)
             ' Rounded to two decimals before the 0–5 value is converted to a letter.
-            If Not String.IsNullOrEmpty(s) Then myusers = Math.Round(CType(s, Double), 2)
+            If Not String.IsNullOrEmpty(s) Then myusers = Math.Round(Double.Parse(s, System.Globalization.CultureInfo.InvariantCulture), 2)
         Catch
             myusers = 0
         End Try
         Users = FindUtils.Replace5RatingToLetter(myusers)
 
-        ltask.Wait(span)
         Try
-            Director = ltask.Result
+            If ltask.Wait(span) Then Director = ltask.Result
             Try
                 ' Each index is read in its own Try, so a short list keeps the director name even
                 ' when the other details are missing.
@@ -217,25 +217,22 @@ Public Class NetFlix
         Catch
         End Try
 
-        rtask.Wait(span)
-        If Not IsNothing(rtask.Result) Then
-            If Not rtask.Result.Count.Equals(0) Then
-                ' Element 0 holds the recommendations. Element 1, when present, holds their texts.
-                Recomended = CType(rtask.Result(0), ArrayList)
-                If rtask.Result.Count > 1 Then RecomendedTxt = CType(rtask.Result(1), ArrayList)
+        Try
+            If rtask.Wait(span) AndAlso Not IsNothing(rtask.Result) Then
+                If Not rtask.Result.Count.Equals(0) Then
+                    ' Element 0 holds the recommendations. Element 1, when present, holds their texts.
+                    Recomended = CType(rtask.Result(0), ArrayList)
+                    If rtask.Result.Count > 1 Then RecomendedTxt = CType(rtask.Result(1), ArrayList)
+                End If
             End If
-        End If
+        Catch
+        End Try
 
-        backgroundTask1.Wait(span)
-        Pic = backgroundTask1.Result
-        backgroundTask2.Wait(span)
-        Time = backgroundTask2.Result
-        backgroundTask3.Wait(span)
-        Plot = backgroundTask3.Result
-        backgroundTask4.Wait(span)
-        Genre = backgroundTask4.Result
-        backgroundTask5.Wait(span)
-        Parental = backgroundTask5.Result
+        If backgroundTask1.Wait(span) Then Pic = backgroundTask1.Result
+        If backgroundTask2.Wait(span) Then Time = backgroundTask2.Result
+        If backgroundTask3.Wait(span) Then Plot = backgroundTask3.Result
+        If backgroundTask4.Wait(span) Then Genre = backgroundTask4.Result
+        If backgroundTask5.Wait(span) Then Parental = backgroundTask5.Result
 
         Return True
     End Function
