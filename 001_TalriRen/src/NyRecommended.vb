@@ -27,9 +27,9 @@ Public Class NyRecommended
     ''' image address.
     ''' </summary>
     Public Overrides Sub SearchFilm()
+        Dim RecShow As New ArrayList
         Try
 
-            Dim RecShow As New ArrayList
 
             Dim isGoogleDead As Boolean = FindUtils.IsGoogleDead
             If isGoogleDead = False Then
@@ -118,11 +118,11 @@ Public Class NyRecommended
                 Next
             End If
             ' Only titles that got a poster remain, in the same order as the addresses added to
-            ' Recomended. If anything above throws, the Catch leaves RecomendedTxt unchanged.
+            ' Recomended. If anything above throws, the Catch keeps only the titles matched so far.
             RecomendedTxt = RecShow
 
         Catch ex As Exception
-
+            RecomendedTxt = RecShow
         End Try
     End Sub
 
