@@ -484,12 +484,12 @@ Public Class PhotoStrip
             If loTitle.Contains(":") AndAlso Not SearchName.Contains(":") AndAlso Not loTitle.ToLower.StartsWith(SearchName.ToLower) Then loTitle = loTitle.Remove(0, loTitle.IndexOf(":") + 1).TrimStart(CType(" ", Char))
             If loInfo.Contains(":") AndAlso Not SearchName.Contains(":") AndAlso Not loInfo.ToLower.StartsWith(SearchName.ToLower) Then loInfo = loInfo.Remove(0, loInfo.IndexOf(":") + 1).TrimStart(CType(" ", Char))
             If Not String.IsNullOrEmpty(loTitle) OrElse Not String.IsNullOrEmpty(loInfo) Then
-              ' An empty branch means accept and Else skips the result. The cover test uses
-              ' OrElse, so "cover" rejects a result only when both the text and the link contain
-              ' it. lsUrl is set only for "images a" titles.
-              If (FindUtils.AreContains(loTitle, SearchName) OrElse FindUtils.AreContains(SearchName, loTitle) OrElse ContainsInAlternative(loTitle)) AndAlso (Not loTitle.ToLower.Contains("cover") OrElse Not loLink.ToLower.Contains("cover")) Then
+              ' An empty branch means accept and Else skips the result. The cover test rejects a
+              ' result when either the text or the link contains "cover". lsUrl is set only for
+              ' "images a" titles.
+              If (FindUtils.AreContains(loTitle, SearchName) OrElse FindUtils.AreContains(SearchName, loTitle) OrElse ContainsInAlternative(loTitle)) AndAlso (Not loTitle.ToLower.Contains("cover") AndAlso Not loLink.ToLower.Contains("cover")) Then
               ElseIf Not String.IsNullOrEmpty(lsUrl) AndAlso (FindUtils.AreContains(lsUrl, lsFilm) OrElse ContainsInAlternative(lsUrl)) Then
-              ElseIf (FindUtils.AreContains(loInfo, SearchName) OrElse FindUtils.AreContains(SearchName, loInfo) OrElse ContainsInAlternative(loInfo)) AndAlso (Not loInfo.ToLower.Contains("cover") OrElse Not loLink.ToLower.Contains("cover")) Then
+              ElseIf (FindUtils.AreContains(loInfo, SearchName) OrElse FindUtils.AreContains(SearchName, loInfo) OrElse ContainsInAlternative(loInfo)) AndAlso (Not loInfo.ToLower.Contains("cover") AndAlso Not loLink.ToLower.Contains("cover")) Then
               ElseIf Not String.IsNullOrEmpty(lsUrl) AndAlso (FindUtils.AreContains(lsUrl, lsFilm) OrElse ContainsInAlternative(lsUrl)) Then
               Else
                 Continue For
