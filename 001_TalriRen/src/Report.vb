@@ -4,10 +4,7 @@ Public Class Report
     Private _Utils As Utils = Utils.GetSingleton
 
     Private Sub ButBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButBrowse.Click
-        ' The dialog result is not checked. On Cancel, SelectedPath keeps its earlier value, which
-        ' is empty on first use, and ButSave then falls back to the startup folder.
-        FBD.ShowDialog()
-        TxtPath.Text = FBD.SelectedPath
+        If FBD.ShowDialog() = DialogResult.OK Then TxtPath.Text = FBD.SelectedPath
     End Sub
 
     Private Sub ButSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButSave.Click
@@ -96,7 +93,7 @@ Public Class Report
     Public Sub CreateTextReport(ByVal Path As String, ByVal ReportName As String)
 
         ' Any error not caught per field, such as a missing folder or denied access, ends the
-        ' report silently with no message.
+        ' report and is shown in a message.
         Try
 
             ' The backslash is added so the folder and the file name join correctly. An empty Path
@@ -243,12 +240,12 @@ Public Class Report
                                     ' example "Actor A - Role X", CR LF, "Actor B - Role Y", CR
                                     ' LF, "Actor C - Role Z" gives "Actor A,Actor B,Actor C". With
                                     ' fewer than three lines, or a line without " -", this throws
-                                    ' and nothing at all is written for the column.
+                                    ' and the column is written as padding only.
                                     zzz = ss1(0).TrimStart(Microsoft.VisualBasic.vbLf).Substring(0, ss1(0).TrimStart(Microsoft.VisualBasic.vbLf).IndexOf(" -")) & "," & ss1(1).TrimStart(Microsoft.VisualBasic.vbLf).Substring(0, ss1(1).TrimStart(Microsoft.VisualBasic.vbLf).IndexOf(" -")) & "," & ss1(2).TrimStart(Microsoft.VisualBasic.vbLf).Substring(0, ss1(2).TrimStart(Microsoft.VisualBasic.vbLf).IndexOf(" -"))
                                     textwriter.Write(zzz.PadRight(60))
 
                                 Catch ex As Exception
-
+                                    textwriter.Write("".PadRight(60))
                                 End Try
                             Case "Time"
                                 Try
@@ -294,6 +291,7 @@ Public Class Report
             textwriter.Close()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -325,12 +323,12 @@ Public Class Report
             ' machine. For example, a 1920 px wide screen gives width="1890".
             textwriter.WriteLine("<table width=""" & (System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width - 30).ToString & """ border=""1"" align=""center"">")
             textwriter.WriteLine("<tr bgcolor=""#999999"">")
-            textwriter.WriteLine("</tr>")
 
             ' A report whose only field is Cover is laid out as a gallery of large covers instead
             ' of one row per film. It is written and opened here, and the method returns early.
             If (LstReportFields.Items.Count = 1) AndAlso (LstReportFields.Items(0).ToString = "Cover") Then
 
+                textwriter.WriteLine("</tr>")
                 textwriter.WriteLine("<tr>")
 
                 For i = 0 To TalriRen.Main.FilmView.Nodes.Count - 1
@@ -361,10 +359,13 @@ Public Class Report
                 ' is read.
                 textwriter.Close()
 
-                Dim rpt As New Process()
-                rpt.StartInfo.FileName = _Utils.GetDefaultBrowser
-                rpt.StartInfo.Arguments = """file:///" & Path & ReportName & ".html"""
-                rpt.Start()
+                Try
+                    Dim rpt As New Process()
+                    rpt.StartInfo.FileName = _Utils.GetDefaultBrowser
+                    rpt.StartInfo.Arguments = """file:///" & Path & ReportName & ".html"""
+                    rpt.Start()
+                Catch
+                End Try
 
                 Exit Sub
 
@@ -575,6 +576,7 @@ Public Class Report
             Shell("explorer.exe ""file:///" & Path & ReportName & ".html""", AppWinStyle.MinimizedFocus)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
