@@ -76,6 +76,9 @@ Public Class FilmItalia
                 AndAlso setting.Value.Contains("www.filmitalia.org") Then
                     AlternativeTitle = setting.Key
                     Link = setting.Value
+                    EnglishTitle = String.Empty
+                    FoundYear = String.Empty
+                    FoundOK = False
                     'Trova Anno partendo da AlternativeTitle
                     Try
                         ' The four characters after the space are taken as the year, e.g.
@@ -98,7 +101,9 @@ Public Class FilmItalia
                     If AlternativeTitle.Contains("(") Then
                         ' "Titolo (Title) ..." gives EnglishTitle "Title" and AlternativeTitle
                         ' "Titolo ". This split runs before tag removal.
-                        EnglishTitle = AlternativeTitle.Substring(AlternativeTitle.IndexOf("(") + 1, AlternativeTitle.IndexOf(")") - 1 - AlternativeTitle.IndexOf("("))
+                        If AlternativeTitle.IndexOf(")") > AlternativeTitle.IndexOf("(") Then
+                            EnglishTitle = AlternativeTitle.Substring(AlternativeTitle.IndexOf("(") + 1, AlternativeTitle.IndexOf(")") - 1 - AlternativeTitle.IndexOf("("))
+                        End If
                         AlternativeTitle = AlternativeTitle.Substring(0, AlternativeTitle.IndexOf("("))
                     End If
 
@@ -206,7 +211,8 @@ Public Class FilmItalia
                                     FoundOK = True
                                 End If
                             End If
-                        ElseIf AlternativeName.Count <> 0 Then
+                        End If
+                        If AlternativeName.Count <> 0 Then
                             For Each Name As String In AlternativeName
                                 If FindUtils.AreTheSame(AlternativeTitle, Name) OrElse FindUtils.AreTheSame(AlternativeTitle.Replace(":", "").Replace("-", ""), Name.Replace(":", "").Replace("-", "")) OrElse (String.IsNullOrEmpty(EnglishTitle) AndAlso FindUtils.AreTheSame(EnglishTitle, Name) OrElse FindUtils.AreTheSame(EnglishTitle.Replace(":", "").Replace("-", ""), Name.Replace(":", "").Replace("-", ""))) Then
                                     If Not String.IsNullOrEmpty(FoundYear) AndAlso Year = FoundYear Then
@@ -223,7 +229,8 @@ Public Class FilmItalia
                             If FindUtils.AreTheSame(AlternativeTitle, WebName) OrElse FindUtils.AreTheSame(AlternativeTitle.Replace(":", "").Replace("-", ""), WebName.Replace(":", "").Replace("-", "")) OrElse (String.IsNullOrEmpty(EnglishTitle) AndAlso FindUtils.AreTheSame(EnglishTitle, WebName) OrElse FindUtils.AreTheSame(EnglishTitle.Replace(":", "").Replace("-", ""), WebName.Replace(":", "").Replace("-", ""))) Then
                                 FoundOK = True
                             End If
-                        ElseIf AlternativeName.Count <> 0 Then
+                        End If
+                        If AlternativeName.Count <> 0 Then
                             For Each Name As String In AlternativeName
                                 If FindUtils.AreTheSame(AlternativeTitle, Name) OrElse FindUtils.AreTheSame(AlternativeTitle.Replace(":", "").Replace("-", ""), Name.Replace(":", "").Replace("-", "")) OrElse (String.IsNullOrEmpty(EnglishTitle) AndAlso FindUtils.AreTheSame(EnglishTitle, Name) OrElse FindUtils.AreTheSame(EnglishTitle.Replace(":", "").Replace("-", ""), Name.Replace(":", "").Replace("-", ""))) Then
                                     FoundOK = True
@@ -286,15 +293,10 @@ Public Class FilmItalia
                                                             End Try
                                                         End Function)
         t4.Start()
-        t3.Wait(ts)
-        t2.Wait(ts)
-        t4.Wait(ts)
-        t1.Wait(ts)
-
-        Me.PhotoStrip = t1.Result
-        Me.Time = t3.Result
-        Me.Year = t2.Result
-        Me.Plot = t4.Result
+        If t3.Wait(ts) Then Me.Time = t3.Result
+        If t2.Wait(ts) Then Me.Year = t2.Result
+        If t4.Wait(ts) Then Me.Plot = t4.Result
+        If t1.Wait(ts) Then Me.PhotoStrip = t1.Result
 
     End Sub
 
