@@ -481,10 +481,9 @@ Public Class SoundTrackSE
 
         If IsSeries Then
 
-            ' AndAlso binds tighter than OrElse, so this reads as (name and "original
-            ' television soundtrack") or ("soundtrack" and no "(from"). Any soundtrack title
-            ' without "(from" matches, whatever its name.
-            If (result.Title.ToLower.Contains(OriginalFilmName.ToLower) OrElse result.Title.ToLower.Contains(OriginalFilmName.ToLower.Replace(" the", ""))) AndAlso result.Title.ToLower.Contains("original television soundtrack") OrElse result.Title.ToLower.Contains("soundtrack") AndAlso Not result.Title.ToLower.Contains("(from") Then
+            ' The name must match, together with either "original television soundtrack"
+            ' or "soundtrack" without "(from".
+            If (result.Title.ToLower.Contains(OriginalFilmName.ToLower) OrElse result.Title.ToLower.Contains(OriginalFilmName.ToLower.Replace(" the", ""))) AndAlso (result.Title.ToLower.Contains("original television soundtrack") OrElse result.Title.ToLower.Contains("soundtrack") AndAlso Not result.Title.ToLower.Contains("(from")) Then
 
                 ' Only the first MP3 match fills _MPLink. Every other match, including later
                 ' MP3 ones, overwrites _AudioLink, so the last match wins there.
@@ -493,17 +492,17 @@ Public Class SoundTrackSE
                 Else
                     _AudioLink = FinalLink
                 End If
-            ElseIf (result.Title.ToLower.Contains(OriginalFilmName.ToLower) OrElse result.Title.ToLower.Contains(OriginalFilmName.ToLower.Replace(" the", ""))) AndAlso result.Title.ToLower.Contains("original television soundtrack") OrElse result.Title.ToLower.Contains("soundtrack") AndAlso Not result.Title.ToLower.Contains("(from") Then
+            ElseIf (result.Title.ToLower.Contains(OriginalFilmName.ToLower) OrElse result.Title.ToLower.Contains(OriginalFilmName.ToLower.Replace(" the", ""))) AndAlso (result.Title.ToLower.Contains("original television soundtrack") OrElse result.Title.ToLower.Contains("soundtrack") AndAlso Not result.Title.ToLower.Contains("(from")) Then
                 _AudioLink = FinalLink
 
-            ElseIf (result.TitleInfo.ToLower.Contains(OriginalFilmName.ToLower) OrElse result.TitleInfo.ToLower.Contains(OriginalFilmName.ToLower.Replace(" the", ""))) AndAlso result.TitleInfo.ToLower.Contains("original television soundtrack") OrElse result.TitleInfo.ToLower.Contains("soundtrack") AndAlso Not result.Title.ToLower.Contains("(from") Then
+            ElseIf (result.TitleInfo.ToLower.Contains(OriginalFilmName.ToLower) OrElse result.TitleInfo.ToLower.Contains(OriginalFilmName.ToLower.Replace(" the", ""))) AndAlso (result.TitleInfo.ToLower.Contains("original television soundtrack") OrElse result.TitleInfo.ToLower.Contains("soundtrack") AndAlso Not result.Title.ToLower.Contains("(from")) Then
                 If String.IsNullOrEmpty(_MPLink) AndAlso result.isMP3 Then
                     _MPLink = FinalLink
                 Else
                     _AudioLink = FinalLink
                 End If
 
-            ElseIf FindUtils.AreTheSame(result.Title.ToLower, OriginalFilmName.ToLower) AndAlso String.IsNullOrEmpty(FinalLink) Then
+            ElseIf FindUtils.AreTheSame(result.Title.ToLower, OriginalFilmName.ToLower) AndAlso Not String.IsNullOrEmpty(FinalLink) Then
                 If String.IsNullOrEmpty(_MPLink) AndAlso result.isMP3 Then
                     _MPLink = FinalLink
                 Else
