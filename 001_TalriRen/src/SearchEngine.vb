@@ -107,8 +107,8 @@ Public Class SearchEngine
 
     ''' <summary>
     ''' Order matters. The ",el" cut runs before commas become %2C, and the symbol escapes run
-    ''' before spaces become "+". Example: "Amelie &amp; Co " gives "amelie+%26+co". "%" and "+" are
-    ''' not escaped, so a literal "+" in a title reaches the URL unchanged.
+    ''' before spaces become "+". Example: "Amelie &amp; Co " gives "amelie+%26+co". "%" is escaped
+    ''' first and a "+" in the title before the spaces, so neither reaches the URL unchanged.
     ''' </summary>
     Friend Overridable Function ReplaceSymbolsAndFixName(ByVal FilmName As String) As String
         FilmName = FilmName.Replace("&#34;", "")
@@ -122,6 +122,7 @@ Public Class SearchEngine
             End Try
         End If
         FilmName = FilmName.TrimEnd(" "c)
+        FilmName = FilmName.Replace("%", "%25")
         FilmName = FilmName.Replace("&", "%26")
         FilmName = FilmName.Replace("$", "%24")
         FilmName = FilmName.Replace("'", "%27")
@@ -133,19 +134,20 @@ Public Class SearchEngine
         FilmName = FilmName.Replace(" 1/2", " " & ChrW(189))
         FilmName = FilmName.Replace(") -", "")
 
-        If FilmName.Contains(", The") Then
-            FilmName = "The " & FilmName.Substring(0, FilmName.IndexOf((", The")))
+        If FilmName.EndsWith("%2C the") Then
+            FilmName = "the " & FilmName.Substring(0, FilmName.IndexOf(("%2C the")))
         End If
         If FilmName.StartsWith("'") Then
             FilmName = FilmName.Remove(0, 1)
         End If
+        FilmName = FilmName.Replace("+", "%2B")
         FilmName = FilmName.Replace(" ", "+")
         Return FilmName
     End Function
 
     ''' <summary>
     ''' Reverses the escapes of ReplaceSymbolsAndFixName, but not its lowercasing, trimming or cuts.
-    ''' A "+" that was in the title also comes back as a space.
+    ''' A "+" that was in the title comes back as "+".
     ''' </summary>
     Friend Overridable Function ReplaceToSymbols(ByVal FilmName As String) As String
         FilmName = FilmName.Replace("%26", "&")
@@ -156,6 +158,8 @@ Public Class SearchEngine
         FilmName = FilmName.Replace("%2C", ",")
         FilmName = FilmName.Replace(" " & ChrW(189), " 1/2")
         FilmName = FilmName.Replace("+", " ")
+        FilmName = FilmName.Replace("%2B", "+")
+        FilmName = FilmName.Replace("%25", "%")
         Return FilmName
     End Function
 
@@ -235,7 +239,7 @@ Public Class SearchEngine
     Public Function RemoveYearFromName(ByVal filmName As String) As String
         ' Cuts at the first underscore, not at the one before the year. Example: "Alien_1979"
         ' gives "Alien".
-        If filmName.Contains("_19") OrElse filmName.Contains("_19") Then
+        If filmName.Contains("_19") OrElse filmName.Contains("_20") Then
             filmName = filmName.Substring(0, filmName.IndexOf("_"))
         End If
         Return filmName
@@ -294,7 +298,7 @@ Public Class SearchEngine
     End Sub
 
     ''' <summary>
-    ''' Tries SearchName first, then WebName, then every alternative name. Each pass downloads a
+    ''' Tries SearchName first, then WebName, then each alternative name until one gives a link. Each pass downloads a
     ''' page and runs FindLink, which overwrites Link. Any exception ends the whole search silently,
     ''' and Link keeps whatever it held.
     ''' </summary>
@@ -359,8 +363,7 @@ Public Class SearchEngine
                 FindLink(source)
             End If
 
-            ' The loop does not stop on a match. Link ends with the result of the last alternative
-            ' name tried.
+            ' The loop stops on the first alternative name that gives a link.
             If String.IsNullOrEmpty(Link) AndAlso AlternativeName.Count <> 0 Then
                 For Each filmName As String In AlternativeName
                     name = GetFilmNameForSearch(source, filmName)
@@ -385,6 +388,7 @@ Public Class SearchEngine
                         End Try
                     End If
                     FindLink(source)
+                    If Not String.IsNullOrEmpty(Link) Then Exit For
                 Next
             End If
 
