@@ -46,18 +46,20 @@ Public Class SearchMovie
                     Exit Sub
                 End If
             ElseIf RadBoxOffice.Checked = True Then
-                If Not String.IsNullOrEmpty(TxtBoxOffice.Text) Then
+                If Not String.IsNullOrEmpty(TxtBoxOffice.Text) AndAlso IsNumeric(TxtBoxOffice.Text) Then
                     .Nodes.Clear()
                     GetResults("US", TxtBoxOffice.Text)
                 Else
+                    If Not String.IsNullOrEmpty(TxtBoxOffice.Text) Then MessageBox.Show("The box office value must be a number.")
                     ButSearch.Enabled = True
                     Exit Sub
                 End If
             ElseIf RadTime.Checked = True Then
-                If Not String.IsNullOrEmpty(TxtTime.Text) Then
+                If Not String.IsNullOrEmpty(TxtTime.Text) AndAlso IsNumeric(TxtTime.Text) Then
                     .Nodes.Clear()
                     GetResults("Time", TxtTime.Text)
                 Else
+                    If Not String.IsNullOrEmpty(TxtTime.Text) Then MessageBox.Show("The running time must be a number.")
                     ButSearch.Enabled = True
                     Exit Sub
                 End If
