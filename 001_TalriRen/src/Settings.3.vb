@@ -40,7 +40,7 @@ Partial Public Class Settings
     ''' transparent BackColor. If the dialog is cancelled, ctrl keeps its colour.
     ''' </summary>
     Private Sub SelectColor(ByRef ctrl As Control)
-        ColorPicker.Color = Label1.BackColor
+        ColorPicker.Color = ctrl.BackColor
         ColorPicker.FullOpen = True
 
         If ColorPicker.ShowDialog = DialogResult.OK Then
@@ -177,17 +177,15 @@ Partial Public Class Settings
     Private Sub ButBrowseBG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButBrowseBG.Click
         Dim BGexists As String
         Try
-            ' With no "/" in the path, LastIndexOf returns -1 and Substring throws. The Catch then
+            ' With no "/" or "\" in the path, LastIndexOfAny returns -1 and Substring throws. The Catch then
             ' leaves InitialDirectory as it was. For example, "C:/img/bg.jpg" gives "C:/img".
-            BGexists = My.Settings.BGPath.Substring(0, My.Settings.BGPath.LastIndexOf("/"))
+            BGexists = My.Settings.BGPath.Substring(0, My.Settings.BGPath.LastIndexOfAny(New Char() {"/"c, "\"c}))
             OFD.InitialDirectory = BGexists
         Catch ex As Exception
         End Try
 
-        ' The dialog result is not checked, so on Cancel TxtBGPath takes whatever OFD.FileName
-        ' already holds.
-        OFD.ShowDialog()
-        TxtBGPath.Text = OFD.FileName
+        ' On Cancel the text box keeps its current value.
+        If OFD.ShowDialog() = DialogResult.OK Then TxtBGPath.Text = OFD.FileName
         BGexists = Nothing
     End Sub
 #End Region
