@@ -71,8 +71,8 @@ Public Class SoundTrack
                             ListBox1.Items.Add(arr(0))
                             ' Links is kept parallel to ListBox1.Items, so a track's link has
                             ' the same index as its name.
-                            Links.Add(arr(1))
-                            If Not String.IsNullOrEmpty(arr(1)) Then
+                            Links.Add(If(arr.Length > 1, arr(1), String.Empty))
+                            If arr.Length > 1 AndAlso Not String.IsNullOrEmpty(arr(1)) Then
                                 Show = True
                             End If
                         Catch ex As Exception
@@ -133,7 +133,9 @@ Public Class SoundTrack
                 Dim LaChaine As String = ListBox1.SelectedItem.ToString
                 ' Keeps the text from two characters after the first "."; for "12. Main
                 ' Title", IndexOf gives 2, so the copy starts at index 4: "Main Title".
-                LaChaine = LaChaine.Substring(LaChaine.IndexOf(".") + 2, LaChaine.Length - (LaChaine.IndexOf(".") + 2))
+                If LaChaine.IndexOf(".") >= 0 Then
+                    LaChaine = LaChaine.Substring(LaChaine.IndexOf(".") + 2, LaChaine.Length - (LaChaine.IndexOf(".") + 2))
+                End If
                 My.Computer.Clipboard.SetText(LaChaine)
             Catch ex As Exception
             End Try
