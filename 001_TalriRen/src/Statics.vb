@@ -87,7 +87,9 @@ Module Statics
                             System.Windows.Forms.Application.DoEvents()
 
                             Using ms As New MemoryStream(w.DownloadData(ImageURL))
-                                pb.Image = Bitmap.FromStream(CType(ms, Stream))
+                                Using img As Image = Bitmap.FromStream(CType(ms, Stream))
+                                    pb.Image = New Bitmap(img)
+                                End Using
                             End Using
 
                             Succeed = True
@@ -101,7 +103,13 @@ Module Statics
                             ' The second attempt gives up after 10 000 ms (10 s).
                             req.Timeout = 10000
                             tmpresult = req.GetResponse()
-                            pb.Image = Bitmap.FromStream(tmpresult.GetResponseStream())
+                            Try
+                                Using img As Image = Bitmap.FromStream(tmpresult.GetResponseStream())
+                                    pb.Image = New Bitmap(img)
+                                End Using
+                            Finally
+                                tmpresult.Close()
+                            End Try
                             Succeed = True
 
                         Catch f As Exception
@@ -118,12 +126,16 @@ Module Statics
                                     w.UseDefaultCredentials = True
                                     System.Windows.Forms.Application.DoEvents()
                                     Dim stream As Stream = w.OpenRead(ImageURL)
-                                    pb.Image = Bitmap.FromStream(stream)
-
-                                    If stream IsNot Nothing Then
-                                        stream.Close()
-                                        stream.Dispose()
-                                    End If
+                                    Try
+                                        Using img As Image = Bitmap.FromStream(stream)
+                                            pb.Image = New Bitmap(img)
+                                        End Using
+                                    Finally
+                                        If stream IsNot Nothing Then
+                                            stream.Close()
+                                            stream.Dispose()
+                                        End If
+                                    End Try
 
                                     pb.Refresh()
                                     Succeed = True
@@ -205,10 +217,11 @@ Module Statics
     ''' every attempt fails it returns Nothing, so that no placeholder is saved in its place.
     ''' </summary>
     Public Function LoadWebImage(ByVal ImageURL As String) As Image
-        Dim pb As New PictureBox
-        Dim succeed As Boolean
-        LoadWebImageToPictureBox(pb, ImageURL, False, succeed)
-        If succeed Then Return pb.Image
+        Using pb As New PictureBox
+            Dim succeed As Boolean
+            LoadWebImageToPictureBox(pb, ImageURL, False, succeed)
+            If succeed Then Return pb.Image
+        End Using
         Return Nothing
     End Function
 
@@ -221,6 +234,12 @@ Module Statics
             Dim pb As New PictureBox
             Dim ret As Boolean = True
             LoadWebImageToPictureBox(pb, Url, False, ret, , False)
+
+            If pb.Image IsNot Nothing Then
+                pb.Image.Dispose()
+            End If
+
+            pb.Dispose()
 
             If ret Then
                 Return True
