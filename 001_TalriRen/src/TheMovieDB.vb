@@ -448,9 +448,9 @@ Public Class TheMovieDB
         For Each Genre_ As MovieGenre In genres
             GeneralGenre = GeneralGenre & Genre_.name & "/"
         Next
-        ' With no genres and no slash already in GeneralGenre, IndexOf returns -1 and Substring
-        ' throws.
-        Genre = GeneralGenre.Substring(0, GeneralGenre.IndexOf("/"))
+        ' With no genres and no slash already in GeneralGenre, IndexOf returns -1 and Genre is
+        ' left as it is.
+        If GeneralGenre.IndexOf("/") >= 0 Then Genre = GeneralGenre.Substring(0, GeneralGenre.IndexOf("/"))
         GeneralGenre = GeneralGenre.TrimEnd("/"c)
     End Sub
 
