@@ -82,9 +82,15 @@ Public Class Twitter
         ' Disabled first so each enable shows the prompt only once.
         Timer2.Enabled = False
         Dim f As New EnterPin
+        My.Settings.PIN = ""
         f.ShowDialog()
+        If String.IsNullOrEmpty(My.Settings.PIN) Then Return
         ' Reads the PIN from My.Settings.PIN, so EnterPin must store it there before closing.
-        tokenResponse2 = OAuthUtility.GetAccessToken(My.Settings.ConsumerKey, My.Settings.ConsumerSecret, tokenResponse.Token, My.Settings.PIN)
+        Try
+            tokenResponse2 = OAuthUtility.GetAccessToken(My.Settings.ConsumerKey, My.Settings.ConsumerSecret, tokenResponse.Token, My.Settings.PIN)
+        Catch ex As Exception
+            Return
+        End Try
         My.Settings.AccessToken = tokenResponse2.Token
         My.Settings.AccessTokenSecret = tokenResponse2.TokenSecret
         ' Saved so later posts skip the sign-in.
