@@ -16,8 +16,8 @@ Partial Public Class Utils
     ''' 0, which is used as is. isNext picks the forward or the backward page rule.
     ''' </summary>
     Sub LoadMiniPics(StartIndex As Integer, From As EnumDB, isNext As Boolean)
-        ' Any exception outside the per-film Try ends the method silently. This covers a failed
-        ' lookup, an index past Films, or a faulted task's Result. When that happens, slot
+        ' Any exception outside the per-film Try ends the method silently. This covers an
+        ' index past Films. When that happens, slot
         ' visibility and Main.StartIndex are left unchanged.
         Try
 
@@ -103,7 +103,7 @@ Partial Public Class Utils
                 If StartIndex + 30 > Films.Count Then
                     SNumberOf = Films.Count - 1
                 Else
-                    SNumberOf = StartIndex + 29
+                    SNumberOf = Math.Max(StartIndex - 1, 0) + 29
                 End If
 
                 ' Converts to zero-based. 0 is kept so the first page never indexes at -1.
@@ -112,20 +112,20 @@ Partial Public Class Utils
                 End If
             Else
                 ' Going back, this branch wraps to the last partial page when stepping back would
-                ' pass the first film or Main.POver is set. Example: 95 films gives 95 - 95 Mod 30
-                ' + 1 = 91. That becomes zero-based 90 with SNumberOf 94, so five films are
+                ' pass the first film or Main.POver is set. Example: 95 films gives 95 - 94 Mod 30
+                ' = 91. That becomes zero-based 90 with SNumberOf 94, so five films are
                 ' loaded.
                 If StartIndex - 30 < 0 OrElse Main.POver Then
                     ' StartIndex 1 is the first page, so it stays there instead of wrapping.
                     If StartIndex <> 1 Then
-                        StartIndex = Films.Count - Films.Count Mod 30 + 1
+                        StartIndex = Films.Count - (Films.Count - 1) Mod 30
 
                         SNumberOf = Films.Count - 1
                     Else
-                        SNumberOf = StartIndex + 29
+                        SNumberOf = Math.Min(StartIndex + 28, Films.Count - 1)
                     End If
                 Else
-                    SNumberOf = StartIndex + 30
+                    SNumberOf = Math.Min(StartIndex + 28, Films.Count - 1)
                 End If
 
                 If StartIndex <> 0 Then
@@ -138,6 +138,7 @@ Partial Public Class Utils
             Dim _tmp_Films As New ArrayList()
 
             For i As Integer = StartIndex To SNumberOf
+                Try
                 Select Case From
                     Case EnumDB.Current
                         FilmName = Statics.TalriRenDB.FilmsTable.FindByFilmName(Films.Item(i)).FilmName
@@ -146,6 +147,9 @@ Partial Public Class Utils
                     Case EnumDB.Viewed
                         FilmName = Statics.TalriRenDB.Viewed.FindByFilmName(Films.Item(i)).FilmName
                 End Select
+                Catch ex As Exception
+                    FilmName = String.Empty
+                End Try
 
                 ' The name is added before its task is created, so slot n's lambda always finds
                 ' element n.
@@ -337,72 +341,72 @@ Partial Public Class Utils
                     Application.DoEvents()
                 Loop
                 ' Only the returned picture's Image is copied into the form's slot. If the task
-                ' faulted, Result throws, the outer Catch ends the method, and later slots stay
-                ' unassigned.
-                Main.APic1.Image = ArtPic1.Result.Image
+                ' faulted, the slot keeps its previous Image, and later slots are still
+                ' assigned.
+                If Not ArtPic1.IsFaulted Then Main.APic1.Image = ArtPic1.Result.Image
             End If
 
             If Not IsNothing(ArtPic2) Then
                 Do Until ArtPic2.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.APic2.Image = ArtPic2.Result.Image
+                If Not ArtPic2.IsFaulted Then Main.APic2.Image = ArtPic2.Result.Image
             End If
 
             If Not IsNothing(ArtPic3) Then
                 Do Until ArtPic3.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.APic3.Image = ArtPic3.Result.Image
+                If Not ArtPic3.IsFaulted Then Main.APic3.Image = ArtPic3.Result.Image
             End If
 
             If Not IsNothing(ArtPic4) Then
                 Do Until ArtPic4.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.APic4.Image = ArtPic4.Result.Image
+                If Not ArtPic4.IsFaulted Then Main.APic4.Image = ArtPic4.Result.Image
             End If
 
             If Not IsNothing(ArtPic5) Then
                 Do Until ArtPic5.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.APic5.Image = ArtPic5.Result.Image
+                If Not ArtPic5.IsFaulted Then Main.APic5.Image = ArtPic5.Result.Image
             End If
 
             If Not IsNothing(ArtPic6) Then
                 Do Until ArtPic6.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.APic6.Image = ArtPic6.Result.Image
+                If Not ArtPic6.IsFaulted Then Main.APic6.Image = ArtPic6.Result.Image
             End If
 
             If Not IsNothing(ArtPic7) Then
                 Do Until ArtPic7.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.APic7.Image = ArtPic7.Result.Image
+                If Not ArtPic7.IsFaulted Then Main.APic7.Image = ArtPic7.Result.Image
             End If
 
             If Not IsNothing(ArtPic8) Then
                 Do Until ArtPic8.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.APic8.Image = ArtPic8.Result.Image
+                If Not ArtPic8.IsFaulted Then Main.APic8.Image = ArtPic8.Result.Image
             End If
 
             If Not IsNothing(ArtPic9) Then
                 Do Until ArtPic9.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.APic9.Image = ArtPic9.Result.Image
+                If Not ArtPic9.IsFaulted Then Main.APic9.Image = ArtPic9.Result.Image
             End If
 
             If Not IsNothing(ArtPic10) Then
                 Do Until ArtPic10.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.APic10.Image = ArtPic10.Result.Image
+                If Not ArtPic10.IsFaulted Then Main.APic10.Image = ArtPic10.Result.Image
             End If
 
             ' ArtPic11 to ArtPic20 fill the second row, BPic1 to BPic10.
@@ -410,70 +414,70 @@ Partial Public Class Utils
                 Do Until ArtPic11.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.BPic1.Image = ArtPic11.Result.Image
+                If Not ArtPic11.IsFaulted Then Main.BPic1.Image = ArtPic11.Result.Image
             End If
 
             If Not IsNothing(ArtPic12) Then
                 Do Until ArtPic12.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.BPic2.Image = ArtPic12.Result.Image
+                If Not ArtPic12.IsFaulted Then Main.BPic2.Image = ArtPic12.Result.Image
             End If
 
             If Not IsNothing(ArtPic13) Then
                 Do Until ArtPic13.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.BPic3.Image = ArtPic13.Result.Image
+                If Not ArtPic13.IsFaulted Then Main.BPic3.Image = ArtPic13.Result.Image
             End If
 
             If Not IsNothing(ArtPic14) Then
                 Do Until ArtPic14.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.BPic4.Image = ArtPic14.Result.Image
+                If Not ArtPic14.IsFaulted Then Main.BPic4.Image = ArtPic14.Result.Image
             End If
 
             If Not IsNothing(ArtPic15) Then
                 Do Until ArtPic15.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.BPic5.Image = ArtPic15.Result.Image
+                If Not ArtPic15.IsFaulted Then Main.BPic5.Image = ArtPic15.Result.Image
             End If
 
             If Not IsNothing(ArtPic16) Then
                 Do Until ArtPic16.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.BPic6.Image = ArtPic16.Result.Image
+                If Not ArtPic16.IsFaulted Then Main.BPic6.Image = ArtPic16.Result.Image
             End If
 
             If Not IsNothing(ArtPic17) Then
                 Do Until ArtPic17.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.BPic7.Image = ArtPic17.Result.Image
+                If Not ArtPic17.IsFaulted Then Main.BPic7.Image = ArtPic17.Result.Image
             End If
 
             If Not IsNothing(ArtPic18) Then
                 Do Until ArtPic18.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.BPic8.Image = ArtPic18.Result.Image
+                If Not ArtPic18.IsFaulted Then Main.BPic8.Image = ArtPic18.Result.Image
             End If
 
             If Not IsNothing(ArtPic19) Then
                 Do Until ArtPic19.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.BPic9.Image = ArtPic19.Result.Image
+                If Not ArtPic19.IsFaulted Then Main.BPic9.Image = ArtPic19.Result.Image
             End If
 
             If Not IsNothing(ArtPic20) Then
                 Do Until ArtPic20.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.BPic10.Image = ArtPic20.Result.Image
+                If Not ArtPic20.IsFaulted Then Main.BPic10.Image = ArtPic20.Result.Image
             End If
 
             ' ArtPic21 to ArtPic30 fill the third row, CPic1 to CPic10.
@@ -481,70 +485,70 @@ Partial Public Class Utils
                 Do Until ArtPic21.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.CPic1.Image = ArtPic21.Result.Image
+                If Not ArtPic21.IsFaulted Then Main.CPic1.Image = ArtPic21.Result.Image
             End If
 
             If Not IsNothing(ArtPic22) Then
                 Do Until ArtPic22.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.CPic2.Image = ArtPic22.Result.Image
+                If Not ArtPic22.IsFaulted Then Main.CPic2.Image = ArtPic22.Result.Image
             End If
 
             If Not IsNothing(ArtPic23) Then
                 Do Until ArtPic23.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.CPic3.Image = ArtPic23.Result.Image
+                If Not ArtPic23.IsFaulted Then Main.CPic3.Image = ArtPic23.Result.Image
             End If
 
             If Not IsNothing(ArtPic24) Then
                 Do Until ArtPic24.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.CPic4.Image = ArtPic24.Result.Image
+                If Not ArtPic24.IsFaulted Then Main.CPic4.Image = ArtPic24.Result.Image
             End If
 
             If Not IsNothing(ArtPic25) Then
                 Do Until ArtPic25.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.CPic5.Image = ArtPic25.Result.Image
+                If Not ArtPic25.IsFaulted Then Main.CPic5.Image = ArtPic25.Result.Image
             End If
 
             If Not IsNothing(ArtPic26) Then
                 Do Until ArtPic26.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.CPic6.Image = ArtPic26.Result.Image
+                If Not ArtPic26.IsFaulted Then Main.CPic6.Image = ArtPic26.Result.Image
             End If
 
             If Not IsNothing(ArtPic27) Then
                 Do Until ArtPic27.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.CPic7.Image = ArtPic27.Result.Image
+                If Not ArtPic27.IsFaulted Then Main.CPic7.Image = ArtPic27.Result.Image
             End If
 
             If Not IsNothing(ArtPic28) Then
                 Do Until ArtPic28.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.CPic8.Image = ArtPic28.Result.Image
+                If Not ArtPic28.IsFaulted Then Main.CPic8.Image = ArtPic28.Result.Image
             End If
 
             If Not IsNothing(ArtPic29) Then
                 Do Until ArtPic29.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.CPic9.Image = ArtPic29.Result.Image
+                If Not ArtPic29.IsFaulted Then Main.CPic9.Image = ArtPic29.Result.Image
             End If
 
             If Not IsNothing(ArtPic30) Then
                 Do Until ArtPic30.IsCompleted = True
                     Application.DoEvents()
                 Loop
-                Main.CPic10.Image = ArtPic30.Result.Image
+                If Not ArtPic30.IsFaulted Then Main.CPic10.Image = ArtPic30.Result.Image
             End If
 
             ' Lets pending messages, including repaints from the image assignments, run before
@@ -562,7 +566,7 @@ Partial Public Class Utils
                     Main.CustomPanel1.Visible = False
                 End If
             Else
-                ' Backward pages resize the slots only when the range is shorter than thirty, as
+                ' Backward pages resize the slots when the range holds thirty films or fewer, as
                 ' on the wrapped last page. Otherwise the visibility from the previous call stays
                 ' as it was.
                 If SNumberOf - StartIndex < 30 Then
