@@ -196,18 +196,18 @@ Partial Public Class Utils
         Try
             If Not String.IsNullOrEmpty(Gold) Then
                 Dim TmpGold As String = Gold.Substring(Gold.Length - 1, 1)
-                ' Only the last character decides on a half star, and a lone "5" counts as whole.
+                ' Only the last character decides on a half star, and a lone digit counts as whole.
                 ' In every branch gold, half and grey add up to 10 for a value from 0 to 10, e.g.
                 ' "3" gives 3 gold and 7 grey. A value CInt cannot convert throws before any star
                 ' is drawn.
-                If CInt(TmpGold) > 5 Then
+                If CInt(TmpGold) > 5 AndAlso Gold.Length <> 1 Then
                     LoadMiniStars("Gold", CInt(Gold) - 1)
                     LoadMiniStars("Half", 1)
                     LoadMiniStars("Gray", 10 - CInt(Gold))
                 ElseIf CInt(TmpGold) = 5 AndAlso Gold.Length <> 1 Then
-                    LoadMiniStars("Gold", CInt(Gold) - 1)
+                    LoadMiniStars("Gold", CInt(Int(CDbl(Gold))))
                     LoadMiniStars("Half", 1)
-                    LoadMiniStars("Gray", 10 - CInt(Gold))
+                    LoadMiniStars("Gray", 9 - CInt(Int(CDbl(Gold))))
                 Else
                     LoadMiniStars("Gold", CInt(Gold))
                     LoadMiniStars("Gray", 10 - CInt(Gold))
