@@ -41,7 +41,7 @@ Partial Public Class Utils
                                           ' rejected by PathInFolder is dropped by the Catch like
                                           ' any other failure.
                                           Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + Actors(0).ActorName + 1.ToString + ".jpg")
-                                          Using bmp As New Bitmap(Statics.LoadWebImage(Actors(0).ActorKnown(0)))
+                                          Using src As Image = Statics.LoadWebImage(Actors(0).ActorKnown(0)), bmp As New Bitmap(src)
                                               bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                               bmp.Dispose()
                                           End Using
@@ -57,7 +57,7 @@ Partial Public Class Utils
                                   Try
                                       If Not String.IsNullOrEmpty(Actors(0).ActorKnown(1)) Then
                                           Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + Actors(0).ActorName + 2.ToString + ".jpg")
-                                          Using bmp As New Bitmap(Statics.LoadWebImage(Actors(0).ActorKnown(1)))
+                                          Using src As Image = Statics.LoadWebImage(Actors(0).ActorKnown(1)), bmp As New Bitmap(src)
                                               bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                               bmp.Dispose()
                                           End Using
@@ -73,7 +73,7 @@ Partial Public Class Utils
                                    Try
                                        If Not String.IsNullOrEmpty(Actors(0).ActorKnown(2)) Then
                                            Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + Actors(0).ActorName + 3.ToString + ".jpg")
-                                           Using bmp As New Bitmap(Statics.LoadWebImage(Actors(0).ActorKnown(2)))
+                                           Using src As Image = Statics.LoadWebImage(Actors(0).ActorKnown(2)), bmp As New Bitmap(src)
                                                bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                bmp.Dispose()
                                            End Using
@@ -88,7 +88,7 @@ Partial Public Class Utils
                                    Try
                                        If Not String.IsNullOrEmpty(Actors(0).ActorKnown(3)) Then
                                            Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + Actors(0).ActorName + 4.ToString + ".jpg")
-                                           Using bmp As New Bitmap(Statics.LoadWebImage(Actors(0).ActorKnown(3)))
+                                           Using src As Image = Statics.LoadWebImage(Actors(0).ActorKnown(3)), bmp As New Bitmap(src)
                                                bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                bmp.Dispose()
                                            End Using
@@ -110,7 +110,7 @@ Partial Public Class Utils
                                           Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + CType(Actors(1), Actor).ActorName + 1.ToString + ".jpg")
                                           Using ImgActor As New PictureBox
                                               Statics.LoadWebImageToPictureBox(ImgActor, CStr(CType(Actors(1), Actor).ActorKnown(0)), False, False, "", False, False)
-                                              Using bmp As New Bitmap(ImgActor.Image)
+                                              Using src As Image = ImgActor.Image, bmp As New Bitmap(src)
                                                   bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                   bmp.Dispose()
                                               End Using
@@ -128,7 +128,7 @@ Partial Public Class Utils
                                           Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + CType(Actors(1), Actor).ActorName + 2.ToString + ".jpg")
                                           Using ImgActor As New PictureBox
                                               Statics.LoadWebImageToPictureBox(ImgActor, CStr(CType(Actors(1), Actor).ActorKnown(1)), False, False, "", False, False)
-                                              Using bmp As New Bitmap(ImgActor.Image)
+                                              Using src As Image = ImgActor.Image, bmp As New Bitmap(src)
                                                   bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                   bmp.Dispose()
                                               End Using
@@ -146,7 +146,7 @@ Partial Public Class Utils
                                            Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + CType(Actors(1), Actor).ActorName + 3.ToString + ".jpg")
                                            Using ImgActor As New PictureBox
                                                Statics.LoadWebImageToPictureBox(ImgActor, CStr(CType(Actors(1), Actor).ActorKnown(2)), False, False, "", False, False)
-                                               Using bmp As New Bitmap(ImgActor.Image)
+                                               Using src As Image = ImgActor.Image, bmp As New Bitmap(src)
                                                    bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                    bmp.Dispose()
                                                End Using
@@ -164,7 +164,7 @@ Partial Public Class Utils
                                            Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + CType(Actors(1), Actor).ActorName + 4.ToString + ".jpg")
                                            Using ImgActor As New PictureBox
                                                Statics.LoadWebImageToPictureBox(ImgActor, CStr(CType(Actors(1), Actor).ActorKnown(3)), False, False, "", False, False)
-                                               Using bmp As New Bitmap(ImgActor.Image)
+                                               Using src As Image = ImgActor.Image, bmp As New Bitmap(src)
                                                    bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                    bmp.Dispose()
                                                End Using
@@ -184,7 +184,7 @@ Partial Public Class Utils
                                           Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + CType(Actors(2), Actor).ActorName + 1.ToString + ".jpg")
                                           Using ImgActor As New PictureBox
                                               Statics.LoadWebImageToPictureBox(ImgActor, CStr(CType(Actors(2), Actor).ActorKnown(0)), False, False, "", False, False)
-                                              Using bmp As New Bitmap(ImgActor.Image)
+                                              Using src As Image = ImgActor.Image, bmp As New Bitmap(src)
                                                   bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                   bmp.Dispose()
                                               End Using
@@ -202,7 +202,7 @@ Partial Public Class Utils
                                           Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + CType(Actors(2), Actor).ActorName + 2.ToString + ".jpg")
                                           Using ImgActor As New PictureBox
                                               Statics.LoadWebImageToPictureBox(ImgActor, CStr(CType(Actors(2), Actor).ActorKnown(1)), False, False, "", False, False)
-                                              Using bmp As New Bitmap(ImgActor.Image)
+                                              Using src As Image = ImgActor.Image, bmp As New Bitmap(src)
                                                   bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                   bmp.Dispose()
                                               End Using
@@ -220,7 +220,7 @@ Partial Public Class Utils
                                            Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + CType(Actors(2), Actor).ActorName + 3.ToString + ".jpg")
                                            Using ImgActor As New PictureBox
                                                Statics.LoadWebImageToPictureBox(ImgActor, CStr(CType(Actors(2), Actor).ActorKnown(2)), False, False, "", False, False)
-                                               Using bmp As New Bitmap(ImgActor.Image)
+                                               Using src As Image = ImgActor.Image, bmp As New Bitmap(src)
                                                    bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                    bmp.Dispose()
                                                End Using
@@ -238,7 +238,7 @@ Partial Public Class Utils
                                            Dim Info = PathInFolder(My.Settings.GraphicsPath + "\Graphics\Actors", My.Settings.GraphicsPath + "\Graphics\Actors\" + CType(Actors(2), Actor).ActorName + 4.ToString + ".jpg")
                                            Using ImgActor As New PictureBox
                                                Statics.LoadWebImageToPictureBox(ImgActor, CStr(CType(Actors(2), Actor).ActorKnown(3)), False, False, "", False, False)
-                                               Using bmp As New Bitmap(ImgActor.Image)
+                                               Using src As Image = ImgActor.Image, bmp As New Bitmap(src)
                                                    bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                    bmp.Dispose()
                                                End Using
@@ -297,9 +297,8 @@ Partial Public Class Utils
                     ' A failed main download leaves neither a picture nor a placeholder; only the
                     ' extra pictures fall back to a stock image.
                     Try
-                        Imgdirector = New PictureBox
                         Statics.LoadWebImageToPictureBox(Imgdirector, DirectorPic, False, False, "", False, False)
-                        Using bmp As New Bitmap(Imgdirector.Image)
+                        Using src As Image = Imgdirector.Image, bmp As New Bitmap(src)
                             bmp.Save(Info, System.Drawing.Imaging.ImageFormat.Jpeg)
                             bmp.Dispose()
                         End Using
@@ -342,15 +341,17 @@ Partial Public Class Utils
                                                         ' with the placeholder, through the Catch.
                                                         If DirectorPics.Count - 1 >= i AndAlso Not String.IsNullOrEmpty(DirectorPics(i).ToString) Then
 
+                                                            ImgDir.Dispose()
                                                             ImgDir = New PictureBox()
                                                             Statics.LoadWebImageToPictureBox(ImgDir, DirectorPics(i).ToString, False, False, "", False, False)
 
-                                                            Using bmp As New Bitmap(ImgDir.Image)
+                                                            Using src As Image = ImgDir.Image, bmp As New Bitmap(src)
                                                                 bmp.Save(Pic, System.Drawing.Imaging.ImageFormat.Jpeg)
                                                                 bmp.Dispose()
                                                             End Using
 
                                                         Else
+                                                            ImgDir.Dispose()
                                                             ImgDir = New PictureBox
                                                             ImgDir.Image = My.Resources.NoCast
                                                             Using bmp As New Bitmap(ImgDir.Image)
@@ -360,6 +361,7 @@ Partial Public Class Utils
 
                                                         End If
                                                     Catch ex As Exception
+                                                        ImgDir.Dispose()
                                                         ImgDir = New PictureBox
                                                         ImgDir.Image = My.Resources.NoCast
                                                         Using bmp As New Bitmap(ImgDir.Image)
