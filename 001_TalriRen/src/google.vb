@@ -59,7 +59,7 @@ Public Class Google
                         'Search for 'Film Name'
                         'e.g. Jurassic Park, instead of 'Jurassic Park Part 2'
                         oldName = SearchName.Substring(0, FilmName.IndexOf(" Part "))
-                        Url = GetURL(oldName)
+                        Url = GetURL(oldName, "https://www.google.com/search?hl=iw&q=", "+www.imdb&meta=", False)
                         Html = FindUtils.GetHtml(Url)
                         ' Candidates are still compared with the full SearchName, " Part " suffix
                         ' included. Only the query is shortened.
@@ -1835,7 +1835,7 @@ Fin:
                     Link = "/title/tt0082517"
                     TheMovieDbLink = "http://www.themoviedb.org/movie/10156-history-of-the-world-part-i"
                     Return True
-                Case Is = (FilmName.ToLower.Contains("Painted Skin") OrElse FilmName.ToLower.Contains("hua pi 2")) AndAlso _NameYear.Equals(0)
+                Case Is = (FilmName.ToLower.Contains("painted skin") OrElse FilmName.ToLower.Contains("hua pi 2")) AndAlso _NameYear.Equals(0)
                     WebName = "Painted Skin: The Resurrection"
                     Link = "/title/tt2371411"
                     TheMovieDbLink = "http://www.themoviedb.org/movie/124471-painted-skin-the-resurrection"
