@@ -310,9 +310,9 @@ Public Class RottenTommatoes
                 If Not String.IsNullOrEmpty(NameYear) Then
                     If NameYear.Contains("19") OrElse NameYear.Contains("20") Then
 
-                        ' FoundYear is the first run of four digits in NameYear, which can be
-                        ' digits from the title itself rather than the release year.
-                        Regex = New Regex("(?<Year>[0-9]{4})", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
+                        ' FoundYear is the last run of four digits in NameYear, so digits in the
+                        ' title itself are not taken for the release year.
+                        Regex = New Regex("(?<Year>[0-9]{4})", RegexOptions.IgnoreCase Or RegexOptions.Compiled Or RegexOptions.RightToLeft)
                         Match = Regex.Match(NameYear)
                         If Match.Success Then
                             FoundYear = Match.Groups("Year").ToString
