@@ -61,9 +61,9 @@ Public Class Filmaffinity
                 Dim titleMatch As Match = titleRegex.Match(WebSource)
                 AlternativeTitle = titleMatch.Groups("Name").ToString
                 ' A title such as "The Lives of Others (Das Leben der Anderen)" gives EnglishTitle
-                ' "The Lives of Others" and AlternativeTitle "Das Leben der Anderen". With "(" but
-                ' no ")", Substring throws and the outer Catch makes the result empty.
-                If AlternativeTitle.Contains("(") Then
+                ' "The Lives of Others" and AlternativeTitle "Das Leben der Anderen". A "(" with no
+                ' ")" after it leaves the title whole.
+                If AlternativeTitle.Contains("(") AndAlso AlternativeTitle.IndexOf(")") > AlternativeTitle.IndexOf("(") Then
                     EnglishTitle = AlternativeTitle.Substring(0, AlternativeTitle.IndexOf("(")).TrimEnd(" ")
                     EnglishTitle = FindUtils.CleanName(EnglishTitle)
                     AlternativeTitle = AlternativeTitle.Substring(AlternativeTitle.IndexOf("(") + 1, AlternativeTitle.IndexOf(")") - (AlternativeTitle.IndexOf("(") + 1))
@@ -254,20 +254,19 @@ Public Class Filmaffinity
 
         End Try
 
-        ' When Wait times out it only returns False, so each Result still blocks until its task
-        ' ends.
-        Me.Pic = t4.Result
-        Me.Time = t3.Result
-        Me.Year = t2.Result
-        Me.Plot = t5.Result
+        ' A task that has not ended within ts leaves its value unset.
+        If t4.Wait(ts) Then Me.Pic = t4.Result
+        If t3.Wait(ts) Then Me.Time = t3.Result
+        If t2.Wait(ts) Then Me.Year = t2.Result
+        If t5.Wait(ts) Then Me.Plot = t5.Result
 
-        Me.Country = t1.Result
-        Me.UserRating = t6.Result
+        If t1.Wait(ts) Then Me.Country = t1.Result
+        If t6.Wait(ts) Then Me.UserRating = t6.Result
         If Not String.IsNullOrEmpty(UserRating) Then
             ' Gold is only derived when a rating was found; otherwise it keeps its previous value.
             Me.Gold = FindUtils.FindGoldStars(Me.UserRating)
         End If
-        Me.Genre = t7.Result
+        If t7.Wait(ts) Then Me.Genre = t7.Result
         ' "Drama/Romance" sets GeneralGenre to "Drama/Romance" and Genre to "Drama".
         If Genre.Contains("/") Then
             GeneralGenre = Genre
