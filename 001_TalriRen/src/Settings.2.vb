@@ -411,11 +411,7 @@ Partial Public Class Settings
         ' The dialog opens at the saved player folder only if that folder exists, not at the text
         ' in the box.
         If Directory.Exists(My.Settings.Mv2PlayerDir) Then FBD.SelectedPath = My.Settings.Mv2PlayerDir
-        FBD.ShowDialog()
-
-        ' The dialog result is not checked, so Cancel also copies SelectedPath into the box. That
-        ' is the preselected folder, or an empty string if none was set or chosen before.
-        TxtMv2.Text = FBD.SelectedPath
+        If FBD.ShowDialog() = DialogResult.OK Then TxtMv2.Text = FBD.SelectedPath
     End Sub
 
 #End Region
