@@ -170,11 +170,8 @@ Public Class AddMovie
         OFD.InitialDirectory = My.Settings.MoviesDir
         OFD.Filter = Main.Filter
         OFD.FilterIndex = 1
-        ' FileName is cleared first and the dialog result is ignored, so cancelling empties the
-        ' text box.
         OFD.FileName = String.Empty
-        OFD.ShowDialog()
-        TxtMovieCd1Location.Text = OFD.FileName
+        If OFD.ShowDialog() = DialogResult.OK Then TxtMovieCd1Location.Text = OFD.FileName
     End Sub
 
     Private Sub AddMovie_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
@@ -196,8 +193,7 @@ Public Class AddMovie
         OFD.Filter = Main.Filter
         OFD.FilterIndex = 1
         OFD.FileName = String.Empty
-        OFD.ShowDialog()
-        TxtMovieCd2Location.Text = OFD.FileName
+        If OFD.ShowDialog() = DialogResult.OK Then TxtMovieCd2Location.Text = OFD.FileName
     End Sub
 
     Private Sub ButSCD1Browse_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButSCD1Browse.Click
@@ -206,8 +202,7 @@ Public Class AddMovie
         OFD.Filter = "Srt files (*.srt)|*.srt|Sub Files (*.sub)|*.sub"
         OFD.FilterIndex = 1
         OFD.FileName = String.Empty
-        OFD.ShowDialog()
-        TxtSubsCd1Location.Text = OFD.FileName
+        If OFD.ShowDialog() = DialogResult.OK Then TxtSubsCd1Location.Text = OFD.FileName
     End Sub
 
     Private Sub ButSCD2Browse_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButSCD2Browse.Click
@@ -216,8 +211,7 @@ Public Class AddMovie
         OFD.Filter = "Srt files (*.srt)|*.srt|Sub Files (*.sub)|*.sub"
         OFD.FilterIndex = 1
         OFD.FileName = String.Empty
-        OFD.ShowDialog()
-        TxtSubsCd2Location.Text = OFD.FileName
+        If OFD.ShowDialog() = DialogResult.OK Then TxtSubsCd2Location.Text = OFD.FileName
     End Sub
 
     Private Sub ChkDvd_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ChkDvd.CheckedChanged
