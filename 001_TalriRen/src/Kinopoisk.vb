@@ -195,7 +195,7 @@ Public Class Kinopoisk
                     If kvPair.Value.Contains("kinopoisk") Then
                         Dim FilmName As String = kvPair.Key
                         If FindUtils.AreTheSame(FilmName, SearchName) OrElse FindUtils.AreTheSame(FilmName, WebName) OrElse FindUtils.AreTheSame(FilmName.Replace(":", "").Replace("-", ""), SearchName.Replace(":", "").Replace("-", "")) Then
-                            If kvPair.Value.StartsWith("http://") Then Return kvPair.Value Else Return "http://" & kvPair.Value
+                            If kvPair.Value.StartsWith("http://") OrElse kvPair.Value.StartsWith("https://") Then Return kvPair.Value Else Return "http://" & kvPair.Value
                         End If
                     End If
                 Catch ex As Exception
