@@ -110,8 +110,8 @@ Partial Public Class FindUtils
                                     ' This drops everything before the first tag. The loop then
                                     ' strips tags one at a time until no "<"/">" pair is left.
                                     BioText = BioText.Remove(0, BioText.IndexOf("<"))
-                                    While BioText.Contains("<") AndAlso BioText.Contains(">")
-                                        BioText = BioText.Remove(BioText.IndexOf("<"), BioText.IndexOf(">") + 1 - BioText.IndexOf("<"))
+                                    While BioText.IndexOf("<") <> -1 AndAlso BioText.IndexOf(">", BioText.IndexOf("<")) <> -1
+                                        BioText = BioText.Remove(BioText.IndexOf("<"), BioText.IndexOf(">", BioText.IndexOf("<")) + 1 - BioText.IndexOf("<"))
                                     End While
                                     BioText = CleanName(BioText)
                                     ' Each TrimStart removes only a run of its own character, so
@@ -178,8 +178,8 @@ Partial Public Class FindUtils
                                 If Not String.IsNullOrEmpty(BioText) Then
                                     BioText = BioText.Remove(0, BioText.IndexOf("<"))
 
-                                    While BioText.Contains("<") AndAlso BioText.Contains(">")
-                                        BioText = BioText.Remove(BioText.IndexOf("<"), BioText.IndexOf(">") + 1 - BioText.IndexOf("<"))
+                                    While BioText.IndexOf("<") <> -1 AndAlso BioText.IndexOf(">", BioText.IndexOf("<")) <> -1
+                                        BioText = BioText.Remove(BioText.IndexOf("<"), BioText.IndexOf(">", BioText.IndexOf("<")) + 1 - BioText.IndexOf("<"))
                                     End While
 
                                     BioText = CleanName(BioText)
