@@ -302,7 +302,7 @@ Partial Public Class Utils
                             Statics.LoadWebImageToPictureBox(picBox, CType(Actors(0), Actor).ActorPic, False, imageLoaded, "", False, True)
                             ' If no image ends up in picBox, New Bitmap(Nothing) throws and the
                             ' Catch skips the save.
-                            Using bm As New Bitmap(picBox.Image)
+                            Using src As Image = picBox.Image, bm As New Bitmap(src)
                                 bm.Save(fileName, Imaging.ImageFormat.Jpeg)
                                 bm.Dispose()
                             End Using
@@ -323,7 +323,7 @@ Partial Public Class Utils
                         Dim fileName As String = ResolveActorPicturePath(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Actors(1), Actor).ActorName & ".jpg")
                         Using picBox As New PictureBox
                             Statics.LoadWebImageToPictureBox(picBox, CType(Actors(1), Actor).ActorPic, False, imageLoaded, "", False, True)
-                            Using bm As New Bitmap(picBox.Image)
+                            Using src As Image = picBox.Image, bm As New Bitmap(src)
                                 bm.Save(fileName, Imaging.ImageFormat.Jpeg)
                                 bm.Dispose()
                             End Using
@@ -342,7 +342,7 @@ Partial Public Class Utils
                         Dim fileName As String = ResolveActorPicturePath(My.Settings.GraphicsPath & "\Graphics\Actors\" & CType(Actors(2), Actor).ActorName & ".jpg")
                         Using picBox As New PictureBox
                             Statics.LoadWebImageToPictureBox(picBox, CType(Actors(2), Actor).ActorPic, False, imageLoaded, "", False, True)
-                            Using bm As New Bitmap(picBox.Image)
+                            Using src As Image = picBox.Image, bm As New Bitmap(src)
                                 bm.Save(fileName, Imaging.ImageFormat.Jpeg)
                                 bm.Dispose()
                             End Using
@@ -369,7 +369,7 @@ Partial Public Class Utils
                                                      1.ToString() & ".jpg")
                             Using picBox As New PictureBox
                                 Statics.LoadWebImageToPictureBox(picBox, CStr(CType(Actors(0), Actor).ActorKnown.Item(0)), False, imageLoaded, "", False, False)
-                                Using bm As New Bitmap(picBox.Image)
+                                Using src As Image = picBox.Image, bm As New Bitmap(src)
                                     bm.Save(fileName, Imaging.ImageFormat.Jpeg)
                                     bm.Dispose()
                                 End Using
@@ -391,7 +391,7 @@ Partial Public Class Utils
                                                      2.ToString() & ".jpg")
                             Using picBox As New PictureBox
                                 Statics.LoadWebImageToPictureBox(picBox, CStr(CType(Actors(0), Actor).ActorKnown.Item(1)), False, imageLoaded, "", False, False)
-                                Using bm As New Bitmap(picBox.Image)
+                                Using src As Image = picBox.Image, bm As New Bitmap(src)
                                     bm.Save(fileName, Imaging.ImageFormat.Jpeg)
                                     bm.Dispose()
                                 End Using
@@ -413,7 +413,7 @@ Partial Public Class Utils
                                                      3.ToString() & ".jpg")
                             Using picBox As New PictureBox
                                 Statics.LoadWebImageToPictureBox(picBox, CStr(CType(Actors(0), Actor).ActorKnown.Item(2)), False, imageLoaded, "", False, False)
-                                Using bm As New Bitmap(picBox.Image)
+                                Using src As Image = picBox.Image, bm As New Bitmap(src)
                                     bm.Save(fileName, Imaging.ImageFormat.Jpeg)
                                     bm.Dispose()
                                 End Using
@@ -435,7 +435,7 @@ Partial Public Class Utils
                                                      4.ToString() & ".jpg")
                             Using picBox As New PictureBox
                                 Statics.LoadWebImageToPictureBox(picBox, CStr(CType(Actors(0), Actor).ActorKnown.Item(3)), False, imageLoaded, "", False, False)
-                                Using bm As New Bitmap(picBox.Image)
+                                Using src As Image = picBox.Image, bm As New Bitmap(src)
                                     bm.Save(fileName, Imaging.ImageFormat.Jpeg)
                                     bm.Dispose()
                                 End Using
