@@ -68,7 +68,8 @@ Public Class GoMolo
                     If (FindUtils.AreTheSame(NameFound, WebName) OrElse FindUtils.AreTheSame(NameFound.Replace(":", "").Replace("-", ""), WebName.Replace(":", "").Replace("-", ""))) Then
                         If Not (FindUtils.Is0OrEmpty(Year) OrElse Year <> YearFound) Then Return LinkFound
                     End If
-                ElseIf AlternativeName.Count <> 0 Then
+                End If
+                If AlternativeName.Count <> 0 Then
                     For Each AltName As String In AlternativeName
                         If (FindUtils.AreTheSame(NameFound, AltName) OrElse FindUtils.AreTheSame(NameFound.Replace(":", "").Replace("-", ""), AltName.Replace(":", "").Replace("-", ""))) Then
                             If Not (FindUtils.Is0OrEmpty(Year) OrElse Year <> YearFound) Then Return LinkFound
