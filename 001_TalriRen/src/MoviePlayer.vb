@@ -134,7 +134,7 @@ Public Class MoviePlayer
                     Dim UserStr As String = FindUtils.FindUsers(EnumSource.MoviePlayer, UrlContent)
                     ' An empty rating stays 0. A non-numeric one makes CDbl throw, and Users is
                     ' left unchanged.
-                    If UserStr <> "" Then i = CDbl(UserStr)
+                    If UserStr <> "" Then i = Double.Parse(UserStr, System.Globalization.CultureInfo.InvariantCulture)
                     Me.Users = FindUtils.Replace5RatingToLetter(i)
                 Catch ex As Exception
                 End Try
