@@ -274,6 +274,7 @@ Partial Public Class Utils
             ' is complete on disk.
             Shell(("explorer.exe file:///" + Path + ReportName + ".html"), AppWinStyle.MinimizedFocus)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
