@@ -261,6 +261,25 @@ Public Class FilmDetailsTests
     End Sub
 
     ''' <summary>
+    ''' Prev on the first page of exactly 30 films stays on that whole page.
+    ''' </summary>
+    <Fact>
+    Public Sub PrevFromTheFirstPageOfThirtyKeepsTheWholePage()
+        For i As Integer = 1 To 28
+            AddFilm("Film " & i.ToString("00"))
+        Next
+        Dim form As Main = ShowMain()
+        form.FilmView.SelectedNode = form.FilmView.Nodes(0)
+
+        form.ButVisual.PerformClick()
+        Raise(form.ButPrev, "OnClick", EventArgs.Empty)
+        Assert.Equal(1, form.StartIndex)
+        Assert.True(form.CPic10.Visible)
+        Raise(form.APic1, "OnMouseEnter", EventArgs.Empty)
+        Assert.Equal("Amber Road", form.LblFilmName.Text)
+    End Sub
+
+    ''' <summary>
     ''' Restoring the window from full screen gives the film list its fonts at size 11 again.
     ''' </summary>
     <Fact>

@@ -54,6 +54,22 @@ Public Class FilmListTests
     End Sub
 
     ''' <summary>
+    ''' A file whose name the scan cannot simplify does not stop the scan of the other folders.
+    ''' </summary>
+    <Fact>
+    Public Sub ViewAllScansPastANameWithAStrayBrace()
+        Dim movies As String = MovieFolder("Brass Key }.avi")
+        Directory.CreateDirectory(Path.Combine(movies, "more"))
+        File.WriteAllText(Path.Combine(movies, "more", "Copper Hill.avi"), "")
+        NewDatabase()
+        Dim form As Main = ShowMain(movies)
+
+        form.TSViewAll.PerformClick()
+
+        Assert.Contains("Copper Hill", form.FilmView.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+    End Sub
+
+    ''' <summary>
     ''' The combo holds the views and the genres of the visible films; a genre, TOP RATED and
     ''' BY YEAR each list their films.
     ''' </summary>
@@ -65,6 +81,7 @@ Public Class FilmListTests
         AddFilm("Amber Road", "Comedy", "4", "1999", "TRUE")
         AddFilm("Quiet Room", "Western", "9", "2001", "FALSE")
         TalriRen.My.Settings.TopRated = 6
+        TalriRen.My.Settings.LowRated = 3
         Dim form As Main = ShowMain(MovieFolder())
         form.LoadCombo()
 
@@ -77,6 +94,9 @@ Public Class FilmListTests
         Assert.Equal("2 Films", form.LblTotal.Text)
         form.CmbGenre.SelectedItem = "BY YEAR"
         Assert.Equal({"Copper Hill", "Lantern Bay", "Amber Road"}, form.FilmView.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+        form.CmbGenre.SelectedItem = "LOW RATED"
+        Assert.Empty(form.FilmView.Nodes)
+        Assert.Equal("0 Films", form.LblTotal.Text)
     End Sub
 
     ''' <summary>

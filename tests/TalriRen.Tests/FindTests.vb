@@ -146,6 +146,28 @@ Public Class FindTests
     End Sub
 
     ''' <summary>
+    ''' Tags are stripped from a plot one at a time, also when a "&gt;" stands right before a "&lt;".
+    ''' </summary>
+    <Fact>
+    Public Sub APlotWithACloseBracketRightBeforeAnOpenOneIsStillCleaned()
+        Dim find As New FindUtils
+        Dim plot = Threading.Tasks.Task.Run(Function() find.FindPlot(EnumSource.NetFlix, "synopsis"">Mara waits><br>for the tide.</"))
+        Assert.True(plot.Wait(5000))
+        Assert.Contains("for the tide", plot.Result)
+    End Sub
+
+    ''' <summary>
+    ''' A title saved with its article at the end is searched with the article first; a ", the" inside
+    ''' a title stays where it is.
+    ''' </summary>
+    <Fact>
+    Public Sub ATrailingArticleGoesFirstInTheQuery()
+        Dim engine As New SearchEngine(New Film.FilmSearchCriteria)
+        Assert.Equal("the+harbour+lights", engine.ReplaceSymbolsAndFixName("Harbour Lights, The"))
+        Assert.Equal("the+keeper%2C+the+letter+and+the+lamp", engine.ReplaceSymbolsAndFixName("The Keeper, the Letter and the Lamp"))
+    End Sub
+
+    ''' <summary>
     ''' A new main window with one node per film, each with its "Files" child holding the film's
     ''' file.
     ''' </summary>

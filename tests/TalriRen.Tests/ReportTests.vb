@@ -59,6 +59,14 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub HtmlReportKeepsTheHeadersInTheGreyRow()
+        Dim folder As String = TestFolders.NewFolder()
+        SaveReport(folder, "Html", "Name", "Year")
+        Dim html As String = File.ReadAllText(Path.Combine(folder, "Films.html")).Replace(vbCr, "")
+        Assert.Contains("<tr bgcolor=""#999999"">" & vbLf & "<th", html)
+    End Sub
+
+    <Fact>
     Public Sub TextReportLinesUpTheFields()
         Dim folder As String = TestFolders.NewFolder()
         SaveReport(folder, "Text", "Name", "Cast", "Year")

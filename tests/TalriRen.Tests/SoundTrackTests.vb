@@ -36,4 +36,23 @@ Public Class SoundTrackTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A track stored without a link keeps the next track's link with that track.
+    ''' </summary>
+    <Fact>
+    Public Sub ANameOnlyTrackKeepsTheLinksOfTheTracksAfterIt()
+        MadeUpCollection.ListTwoFilms()
+        Statics.TalriRenDB.FilmsTable.FindByFilmName("Harbour Lights").Tracks = "Sea Song@Quay Waltz|http://127.0.0.1/quay.mp3"
+        Dim dialog As SoundTrack = AppForms.Forms.SoundTrack
+        dialog.FilmName = "Harbour Lights"
+        dialog.Show()
+        Try
+            dialog.ListBox1.SelectedIndex = 1
+            Raise(dialog.ListBox1, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+            Assert.Equal("http://127.0.0.1/quay.mp3", dialog.Wmp.URL)
+        Finally
+            dialog.Close()
+        End Try
+    End Sub
+
 End Class

@@ -32,4 +32,34 @@ Public Class StartTests
         Assert.True(File.Exists(Path.Combine(folder, "TalriRen.db.backup")))
     End Sub
 
+    ''' <summary>
+    ''' A damaged TalriRen.db leaves its backup as it was and the other databases still load.
+    ''' </summary>
+    <Fact>
+    Public Sub ADamagedFilmDatabaseKeepsTheBackupAndTheOtherFiles()
+        Dim folder As String = TestFolders.NewFolder()
+        File.WriteAllText(Path.Combine(folder, "TalriRen.db"), "damaged")
+        File.WriteAllText(Path.Combine(folder, "TalriRen.db.backup"), "good copy")
+        Using h As New ViewHelper
+            Dim films As New TalriRenData
+            Dim actor As TalriRenData.ActorsRow = films.Actors.NewActorsRow()
+            actor.ActorName = "Ada Quill"
+            films.Actors.AddActorsRow(actor)
+            h.SaveEncoded(Path.Combine(folder, "Actors.db"), films.Actors)
+        End Using
+        Statics.TalriRenDB.Actors.Clear()
+        TalriRen.My.Settings.GraphicsPath = folder
+        TalriRen.My.Settings.FirstTime = False
+        TalriRen.My.Settings.Save()
+
+        AppForms.Forms.Main = Nothing
+        Try
+            AppForms.Forms.Main.Show()
+            Assert.NotNull(Statics.TalriRenDB.Actors.FindByActorName("Ada Quill"))
+            Assert.Equal("good copy", File.ReadAllText(Path.Combine(folder, "TalriRen.db.backup")))
+        Finally
+            AppForms.Forms.Main = Nothing
+        End Try
+    End Sub
+
 End Class
