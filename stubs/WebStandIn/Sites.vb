@@ -1,5 +1,5 @@
 ' Stand-in for the web sites TalriRen reads and posts to: which host and path gets which answer.
-' Rovi's API (api.rovicorp.com, read by 002_Rovi), the box-office top ten (www.the-movie-times.com,
+' Rovi's API (api.rovicorp.com, read by Rovi), the box-office top ten (www.the-movie-times.com,
 ' read by GetInformation), Facebook's Graph API (graph.facebook.com, the Facebook stand-in's Post)
 ' and Twitter's API (api.twitter.com, the Twitterizer stand-in) are answered here; IMDb's pages come
 ' from ImdbPages and every picture from Pictures.
