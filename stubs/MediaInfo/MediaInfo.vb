@@ -1,5 +1,5 @@
 ' Stand-in for the MediaInfo32/MediaInfo64 wrappers of the MediaInfo native library, which no
-' package registry serves. Written from TalriRen's calls (Main.4.vb, frame counts before playing):
+' package registry serves. Written from TalriRen's calls (Main.PlayAndMenus.vb, frame counts before playing):
 ' only New, Open and Get_. The native library is called through its narrow-string (UTF-8) entry
 ' points; MediaInfoWrapper.dll.config maps "MediaInfo.dll" to libmediainfo.so.0 under Mono.
 

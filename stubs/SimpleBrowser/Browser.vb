@@ -1,5 +1,5 @@
 ' Stand-in for the SimpleBrowser library (a headless web browser), which no package registry serves.
-' Written from TalriRen's call (FindUtils.5.vb GetSource): only the members that call uses.
+' Written from TalriRen's call (FindUtils.ImdbAndFetch.vb GetSource): only the members that call uses.
 
 ''' <summary>
 ''' Fetches pages with HTTP GET (through the default system proxy), sending UserAgent, and keeps

@@ -1,7 +1,7 @@
 ' Stand-in for the web sites TalriRen reads a film's trailer, soundtrack and scores from: YouTube's
 ' search (EngineSE's YouTubeSE), Amazon's and CD Universe's soundtrack searches and album pages
 ' (SoundTrackSE) and MetaCritic's film page (MetaCritic.vb), in the shapes their parsers read
-' (FindUtils.9.vb). Built from the catalogue's video, track and scores elements on each request.
+' (FindUtils.OtherSites.vb). Built from the catalogue's video, track and scores elements on each request.
 
 ''' <summary>
 ''' The trailer, soundtrack and score pages; 404 for anything else.
