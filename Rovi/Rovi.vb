@@ -20,17 +20,17 @@ Public Class Rovi
         Dim date1 As Date
         Dim date2 As Date
         Dim timeSpan As TimeSpan
-        Dim intSeconds As String
+        Dim unixSeconds As String
         date1 = Date.UtcNow
         date2 = New Date(1970, 1, 1, 0, 0, 0)
         timeSpan = date1 - date2
 
         ' Invariant culture guarantees "." as the decimal separator, so the fraction is cut off:
         ' 1400000000.75 becomes "1400000000".
-        intSeconds = timeSpan.TotalSeconds.ToString(Globalization.CultureInfo.InvariantCulture)
-        If intSeconds.Contains(".") Then intSeconds = intSeconds.Substring(0, intSeconds.IndexOf("."))
+        unixSeconds = timeSpan.TotalSeconds.ToString(Globalization.CultureInfo.InvariantCulture)
+        If unixSeconds.Contains(".") Then unixSeconds = unixSeconds.Substring(0, unixSeconds.IndexOf("."))
 
-        Return (CreateMD5Hash(ApiKey & ApiSecret & intSeconds))
+        Return (CreateMD5Hash(ApiKey & ApiSecret & unixSeconds))
     End Function
 
     Protected Function CreateMD5Hash(input As String) As String
@@ -198,14 +198,14 @@ Public Class Rovi
                         sFilm_media.Load(webresponse.GetResponseStream())
                         webresponse.Close()
 
-                        Dim cast_media As Integer
+                        Dim stillImageCount As Integer
 
-                        cast_media = sFilm_media.GetElementsByTagName("images").Item(0).ChildNodes.Count
+                        stillImageCount = sFilm_media.GetElementsByTagName("images").Item(0).ChildNodes.Count
                         Dim Width As Integer
                         Dim Height As Integer
                         Dim Link As String
                         Dim Added As Boolean
-                        For i2 As Integer = 0 To cast_media - 1
+                        For i2 As Integer = 0 To stillImageCount - 1
                             ' A failure here ends the loop, but stills already collected are still
                             ' assigned below.
                             Width = CInt(sFilm_media.GetElementsByTagName("images").Item(0).ChildNodes(i2)("width").InnerText)
@@ -253,9 +253,9 @@ Public Class Rovi
                     ' width or a URL without "?" jumps to the outer catch and leaves Recomended
                     ' and RecomendedTxt unassigned.
                     Dim titleReco As String = sFilm.GetElementsByTagName("similar").Item(0).ChildNodes(i4)("title").InnerText
-                    Dim cast2 As Integer = sFilm.GetElementsByTagName("similar").Item(0).ChildNodes(i4)("images").ChildNodes.Count
+                    Dim similarImageCount As Integer = sFilm.GetElementsByTagName("similar").Item(0).ChildNodes(i4)("images").ChildNodes.Count
 
-                    For i6 As Integer = 0 To cast2 - 1
+                    For i6 As Integer = 0 To similarImageCount - 1
                         Dim width6 As Integer = CInt(sFilm.GetElementsByTagName("similar").Item(0).ChildNodes(i4)("images").ChildNodes(i6)("width").InnerText)
                         ' Takes only the first image wider than 500 pixels per similar film, so
                         ' Recomended and RecomendedTxt stay index-aligned.

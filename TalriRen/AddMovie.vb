@@ -38,7 +38,7 @@ Public Class AddMovie
 
     Private Sub ButAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButAdd.Click
         Dim movie As String = String.Empty
-        Dim reother As Boolean = False
+        Dim notAdded As Boolean = False
         Dim userid As Integer = 0
         Dim _addMovie As New ViewHelper
         Try
@@ -52,17 +52,17 @@ Public Class AddMovie
                         ' Substring throws, so the catch retries with "(2". If neither is found,
                         ' the outer catch reports failure. Example: "Heat (1995)" gives "Heat".
                         movie = LstMovies.SelectedItem.ToString.Substring(0, LstMovies.SelectedItem.ToString.IndexOf("(1") - 1)
-                        movie = FilenameIsOK(movie)
+                        movie = RemoveInvalidFileNameChars(movie)
                     Catch ex As Exception
                         movie = LstMovies.SelectedItem.ToString.Substring(0, LstMovies.SelectedItem.ToString.IndexOf("(2") - 1)
-                        movie = FilenameIsOK(movie)
+                        movie = RemoveInvalidFileNameChars(movie)
                     End Try
 
                     movie = _Utils.UpperCaseName(movie)
                     flm.Text = movie
 
                 Else
-                    flm.Text = _Utils.UpperCaseName(FilenameIsOK(TxtMovieName.Text))
+                    flm.Text = _Utils.UpperCaseName(RemoveInvalidFileNameChars(TxtMovieName.Text))
                     movie = flm.Text
                 End If
 
@@ -96,7 +96,7 @@ Public Class AddMovie
                     ' entry as the id. A non-numeric value throws here and aborts the whole add.
                     userid = CInt(LstMovies.SelectedItem.ToString.Substring(LstMovies.SelectedItem.ToString.IndexOf("(") + 1, LstMovies.SelectedItem.ToString.IndexOf(")") - (LstMovies.SelectedItem.ToString.IndexOf("(") + 1)))
                 End If
-                reother = _addMovie.AddManualFilm(movie, _
+                notAdded = _addMovie.AddManualFilm(movie, _
                                                  loc, _
                                                  TxtMovieCd2Location.Text, _
                                                  TxtSubsCd1Location.Text, _
@@ -111,7 +111,7 @@ Public Class AddMovie
             End If
 
             ' The node is added to the main tree and logged only when AddManualFilm returns False.
-            If reother = False Then
+            If notAdded = False Then
                 Dim content As String = File.ReadAllText(My.Settings.GraphicsPath & "\Manual.txt")
                 ' Contains is a substring test. If "Aliens" is already listed, "Alien" is not
                 ' appended.

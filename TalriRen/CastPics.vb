@@ -103,8 +103,8 @@ Public Class CastPics : Inherits SearchEngine
                                     If Not String.IsNullOrEmpty(namecast) AndAlso Not String.IsNullOrEmpty(castActor.ActorName) Then
                                         Try
                                             load = FindUtils.GetHtml(namecast)
-                                            Dim isNum As String = namecast.Remove(0, namecast.IndexOf("nm")).TrimEnd("/")
-                                            Dim Regex As New Regex(isNum & ".*poster[\s\S]*?(?<Pic>http.*jpg)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
+                                            Dim actorNameId As String = namecast.Remove(0, namecast.IndexOf("nm")).TrimEnd("/")
+                                            Dim Regex As New Regex(actorNameId & ".*poster[\s\S]*?(?<Pic>http.*jpg)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
                                             matches = Regex.Matches(load)
                                             If matches.Count <> 0 Then
                                                 Dim Match As Match = matches.Item(0)

@@ -543,13 +543,13 @@ Public Class Colors
     End Sub
 
     Sub LoadSearchColors()
-        Dim bStr As Bitmap
+        Dim stripeImage As Bitmap
         With SearchMovie
             ' Unlike the main screen, this stripe image is used as is, with no colour made
             ' transparent.
-            bStr = My.Resources.StripesBlack
-            .PictureBox1.Image = bStr.Clone
-            .PictureBox2.Image = bStr.Clone
+            stripeImage = My.Resources.StripesBlack
+            .PictureBox1.Image = stripeImage.Clone
+            .PictureBox2.Image = stripeImage.Clone
 
             If IsGradient Then
                 .CustomPanel1.BackColor = LeftGradient
@@ -606,7 +606,7 @@ Public Class Colors
                 End If
             Next
         End With
-        bStr.Dispose()
+        stripeImage.Dispose()
     End Sub
 
     Sub LoadEditColors()

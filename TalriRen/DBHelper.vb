@@ -173,9 +173,9 @@ Public Class DBHelper
         Dim row As Object = Nothing
         Dim mDirector As TalriRenData.DirectorsRow = Nothing
         Try
-            ' Only the displayed name goes through FilenameIsOK; every lookup below uses FilmName
+            ' Only the displayed name goes through RemoveInvalidFileNameChars; every lookup below uses FilmName
             ' as passed.
-            fv.FilmName = FilenameIsOK(FilmName)
+            fv.FilmName = RemoveInvalidFileNameChars(FilmName)
             If isFavourite Then
                 ' These CType calls act on Nothing; row is late-bound, so the typed row found
                 ' below is what the member accesses use.
@@ -543,7 +543,7 @@ Public Class DBHelper
 
         ' Unlike IsInDB, the name is normalised before lookup, and there is no Try, so lookup
         ' errors reach the caller.
-        FilmName = FilenameIsOK(FilmName)
+        FilmName = RemoveInvalidFileNameChars(FilmName)
 
 
         mfilm = Statics.TalriRenDB.FilmsTable.FindByFilmName(FilmName)
@@ -1080,7 +1080,7 @@ Public Class DBHelper
 
 
             ' The normalised name is the key for both the lookup and a new row.
-            FilmName = FilenameIsOK(FilmName)
+            FilmName = RemoveInvalidFileNameChars(FilmName)
             Dim isFound As Boolean = IsInDB(FilmName)
             If isFound Then
                 mfilm = Statics.TalriRenDB.FilmsTable.FindByFilmName(FilmName)

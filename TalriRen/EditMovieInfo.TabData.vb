@@ -54,10 +54,10 @@ Partial Public Class EditMovieInfo
     ''' </summary>
     Private Function GetCode(ByVal Link As String) As String
         Dim Code As String = String.Empty
-        Dim Width As String = String.Empty
-        Dim Height As String = String.Empty
-        Height = "250"
-        Width = "145"
+        Dim PlayerHeight As String = String.Empty
+        Dim PlayerWidth As String = String.Empty
+        PlayerWidth = "250"
+        PlayerHeight = "145"
 
 
         Try
@@ -66,9 +66,8 @@ Partial Public Class EditMovieInfo
             Code = Code & "<div style='position:absolute;margin-left:0px;margin-top:0px;width:96px;height:96px;z-index:1'>"
             ' The link goes into the attribute as it stands.
             Code = Code & "<embed src=""" & Link & """"
-            ' The width attribute receives Height and the height attribute receives Width, so the
-            ' player is 250 wide and 145 high.
-            Code = Code & " allowfullscreen=""true"" width=""" & Height & """ height=""" & Width & """ type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" allowscriptaccess=""always"""
+            ' The player is 250 wide and 145 high.
+            Code = Code & " allowfullscreen=""true"" width=""" & PlayerWidth & """ height=""" & PlayerHeight & """ type=""application/x-shockwave-flash"" pluginspage=""http://www.macromedia.com/go/getflashplayer"" allowscriptaccess=""always"""
             Code = Code & "</div>" & vbNewLine
             Code = Code & "</body>" & vbNewLine
             Code = Code & "</html>"

@@ -107,10 +107,10 @@ Public Class PhotoStrip
     '#######################################################################################################################
     Dim BingUrl As String = "http://www.bing.com/images/search?&q="
     Dim Source As String = String.Empty
-    Dim FilmgoogleOk As String = PhotoStripGetFilmForSearch(False)
+    Dim searchQuery As String = PhotoStripGetFilmForSearch(False)
     ' Year is appended as given. The query excludes one site and asks Bing for wide-aspect
     ' results.
-    BingUrl &= FilmgoogleOk & "+" & Year & "+movie++-IMCDb.org&qft=+filterui:aspect-wide&FORM=R5IR"
+    BingUrl &= searchQuery & "+" & Year & "+movie++-IMCDb.org&qft=+filterui:aspect-wide&FORM=R5IR"
     Source = FindUtils.GetHtml(BingUrl)
     Dim photos As New ArrayList
     photos = FindUtils.GetBingPhotos(Source)
@@ -253,33 +253,33 @@ Public Class PhotoStrip
     Dim GoogleUrl As String = "http://www.google.co.il/search?hl=en&site=imghp&q="
     Dim Source As String = String.Empty
     Dim SearchNameOK As String = SearchName
-    Dim FilmgoogleOk As String = PhotoStripGetFilmForSearch(False)
+    Dim searchQuery As String = PhotoStripGetFilmForSearch(False)
     ' Documentaries get a single query with "documentary" in place of "movie", unless
     ' SpecificGenre is set. Otherwise up to three queries widen step by step, each only while
     ' fewer than four are held: quoted title with year, plain title with year, then quoted title
     ' without year.
     If Genre.ToLower.Contains("documentary") AndAlso Not My.Settings.SpecificGenre Then
-      GoogleUrl &= FilmgoogleOk & "+" & Year & "+documentary+-IMCDb.org+-youtube&tbm=isch&tbs=isz:m"
+      GoogleUrl &= searchQuery & "+" & Year & "+documentary+-IMCDb.org+-youtube&tbm=isch&tbs=isz:m"
       Source = FindUtils.GetSource(GoogleUrl)
       PhotoStripGoogleFindPhotos(Source)
     Else
       GoogleUrl = "http://images.google.com/images?hl=en&source=hp&q="
       ' "intitle%3A" is the URL-encoded "intitle:" operator, and the name sits in literal
       ' quotes.
-      GoogleUrl &= "intitle%3A" & """" & FilmgoogleOk & """" & "+" & Year & "+movie+-IMCDb.org+-youtube&tbm=isch&tbs=isz:m"
+      GoogleUrl &= "intitle%3A" & """" & searchQuery & """" & "+" & Year & "+movie+-IMCDb.org+-youtube&tbm=isch&tbs=isz:m"
       Source = FindUtils.GetSource(GoogleUrl)
       PhotoStripGoogleFindPhotos(Source)
 
       If PhotoStrip.Count < 4 Then
         GoogleUrl = "http://images.google.com/images?hl=en&source=hp&q="
-        GoogleUrl &= FilmgoogleOk & "+" & Year & "+movie+-IMCDb.org+-youtube&tbm=isch&tbs=isz:m"
+        GoogleUrl &= searchQuery & "+" & Year & "+movie+-IMCDb.org+-youtube&tbm=isch&tbs=isz:m"
         Source = FindUtils.GetSource(GoogleUrl)
         PhotoStripGoogleFindPhotos(Source)
       End If
 
       If PhotoStrip.Count < 4 Then
         GoogleUrl = "http://images.google.com/images?hl=en&source=hp&q="
-        GoogleUrl &= "intitle%3A" & """" & FilmgoogleOk & """" & "+movie+-IMCDb.org+-youtube&tbm=isch&tbs=isz:m"
+        GoogleUrl &= "intitle%3A" & """" & searchQuery & """" & "+movie+-IMCDb.org+-youtube&tbm=isch&tbs=isz:m"
         Source = FindUtils.GetSource(GoogleUrl)
         PhotoStripGoogleFindPhotos(Source)
       End If
@@ -609,30 +609,30 @@ Public Class PhotoStrip
   '################################################################################################################################
   Private Function PhotoStripGetFilmForSearch(ByVal ReplaceToDots As Boolean) As String
     '################################################################################################################################
-    Dim FilmGoogleOk As String = SearchName
+    Dim searchQuery As String = SearchName
     ' Builds the query text from SearchName: strips "&#34;", trims trailing spaces,
     ' percent-encodes &, ', :, # and +, drops "!", then joins the words.
-    FilmGoogleOk = FilmGoogleOk.Replace("&#34;", "")
+    searchQuery = searchQuery.Replace("&#34;", "")
     ' Cuts at the last comma, e.g. "Lobo,El" becomes "Lobo". The test needs ",el" with no space
     ' after the comma.
-    If FilmGoogleOk.ToLower.Contains(",el") Then FilmGoogleOk = FilmGoogleOk.Substring(0, FilmGoogleOk.LastIndexOf(","))
-    FilmGoogleOk = FilmGoogleOk.TrimEnd(" "c)
+    If searchQuery.ToLower.Contains(",el") Then searchQuery = searchQuery.Substring(0, searchQuery.LastIndexOf(","))
+    searchQuery = searchQuery.TrimEnd(" "c)
     ' Example: "Tom & Jerry: The Movie" becomes "Tom+%26+Jerry%3A+The+Movie".
-    FilmGoogleOk = FilmGoogleOk.Replace("&", "%26")
-    FilmGoogleOk = FilmGoogleOk.Replace("'", "%27")
-    FilmGoogleOk = FilmGoogleOk.Replace(":", "%3A")
-    FilmGoogleOk = FilmGoogleOk.Replace("#", "%23")
+    searchQuery = searchQuery.Replace("&", "%26")
+    searchQuery = searchQuery.Replace("'", "%27")
+    searchQuery = searchQuery.Replace(":", "%3A")
+    searchQuery = searchQuery.Replace("#", "%23")
     ' This must stay before spaces become "+", so that only literal pluses end up as %2B.
-    FilmGoogleOk = FilmGoogleOk.Replace("+", "%2B")
-    FilmGoogleOk = FilmGoogleOk.Replace("!", "")
-    If FilmGoogleOk.StartsWith("'") Then FilmGoogleOk = FilmGoogleOk.Remove(0, 1)
+    searchQuery = searchQuery.Replace("+", "%2B")
+    searchQuery = searchQuery.Replace("!", "")
+    If searchQuery.StartsWith("'") Then searchQuery = searchQuery.Remove(0, 1)
     If ReplaceToDots Then
-      FilmGoogleOk = FilmGoogleOk.Replace(" ", ".")
+      searchQuery = searchQuery.Replace(" ", ".")
     Else
       ' Both callers pass False, so names reach the queries with spaces as "+".
-      FilmGoogleOk = FilmGoogleOk.Replace(" ", "+")
+      searchQuery = searchQuery.Replace(" ", "+")
     End If
-    Return FilmGoogleOk
+    Return searchQuery
   End Function
 
 

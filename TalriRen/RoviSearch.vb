@@ -15,70 +15,70 @@ Public Class RoviSearch
     Public Overrides Sub SearchFilm()
         ' All errors are swallowed, so SearchFilm never throws.
         Try
-            Dim DB As New Rovi.Film
+            Dim roviFilm As New Rovi.Film
             ' If WebName is empty or equals FilmName ignoring case, the search uses FilmName.
-            ' Otherwise WebName is searched and FilmName is kept in DB.WebName.
+            ' Otherwise WebName is searched and FilmName is kept in roviFilm.WebName.
             If FilmName.ToLower = WebName.ToLower Or String.IsNullOrEmpty(WebName) Then
-                DB.Name = FilmName
+                roviFilm.Name = FilmName
             Else
-                DB.WebName = FilmName
-                DB.Name = WebName
+                roviFilm.WebName = FilmName
+                roviFilm.Name = WebName
             End If
             Try
-                ' A missing first alternative name is ignored, leaving DB.AlternativeName unset.
-                DB.AlternativeName = AlternativeName(0).ToString
+                ' A missing first alternative name is ignored, leaving roviFilm.AlternativeName unset.
+                roviFilm.AlternativeName = AlternativeName(0).ToString
             Catch ex As Exception
             End Try
 
-            DB.Year = Year
-            Dim GR As New Rovi.Rovi(DB)
+            roviFilm.Year = Year
+            Dim roviApi As New Rovi.Rovi(roviFilm)
             Try
-                ' If GetFilm throws, DB stays the request object, so the copies below only see the
+                ' If GetFilm throws, roviFilm stays the request object, so the copies below only see the
                 ' names and year set above.
-                DB = GR.GetFilm()
+                roviFilm = roviApi.GetFilm()
             Catch ex As Exception
             End Try
             ' Each field has its own Try so one failing copy doesn't skip the rest. A field is
             ' only filled when it is still empty, so values already known are never overwritten.
             Try
-                If String.IsNullOrEmpty(Time) Then Time = DB.Time
+                If String.IsNullOrEmpty(Time) Then Time = roviFilm.Time
             Catch ex As Exception
             End Try
             Try
-                If String.IsNullOrEmpty(Genre) Then Genre = DB.Genre
+                If String.IsNullOrEmpty(Genre) Then Genre = roviFilm.Genre
             Catch ex As Exception
             End Try
             Try
-                If String.IsNullOrEmpty(Parental) Then Parental = GetParentalString(DB.Parental)
+                If String.IsNullOrEmpty(Parental) Then Parental = GetParentalString(roviFilm.Parental)
             Catch ex As Exception
             End Try
             Try
-                If String.IsNullOrEmpty(Director) Then Director = DB.Director
+                If String.IsNullOrEmpty(Director) Then Director = roviFilm.Director
             Catch ex As Exception
             End Try
             Try
-                If String.IsNullOrEmpty(Plot) Then Plot = DB.Plot
+                If String.IsNullOrEmpty(Plot) Then Plot = roviFilm.Plot
             Catch ex As Exception
             End Try
             Try
-                If String.IsNullOrEmpty(Cast) Then Cast = DB.Cast
+                If String.IsNullOrEmpty(Cast) Then Cast = roviFilm.Cast
             Catch ex As Exception
             End Try
             Try
                 ' "niet" marks a missing poster; any other value is kept.
-                If Pic = "niet" Then Pic = DB.Pic
+                If Pic = "niet" Then Pic = roviFilm.Pic
             Catch ex As Exception
             End Try
             Try
-                If IsNothing(Me.PhotoStrip) OrElse Me.PhotoStrip.Count = 0 Then Me.FindUtils.CopyArraylist(DB.PhotoStrip, Me.PhotoStrip)
+                If IsNothing(Me.PhotoStrip) OrElse Me.PhotoStrip.Count = 0 Then Me.FindUtils.CopyArraylist(roviFilm.PhotoStrip, Me.PhotoStrip)
             Catch ex As Exception
             End Try
             Try
                 ' Recommendations and their texts are copied together so the two lists stay
                 ' index-aligned.
                 If Recomended.Count = 0 Then
-                    Me.FindUtils.CopyArraylist(DB.Recomended, Recomended)
-                    Me.FindUtils.CopyArraylist(DB.RecomendedTxt, RecomendedTxt)
+                    Me.FindUtils.CopyArraylist(roviFilm.Recomended, Recomended)
+                    Me.FindUtils.CopyArraylist(roviFilm.RecomendedTxt, RecomendedTxt)
                 End If
             Catch ex As Exception
             End Try

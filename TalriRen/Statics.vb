@@ -175,7 +175,7 @@ Module Statics
         Try
             ' The name is cleaned before it is used as both folder and file name. A name that
             ' cleans to empty skips the save.
-            FilmName = FilenameIsOK(FilmName)
+            FilmName = RemoveInvalidFileNameChars(FilmName)
 
             If Succeed Then
 
@@ -273,7 +273,7 @@ Module Statics
 
     End Sub
 
-    Public Function FilenameIsOK(ByVal fileName As String) As String
+    Public Function RemoveInvalidFileNameChars(ByVal fileName As String) As String
 
         Try
             ' This string is walked one character at a time, not used as a pattern. So '[',

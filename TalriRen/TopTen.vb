@@ -266,7 +266,7 @@ Public Class TopTen
                 row.Week = _stitle
                 If Not IO.Directory.Exists(My.Settings.GraphicsPath & "\Graphics") Then IO.Directory.CreateDirectory(My.Settings.GraphicsPath & "\Graphics")
                 'Pic
-                newpic = Statics.FilenameIsOK(CType(MajorResults.Item(i), Film).FilmName)
+                newpic = Statics.RemoveInvalidFileNameChars(CType(MajorResults.Item(i), Film).FilmName)
                 ' A YouTube link is rewritten with autoplay=0 and stored in a local html file. The
                 ' Film and the local row then point at that file, while the service gets the web
                 ' link. Any other link is cleared.
@@ -274,7 +274,7 @@ Public Class TopTen
                     'Top 10 Load    
                     Dim searchtrailer = CType(MajorResults.Item(i), Film).TrailerLink.Replace("autoplay=1", "autoplay=0")
                     If Not Directory.Exists(Application.StartupPath & "\Top10") Then Directory.CreateDirectory(Application.StartupPath & "\Top10")
-                    newpic = Statics.FilenameIsOK(newpic)
+                    newpic = Statics.RemoveInvalidFileNameChars(newpic)
                     System.IO.File.WriteAllText(Application.StartupPath & "\Top10\" & newpic & ".html", searchtrailer)
                     trailerlink = CType(MajorResults.Item(i), Film).TrailerLink.Replace("autoplay=1", "autoplay=0")
                     CType(MajorResults.Item(i), Film).TrailerLink = Application.StartupPath & "\Top10\" & newpic & ".html"

@@ -186,7 +186,7 @@ Partial Public Class Utils
         Return False
     End Function
 
-    Public Function Encrypt(ByVal AuthorizationCode As String) As String
+    Public Function Encrypt(ByVal plainText As String) As String
         Dim CryptKey As String = "YOUR_32_CHARACTER_ENCRYPTION_KEY"
         Dim CryptIV As String = "YOUR_16_CHAR_IV_"
 
@@ -201,16 +201,16 @@ Partial Public Class Utils
             rm.IV = IVBytes
             rm.Mode = System.Security.Cryptography.CipherMode.CBC
             Dim EncryptedByteArray() As Byte
-            Using heading As System.Security.Cryptography.RijndaelManaged = rm
+            Using aes As System.Security.Cryptography.RijndaelManaged = rm
                 ' Setting BlockSize and KeySize here clears the Key and IV assigned to rm above.
                 ' That is why CreateEncryptor must keep receiving the key and IV bytes explicitly.
-                heading.BlockSize = 128
-                heading.KeySize = 256
+                aes.BlockSize = 128
+                aes.KeySize = 256
 
                 Using encryptedStream As New System.IO.MemoryStream()
-                    Using cs As New System.Security.Cryptography.CryptoStream(encryptedStream, heading.CreateEncryptor(EncryptionKeyBytes, IVBytes), System.Security.Cryptography.CryptoStreamMode.Write)
+                    Using cs As New System.Security.Cryptography.CryptoStream(encryptedStream, aes.CreateEncryptor(EncryptionKeyBytes, IVBytes), System.Security.Cryptography.CryptoStreamMode.Write)
                         Using sw As New StreamWriter(cs)
-                            sw.Write(AuthorizationCode)
+                            sw.Write(plainText)
                         End Using
                         ' This runs after the writer's Using has closed the CryptoStream, which
                         ' writes the final padded block; reading earlier would lose that block.
@@ -230,7 +230,7 @@ Partial Public Class Utils
         End Try
     End Function
 
-    Public Function Decrypt(ByVal AuthorizationCode As String) As String
+    Public Function Decrypt(ByVal cipherText As String) As String
         Dim CryptKey As String = "YOUR_32_CHARACTER_ENCRYPTION_KEY"
         Dim CryptIV As String = "YOUR_16_CHAR_IV_"
 
@@ -242,18 +242,18 @@ Partial Public Class Utils
             rm.Key = EncryptionKeyBytes
             rm.IV = IVBytes
             rm.Mode = System.Security.Cryptography.CipherMode.CBC
-            Using ms As System.Security.Cryptography.RijndaelManaged = rm
+            Using aes As System.Security.Cryptography.RijndaelManaged = rm
                 ' As in Encrypt, these setters discard the Key and IV set on rm. The decryptor
                 ' works only because the key and IV bytes are passed to CreateDecryptor.
-                ms.BlockSize = 128
-                ms.KeySize = 256
+                aes.BlockSize = 128
+                aes.KeySize = 256
                 ' A Nothing or non-Base64 code, a different key, or damaged data all throw here or
                 ' while reading, and end as Nothing.
-                Using input As New MemoryStream(Convert.FromBase64String(AuthorizationCode))
-                    Using cs As CryptoStream = New CryptoStream(input, ms.CreateDecryptor(EncryptionKeyBytes, IVBytes), System.Security.Cryptography.CryptoStreamMode.Read)
+                Using input As New MemoryStream(Convert.FromBase64String(cipherText))
+                    Using cs As CryptoStream = New CryptoStream(input, aes.CreateDecryptor(EncryptionKeyBytes, IVBytes), System.Security.Cryptography.CryptoStreamMode.Read)
                         ' The reader decodes UTF-8 by default, matching the writer in Encrypt.
-                        Dim DecryptedPassword As String = New StreamReader(cs).ReadToEnd()
-                        Return DecryptedPassword
+                        Dim plainText As String = New StreamReader(cs).ReadToEnd()
+                        Return plainText
                     End Using
                 End Using
             End Using
