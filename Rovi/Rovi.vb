@@ -10,13 +10,13 @@ Public Class Rovi
     Public Sub New(sFilm As Film)
         ' The signature depends on the current second, so GetFilm rebuilds it before each request
         ' rather than reusing this one.
-        Sig = someMethod()
+        Sig = CreateSignature()
         _myFilm = sFilm
     End Sub
 
     Dim _myFilm As Film
 
-    Protected Function someMethod() As String
+    Protected Function CreateSignature() As String
         Dim date1 As Date
         Dim date2 As Date
         Dim timeSpan As TimeSpan
@@ -49,7 +49,7 @@ Public Class Rovi
 
     Public Function GetFilm() As Film
 
-        Sig = someMethod()
+        Sig = CreateSignature()
         Dim Cast As String = ""
         Dim encoding As System.Text.Encoding = System.Text.Encoding.[Default]
         Dim wrGETURL As HttpWebRequest = Nothing
@@ -256,10 +256,10 @@ Public Class Rovi
                     Dim similarImageCount As Integer = sFilm.GetElementsByTagName("similar").Item(0).ChildNodes(i4)("images").ChildNodes.Count
 
                     For i6 As Integer = 0 To similarImageCount - 1
-                        Dim width6 As Integer = CInt(sFilm.GetElementsByTagName("similar").Item(0).ChildNodes(i4)("images").ChildNodes(i6)("width").InnerText)
+                        Dim imageWidth As Integer = CInt(sFilm.GetElementsByTagName("similar").Item(0).ChildNodes(i4)("images").ChildNodes(i6)("width").InnerText)
                         ' Takes only the first image wider than 500 pixels per similar film, so
                         ' Recomended and RecomendedTxt stay index-aligned.
-                        If width6 > 500 Then
+                        If imageWidth > 500 Then
                             Dim recomendedLink As String = sFilm.GetElementsByTagName("similar").Item(0).ChildNodes(i4)("images").ChildNodes(i6)("url").InnerText
                             Try
                                 recomendedLink = recomendedLink.Remove(recomendedLink.IndexOf("_"), recomendedLink.LastIndexOf("/") + 1 - recomendedLink.IndexOf("_"))

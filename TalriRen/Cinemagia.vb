@@ -146,7 +146,7 @@ Public Class Cinemagia : Inherits SearchEngine
     End Function
 
     Private Function CinemagiaFindInfo(ByVal UrlContent As String) As Boolean
-        Dim TimeOutTaks As TimeSpan = TimeSpan.FromMilliseconds(10000)
+        Dim taskTimeout As TimeSpan = TimeSpan.FromMilliseconds(10000)
         ' Double spaces, LF, CR and tab are removed before any pattern runs, and all the tasks
         ' below read this same string.
         UrlContent = UrlContent.Replace("  ", "").Replace(Convert.ToChar(10), "").Replace(Convert.ToChar(13), "").Replace(Convert.ToChar(9), "")
@@ -217,13 +217,13 @@ Public Class Cinemagia : Inherits SearchEngine
 
         ' The results are read only after the rating and cast work, so that work overlaps with the
         ' tasks.
-        If taskPoster.Wait(TimeOutTaks) Then Me.Pic = taskPoster.Result
+        If taskPoster.Wait(taskTimeout) Then Me.Pic = taskPoster.Result
 
-        If taskPlot.Wait(TimeOutTaks) Then Me.Plot = taskPlot.Result
+        If taskPlot.Wait(taskTimeout) Then Me.Plot = taskPlot.Result
 
-        If taskPhotoStrip.Wait(TimeOutTaks) Then Me.PhotoStrip = taskPhotoStrip.Result
+        If taskPhotoStrip.Wait(taskTimeout) Then Me.PhotoStrip = taskPhotoStrip.Result
 
-        If taskRuntime.Wait(TimeOutTaks) Then Me.Time = taskRuntime.Result
+        If taskRuntime.Wait(taskTimeout) Then Me.Time = taskRuntime.Result
 
         Return True
     End Function

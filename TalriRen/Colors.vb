@@ -479,7 +479,7 @@ Public Class Colors
             .Label6.ForeColor = Titles
             .LblCritics.ForeColor = Titles
             .LblUsers.ForeColor = Titles
-            .LLLL.ForeColor = Titles
+            .LblGenreCaption.ForeColor = Titles
             .LblPhotoStrip.ForeColor = Titles
 
             ' Refresh repaints immediately, so the new gradient or picture appears without waiting

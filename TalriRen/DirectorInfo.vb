@@ -68,9 +68,9 @@ Public Class DirectorInfo : Inherits SearchEngine
                         Link = Link.Remove(Link.LastIndexOf("/"), 1)
                     End If
 
-                    Dim NewA As String = Link.Remove(0, Link.LastIndexOf("/") + 1)
+                    Dim directorNameId As String = Link.Remove(0, Link.LastIndexOf("/") + 1)
 
-                    Dim fDirectorPic As New Regex(NewA & ".*poster[\s\S]*?(?<Pic>http.*jpg)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
+                    Dim fDirectorPic As New Regex(directorNameId & ".*poster[\s\S]*?(?<Pic>http.*jpg)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
                     fList = fDirectorPic.Matches(Html)
                     ' The fallback runs on a whitespace-stripped copy. ImdbHtml stays empty when
                     ' the first pattern matched, and the fKnownFor3 search below reads that same

@@ -216,18 +216,18 @@ Public Class FindTheFilmInfo
             End If
 
             If _finalFilm.Country.ToLower = "south korea" Then
-                Dim HanCin As New HanCinema(_finalFilm.GetSearchCriteria)
-                SearchEngines.Add(HanCin)
+                Dim hanCinema As New HanCinema(_finalFilm.GetSearchCriteria)
+                SearchEngines.Add(hanCinema)
             End If
 
             If _finalFilm.Country.ToLower = "south africa" Then
-                Dim TMbSite As New TheMovieSite(_finalFilm.GetSearchCriteria)
-                SearchEngines.Add(TMbSite)
+                Dim theMovieSite As New TheMovieSite(_finalFilm.GetSearchCriteria)
+                SearchEngines.Add(theMovieSite)
             End If
 
             If _finalFilm.Country.ToLower = "romania" Then
-                Dim csearch As New Cinemagia(_finalFilm.GetSearchCriteria)
-                SearchEngines.Add(csearch)
+                Dim cinemagia As New Cinemagia(_finalFilm.GetSearchCriteria)
+                SearchEngines.Add(cinemagia)
             End If
 
             If _finalFilm.Country.ToLower = "japan" OrElse _finalFilm.Country.ToLower = "hong kong" OrElse _finalFilm.Country.ToLower = "china" Then
@@ -424,8 +424,8 @@ Public Class FindTheFilmInfo
             'It also searches for genereral critic information-------------------------------------------------
 
             If Not _finalFilm.Country.ToLower = "usa" AndAlso String.IsNullOrEmpty(_finalFilm.Plot) Then
-                Dim Ceunopa As New Cineuropa(_finalFilm.GetSearchCriteria)
-                SearchEngines.Add(Ceunopa)
+                Dim cineuropa As New Cineuropa(_finalFilm.GetSearchCriteria)
+                SearchEngines.Add(cineuropa)
 
                 Dim Critic As New Criticker(_finalFilm.GetSearchCriteria)
                 SearchEngines.Add(Critic)

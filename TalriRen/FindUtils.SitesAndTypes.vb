@@ -236,9 +236,9 @@ Public Class LoadPic
         _poster = Poster
         m_MainWindow = m
         m_ThreadIndex = ThreadIndex
-        ' Points at the shared ReceiveThreadMessage5, so the TopTen instance is used only as the
+        ' Points at the shared ReceivePicture, so the TopTen instance is used only as the
         ' Invoke target.
-        m_NotifyMainWindow = AddressOf TopTen.ReceiveThreadMessage5
+        m_NotifyMainWindow = AddressOf TopTen.ReceivePicture
     End Sub
 
     ''' <summary>

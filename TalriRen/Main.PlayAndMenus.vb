@@ -173,10 +173,10 @@ Partial Public Class Main
 
         Try
 
-            Dim length As String = String.Empty
+            Dim cd1FrameCount As String = String.Empty
             Dim FileName As String = String.Empty
-            Dim AlternId As String = String.Empty
-            Dim cd2lenght As String = String.Empty
+            Dim cd2FileName As String = String.Empty
+            Dim cd2FrameCount As String = String.Empty
             Dim cdsub As String = String.Empty
             Dim cd2sub As String = String.Empty
 
@@ -206,17 +206,17 @@ Partial Public Class Main
                 Else
                     Try
                         If Is64Bit Then
-                            Dim iev As New MediaInfo64
+                            Dim cd1Info As New MediaInfo64
 
-                            iev.Open(choice)
+                            cd1Info.Open(choice)
                             ' Reads the frame count of the first video stream as text. If opening
-                            ' or reading fails, length stays empty and playback still goes ahead.
-                            length = iev.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                            ' or reading fails, cd1FrameCount stays empty and playback still goes ahead.
+                            cd1FrameCount = cd1Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
                         Else
-                            Dim iev As New MediaInfo32
+                            Dim cd1Info As New MediaInfo32
 
-                            iev.Open(choice)
-                            length = iev.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                            cd1Info.Open(choice)
+                            cd1FrameCount = cd1Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
                         End If
 
 
@@ -224,8 +224,8 @@ Partial Public Class Main
                     End Try
 
                     FileName = choice
-                    AlternId = String.Empty
-                    cd2lenght = String.Empty
+                    cd2FileName = String.Empty
+                    cd2FrameCount = String.Empty
                     Dim sub1 As String = String.Empty
                     ' A series without subtitles has no "SubTitles" node, so there is nothing to match.
                     If FilmView.SelectedNode.Nodes.Count > 1 Then
@@ -243,7 +243,7 @@ Partial Public Class Main
                     cdsub = sub1
                     cd2sub = String.Empty
 
-                    Utils.PlayFile(FileName, length, AlternId, cd2lenght, cdsub, cd2sub)
+                    Utils.PlayFile(FileName, cd1FrameCount, cd2FileName, cd2FrameCount, cdsub, cd2sub)
                 End If
 
                 Return
@@ -263,25 +263,25 @@ Partial Public Class Main
 
                         Try
                             If Is64Bit Then
-                                Dim iev As New MediaInfo64
+                                Dim cd1Info As New MediaInfo64
 
-                                iev.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
-                                length = iev.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                                cd1Info.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
+                                cd1FrameCount = cd1Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
 
-                                Dim iev2 As New MediaInfo64
+                                Dim cd2Info As New MediaInfo64
 
-                                iev2.Open(FilmView.SelectedNode.Nodes(0).Nodes(1).Text)
-                                cd2lenght = iev2.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                                cd2Info.Open(FilmView.SelectedNode.Nodes(0).Nodes(1).Text)
+                                cd2FrameCount = cd2Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
                             Else
-                                Dim iev As New MediaInfo32
+                                Dim cd1Info As New MediaInfo32
 
-                                iev.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
-                                length = iev.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                                cd1Info.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
+                                cd1FrameCount = cd1Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
 
-                                Dim iev2 As New MediaInfo32
+                                Dim cd2Info As New MediaInfo32
 
-                                iev2.Open(FilmView.SelectedNode.Nodes(0).Nodes(1).Text)
-                                cd2lenght = iev2.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                                cd2Info.Open(FilmView.SelectedNode.Nodes(0).Nodes(1).Text)
+                                cd2FrameCount = cd2Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
                             End If
 
 
@@ -289,8 +289,8 @@ Partial Public Class Main
                         End Try
 
                         FileName = FilmView.SelectedNode.Nodes(0).Nodes(0).Text
-                        ' AlternId carries the second disc's path into PlayFile.
-                        AlternId = FilmView.SelectedNode.Nodes(0).Nodes(1).Text
+                        ' cd2FileName carries the second disc's path into PlayFile.
+                        cd2FileName = FilmView.SelectedNode.Nodes(0).Nodes(1).Text
 
                         If FilmView.SelectedNode.Nodes.Count = 2 Then
                             ' With two subtitles, the one carrying a disc-1 marker goes with disc
@@ -326,7 +326,7 @@ Partial Public Class Main
                             End If
                         End If
 
-                        Utils.PlayFile(FileName, length, AlternId, cd2lenght, cdsub, cd2sub)
+                        Utils.PlayFile(FileName, cd1FrameCount, cd2FileName, cd2FrameCount, cdsub, cd2sub)
 
                     ElseIf FilmView.SelectedNode.Nodes(0).Nodes(0).Text.ToLower.Contains("cd2") _
                         OrElse FilmView.SelectedNode.Nodes(0).Nodes(0).Text.ToLower.Contains("cd 2") _
@@ -336,25 +336,25 @@ Partial Public Class Main
 
                         Try
                             If Is64Bit Then
-                                Dim iev As New MediaInfo64
+                                Dim cd1Info As New MediaInfo64
 
-                                iev.Open(FilmView.SelectedNode.Nodes(0).Nodes(1).Text)
-                                length = iev.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                                cd1Info.Open(FilmView.SelectedNode.Nodes(0).Nodes(1).Text)
+                                cd1FrameCount = cd1Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
 
-                                Dim iev2 As New MediaInfo64
+                                Dim cd2Info As New MediaInfo64
 
-                                iev2.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
-                                cd2lenght = iev2.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                                cd2Info.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
+                                cd2FrameCount = cd2Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
                             Else
-                                Dim iev As New MediaInfo32
+                                Dim cd1Info As New MediaInfo32
 
-                                iev.Open(FilmView.SelectedNode.Nodes(0).Nodes(1).Text)
-                                length = iev.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                                cd1Info.Open(FilmView.SelectedNode.Nodes(0).Nodes(1).Text)
+                                cd1FrameCount = cd1Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
 
-                                Dim iev2 As New MediaInfo32
+                                Dim cd2Info As New MediaInfo32
 
-                                iev2.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
-                                cd2lenght = iev2.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                                cd2Info.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
+                                cd2FrameCount = cd2Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
                             End If
                         Catch ex As Exception
                         End Try
@@ -362,7 +362,7 @@ Partial Public Class Main
                         ' Here the first listed file is disc 2, so the paths and frame counts are
                         ' swapped compared with the disc-1 branch.
                         FileName = FilmView.SelectedNode.Nodes(0).Nodes(1).Text
-                        AlternId = FilmView.SelectedNode.Nodes(0).Nodes(0).Text
+                        cd2FileName = FilmView.SelectedNode.Nodes(0).Nodes(0).Text
 
                         If FilmView.SelectedNode.Nodes.Count = 2 Then
                             If FilmView.SelectedNode.Nodes(1).Nodes.Count = 2 Then
@@ -394,7 +394,7 @@ Partial Public Class Main
                             End If
                         End If
 
-                        Utils.PlayFile(FileName, length, AlternId, cd2lenght, cdsub, cd2sub)
+                        Utils.PlayFile(FileName, cd1FrameCount, cd2FileName, cd2FrameCount, cdsub, cd2sub)
                     End If
                 End If
 
@@ -406,21 +406,21 @@ Partial Public Class Main
                     If My.Settings.DefaultPlayer Then
                         System.Diagnostics.Process.Start("""" & FilmView.SelectedNode.Nodes(0).Nodes(0).Text & """")
                     Else
-                        ' With UseCommandLine set, the frame count is not read and length is
+                        ' With UseCommandLine set, the frame count is not read and cd1FrameCount is
                         ' passed empty.
                         If Not My.Settings.UseCommandLine Then
                             Try
                                 If Is64Bit Then
-                                    Dim iev As New MediaInfo64
+                                    Dim cd1Info As New MediaInfo64
 
-                                    iev.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
-                                    length = iev.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                                    cd1Info.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
+                                    cd1FrameCount = cd1Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
 
                                 Else
-                                    Dim iev As New MediaInfo32
+                                    Dim cd1Info As New MediaInfo32
 
-                                    iev.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
-                                    length = iev.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
+                                    cd1Info.Open(FilmView.SelectedNode.Nodes(0).Nodes(0).Text)
+                                    cd1FrameCount = cd1Info.Get_(StreamKind.Visual, 0, "FrameCount", InfoKind.Text, InfoKind.Name)
 
                                 End If
 
@@ -431,8 +431,8 @@ Partial Public Class Main
                         End If
 
                         FileName = FilmView.SelectedNode.Nodes(0).Nodes(0).Text
-                        AlternId = String.Empty
-                        cd2lenght = String.Empty
+                        cd2FileName = String.Empty
+                        cd2FrameCount = String.Empty
 
                         If FilmView.SelectedNode.Nodes.Count = 2 Then
                             ' Only the first subtitle is used for a single file.
@@ -443,7 +443,7 @@ Partial Public Class Main
                             cd2sub = String.Empty
                         End If
 
-                        Utils.PlayFile(FileName, length, AlternId, cd2lenght, cdsub, cd2sub)
+                        Utils.PlayFile(FileName, cd1FrameCount, cd2FileName, cd2FrameCount, cdsub, cd2sub)
 
                     End If
                 ElseIf FilmView.SelectedNode.Nodes(0).Nodes(0).Text.ToLower.Contains("video_ts") Then

@@ -674,9 +674,9 @@ Public Class MainFormLayout
         Main.LblUserComments.Location = New Point(717, 222)
         Main.LblUserComments.Size = New Size(142, 19)
 
-        Main.LLLL.Font = New Font("Arial", 12.0!, FontStyle.Bold, GraphicsUnit.Point, CType(177, Byte))
-        Main.LLLL.Location = New Point(716, 7)
-        Main.LLLL.Size = New Size(65, 19)
+        Main.LblGenreCaption.Font = New Font("Arial", 12.0!, FontStyle.Bold, GraphicsUnit.Point, CType(177, Byte))
+        Main.LblGenreCaption.Location = New Point(716, 7)
+        Main.LblGenreCaption.Size = New Size(65, 19)
 
         'Film and total watched lable 
         Main.LblTotal.Font = New Font("Microsoft Sans Serif", 14.25!, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))

@@ -180,7 +180,7 @@ Partial Class Main
         Me.LblGenre = New System.Windows.Forms.Label()
         Me.LblTime = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.LLLL = New System.Windows.Forms.Label()
+        Me.LblGenreCaption = New System.Windows.Forms.Label()
         Me.TxtPlot = New System.Windows.Forms.RichTextBox()
         Me.ButVisual = New System.Windows.Forms.Button()
         Me.ButSoundtrack = New System.Windows.Forms.Button()
@@ -1750,7 +1750,7 @@ Partial Class Main
         Me.MainPanel.Controls.Add(Me.LblGenre)
         Me.MainPanel.Controls.Add(Me.LblTime)
         Me.MainPanel.Controls.Add(Me.Label6)
-        Me.MainPanel.Controls.Add(Me.LLLL)
+        Me.MainPanel.Controls.Add(Me.LblGenreCaption)
         Me.MainPanel.Controls.Add(Me.TxtPlot)
         Me.MainPanel.Controls.Add(Me.ButVisual)
         Me.MainPanel.Controls.Add(Me.ButSoundtrack)
@@ -2143,16 +2143,16 @@ Partial Class Main
         Me.Label6.TabIndex = 152
         Me.Label6.Text = "Time :"
         '
-        'LLLL
+        'LblGenreCaption
         '
-        Me.LLLL.AutoSize = True
-        Me.LLLL.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Me.LLLL.ForeColor = System.Drawing.Color.Gold
-        Me.LLLL.Location = New System.Drawing.Point(744, 2)
-        Me.LLLL.Name = "LLLL"
-        Me.LLLL.Size = New System.Drawing.Size(55, 16)
-        Me.LLLL.TabIndex = 135
-        Me.LLLL.Text = "Genre :"
+        Me.LblGenreCaption.AutoSize = True
+        Me.LblGenreCaption.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Me.LblGenreCaption.ForeColor = System.Drawing.Color.Gold
+        Me.LblGenreCaption.Location = New System.Drawing.Point(744, 2)
+        Me.LblGenreCaption.Name = "LblGenreCaption"
+        Me.LblGenreCaption.Size = New System.Drawing.Size(55, 16)
+        Me.LblGenreCaption.TabIndex = 135
+        Me.LblGenreCaption.Text = "Genre :"
         '
         'TxtPlot
         '
@@ -3112,7 +3112,7 @@ Partial Class Main
     Friend WithEvents LblGenre As System.Windows.Forms.Label
     Friend WithEvents LblTime As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents LLLL As System.Windows.Forms.Label
+    Friend WithEvents LblGenreCaption As System.Windows.Forms.Label
     Friend WithEvents ButSoundtrack As System.Windows.Forms.Button
     Friend WithEvents ButShare As System.Windows.Forms.Button
     Friend WithEvents LblUsersRating As System.Windows.Forms.Label

@@ -220,10 +220,10 @@ Public Class MainWindowLayout
         Main.LblUserComments.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
         Main.LblUserComments.Location = New Point(654, 238)
         Main.LblUserComments.Size = New Size(142, 19)
-        Main.LLLL.AutoSize = True
-        Main.LLLL.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Main.LLLL.Location = New Point(653, 3)
-        Main.LLLL.Size = New Size(65, 19)
+        Main.LblGenreCaption.AutoSize = True
+        Main.LblGenreCaption.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Main.LblGenreCaption.Location = New Point(653, 3)
+        Main.LblGenreCaption.Size = New Size(65, 19)
         Main.LblTotal.AutoSize = True
         Main.LblTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Main.LblTotal.Location = New Point(3, 621)

@@ -235,14 +235,14 @@ Public Class Report
                                     ' text had no CR, so it is split on LF instead.
                                     Dim ss1 As String() = Film.Cast.Split(Microsoft.VisualBasic.vbCrLf)
                                     If ss1.Length = 1 Then ss1 = Film.Cast.Split(Microsoft.VisualBasic.vbLf)
-                                    Dim zzz As String
+                                    Dim firstThreeCast As String
                                     ' Keeps the first three cast lines, each cut before " -". For
                                     ' example "Actor A - Role X", CR LF, "Actor B - Role Y", CR
                                     ' LF, "Actor C - Role Z" gives "Actor A,Actor B,Actor C". With
                                     ' fewer than three lines, or a line without " -", this throws
                                     ' and the column is written as padding only.
-                                    zzz = ss1(0).TrimStart(Microsoft.VisualBasic.vbLf).Substring(0, ss1(0).TrimStart(Microsoft.VisualBasic.vbLf).IndexOf(" -")) & "," & ss1(1).TrimStart(Microsoft.VisualBasic.vbLf).Substring(0, ss1(1).TrimStart(Microsoft.VisualBasic.vbLf).IndexOf(" -")) & "," & ss1(2).TrimStart(Microsoft.VisualBasic.vbLf).Substring(0, ss1(2).TrimStart(Microsoft.VisualBasic.vbLf).IndexOf(" -"))
-                                    textwriter.Write(zzz.PadRight(60))
+                                    firstThreeCast = ss1(0).TrimStart(Microsoft.VisualBasic.vbLf).Substring(0, ss1(0).TrimStart(Microsoft.VisualBasic.vbLf).IndexOf(" -")) & "," & ss1(1).TrimStart(Microsoft.VisualBasic.vbLf).Substring(0, ss1(1).TrimStart(Microsoft.VisualBasic.vbLf).IndexOf(" -")) & "," & ss1(2).TrimStart(Microsoft.VisualBasic.vbLf).Substring(0, ss1(2).TrimStart(Microsoft.VisualBasic.vbLf).IndexOf(" -"))
+                                    textwriter.Write(firstThreeCast.PadRight(60))
 
                                 Catch ex As Exception
                                     textwriter.Write("".PadRight(60))

@@ -386,9 +386,9 @@ Public Class ResolutionLayout
         Main.LblUserComments.Font = New Font("Arial", 14.25, FontStyle.Bold, GraphicsUnit.Point, 177)
         Main.LblUserComments.Location = New Point(805, 206)
         Main.LblUserComments.Size = New Size(170, 22)
-        Main.LLLL.Font = New Font("Arial", 14.25, FontStyle.Bold, GraphicsUnit.Point, 177)
-        Main.LLLL.Location = New Point(805, 3)
-        Main.LLLL.Size = New Size(79, 22)
+        Main.LblGenreCaption.Font = New Font("Arial", 14.25, FontStyle.Bold, GraphicsUnit.Point, 177)
+        Main.LblGenreCaption.Location = New Point(805, 3)
+        Main.LblGenreCaption.Size = New Size(79, 22)
         Main.LblTotal.Font = New Font("Microsoft Sans Serif", 15.75, FontStyle.Bold, GraphicsUnit.Point, 0)
         ' LblTotal starts at y 576, two pixels below FilmView's bottom at 36 + 538 = 574.
         Main.LblTotal.Location = New Point(3, 576)

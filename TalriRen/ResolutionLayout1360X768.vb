@@ -191,9 +191,9 @@ Public Class ResolutionLayout1360X768
         Main.LblUserComments.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
         Main.LblUserComments.Location = New System.Drawing.Point(805, 243)
         Main.LblUserComments.Size = New System.Drawing.Size(170, 22)
-        Main.LLLL.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Main.LLLL.Location = New System.Drawing.Point(805, 3)
-        Main.LLLL.Size = New System.Drawing.Size(79, 22)
+        Main.LblGenreCaption.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Main.LblGenreCaption.Location = New System.Drawing.Point(805, 3)
+        Main.LblGenreCaption.Size = New System.Drawing.Size(79, 22)
 
         '#########################################################################
         Main.LblTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

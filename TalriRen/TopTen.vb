@@ -52,7 +52,7 @@ Public Class TopTen
         Application.DoEvents()
 
         ' The order here maps positions 0 to 9 onto PicFilm1 to PicFilm10. LoadPics,
-        ' ReceiveThreadMessage5, SaveTop10 and LoadTop10 all index pics by that position.
+        ' ReceivePicture, SaveTop10 and LoadTop10 all index pics by that position.
         pics.Add(PicFilm1)
         pics.Add(PicFilm2)
         pics.Add(PicFilm3)
@@ -64,7 +64,7 @@ Public Class TopTen
         pics.Add(PicFilm9)
         pics.Add(PicFilm10)
 
-        ' ReceiveThreadMessage5 assigns by index, so all ten slots must exist before any picture
+        ' ReceivePicture assigns by index, so all ten slots must exist before any picture
         ' task starts.
         PicsPaths.Add(Nothing)
         PicsPaths.Add(Nothing)
@@ -158,7 +158,7 @@ Public Class TopTen
                 Dim MovieDBItem As Film = CType(_TheMovieDBsArray.Item(i), Film)
                 Dim Poster As Film = CType(_PostersArray.Item(i), Film)
                 Dim _LoadPic As LoadPic = New LoadPic(i, Me, ImdbItem.Pic, MovieDBItem.Pic, Poster.Pic)
-                ' The task reports back through ReceiveThreadMessage5 with the 1-based index i.
+                ' The task reports back through ReceivePicture with the 1-based index i.
                 LoadPicsTaskList(i - 1) = Threading.Tasks.Task.Factory.StartNew(AddressOf _LoadPic.LoadPics)
                 ' A non-zero count converts to True, so this runs when there is at least one cast
                 ' name and the film has no cast of its own.
@@ -216,7 +216,7 @@ Public Class TopTen
     ''' Called from the picture tasks, and ThreadIndex is 1-based. The lock keeps the image and path
     ''' for one slot together.
     ''' </summary>
-    Public Sub ReceiveThreadMessage5(ByVal ThreadIndex As Integer, ByRef Pic As PictureBox, ByVal PicPath As String)
+    Public Sub ReceivePicture(ByVal ThreadIndex As Integer, ByRef Pic As PictureBox, ByVal PicPath As String)
         SyncLock Me
             CType(pics(ThreadIndex - 1), PictureBox).Image = Pic.Image
             PicsPaths(ThreadIndex - 1) = PicPath
