@@ -45,16 +45,16 @@ Partial Public Class FindUtils
                 WebSource = ClearLines(WebSource)
                 ' The search text has just been passed through ClearLines, so the lazy ".*?" can
                 ' reach from the heading to the name link.
-                regExp = New Regex("(Director:</h|Directors:</h|Creator:</h|Creators:</h).*?(?<Link>\/name.*?)\?.*?\x22>(?<Director>.*?)</", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                regExp = New Regex("(Director:</h|Directors:</h|Creator:</h|Creators:</h).*?(?<Link>\/name.*?)\?.*?\x22>(?<Director>.*?)</", RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                 DirectMatch = regExp.Match(WebSource)
 
             Case EnumSource.NetFlix
-                regExp = New Regex("Director.*?(?<Link>http.*?)\x22.*?>(?<Director>.*?)<", CType((RegexOptions.None), RegexOptions))
+                regExp = New Regex("Director.*?(?<Link>http.*?)\x22.*?>(?<Director>.*?)<", RegexOptions.None)
                 DirectMatch = regExp.Match(WebSource)
 
             Case EnumSource.RottenTomatoes
                 WebSource = RemoveLineFeedsFrom(WebSource)
-                regExp = New Regex("Directed By:.*?href=\x22(?<Link>.*?)\x22.*?>(?<Director>.*?)</", CType((RegexOptions.None), RegexOptions))
+                regExp = New Regex("Directed By:.*?href=\x22(?<Link>.*?)\x22.*?>(?<Director>.*?)</", RegexOptions.None)
                 DirectMatch = regExp.Match(WebSource)
 
 
@@ -96,7 +96,7 @@ Partial Public Class FindUtils
                             ' patterns below can match across what were separate lines.
                             PageHtml = PageHtml.Replace("  ", "").Replace(vbLf, "").Replace(vbCr, "").Replace(vbTab, "")
 
-                            regExp = New Regex("celebPhotoCol.*?src=\x22(?<Pic>.*?)\x22.*Bio:(?<Bio>.*?)</table", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                            regExp = New Regex("celebPhotoCol.*?src=\x22(?<Pic>.*?)\x22.*Bio:(?<Bio>.*?)</table", RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                             DirectMatch = regExp.Match(PageHtml)
 
                             If DirectMatch.Success Then
@@ -165,7 +165,7 @@ Partial Public Class FindUtils
                             PageHtml = GetHtml(DirectLink)
                             PageHtml = PageHtml.Replace("  ", "").Replace(vbLf, "").Replace(vbCr, "").Replace(vbTab, "")
 
-                            regExp = New Regex("class=\x22headShot.*?(?<Pic>http.*?)\x22.*?bioText\x22>(?<Bio>.*?)</[s|d]", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                            regExp = New Regex("class=\x22headShot.*?(?<Pic>http.*?)\x22.*?bioText\x22>(?<Bio>.*?)</[s|d]", RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                             DirectMatch = regExp.Match(PageHtml)
 
                             If DirectMatch.Success Then
@@ -189,7 +189,7 @@ Partial Public Class FindUtils
 
                                 Try
 
-                                    regExp = New Regex("data-src.*?(?<KnownPic>http.*?boxshots.*?jpg).*?alt=\x22(?<KnownName>.*?)\x22", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                                    regExp = New Regex("data-src.*?(?<KnownPic>http.*?boxshots.*?jpg).*?alt=\x22(?<KnownName>.*?)\x22", RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                                     Dim DirectKnown As MatchCollection = regExp.Matches(PageHtml)
 
                                     For I As Integer = 0 To DirectKnown.Count - 1
@@ -266,7 +266,7 @@ Partial Public Class FindUtils
                 End Try
 
                 regExp = New Regex("alt=\x22(?<Actor>.*?)\x22.*loadlate=\x22(?<Pic>.*(.jpg|.png)).*[\s\S]*?href=\x22(?<Link>.*?)\?(?<Acting>[\s\S]*?/tr)", _
-                                                    CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                                                    RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                 CastMatches = regExp.Matches(WebSource)
 
 
@@ -276,13 +276,13 @@ Partial Public Class FindUtils
             Case EnumSource.HanCinema
                 ' We will search for names with correspondins pic available ( & text )
                 regExp = New Regex("(?<Link>http://pho.*?.jpg).*?alt=\x22(?<Actor>.*?) \(.*?As<br>(?<Acting>.*?)<", _
-                                    CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                                    RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                 CastMatches = regExp.Matches(WebSource)
 
                 ' We will search for names with correspondins pic available ( no text )
                 If CastMatches.Count < 3 Then
                     regExp = New Regex("(?<Link>http://pho.*?.jpg).*?alt=\x22(?<Actor>.*?) \(", _
-                                        CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                                        RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                     CastMatches = regExp.Matches(WebSource)
                 End If
 
@@ -293,14 +293,14 @@ Partial Public Class FindUtils
                     WebSource = WebSource.Substring(0, WebSource.IndexOf("Filmmakers"))
                 End If
 
-                regExp = New Regex("(?<Link>http://pad.*jpg?)\x22.*?alt=\x22(?<Actor>.*?)\x22[\s\S]*?bold.*?>(?<Acting>.*?)<", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                regExp = New Regex("(?<Link>http://pad.*jpg?)\x22.*?alt=\x22(?<Actor>.*?)\x22[\s\S]*?bold.*?>(?<Acting>.*?)<", RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                 CastMatches = regExp.Matches(WebSource)
 
             Case EnumSource.RottenTomatoes
                 Return GetRottenCast(WebSource)
 
             Case EnumSource.Cinemagia
-                regExp = New Regex("(?<Link>http://static.cinemagia.ro/img/resize/db/actor/.*?jpg?)\x22 alt=\x22(?<Actor>.*?)\x22.*?block\x22>(?<Acting>.*?)<", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase Or RegexOptions.Multiline), RegexOptions))
+                regExp = New Regex("(?<Link>http://static.cinemagia.ro/img/resize/db/actor/.*?jpg?)\x22 alt=\x22(?<Actor>.*?)\x22.*?block\x22>(?<Acting>.*?)<", RegexOptions.Compiled Or RegexOptions.IgnoreCase Or RegexOptions.Multiline)
                 CastMatches = regExp.Matches(WebSource)
 
         End Select
@@ -554,7 +554,7 @@ Partial Public Class FindUtils
         Select Case sfrom
 
             Case EnumSource.IMDB
-                regExp = New Regex("certificates.*?>.*?:(?<Parental>.*?)<", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                regExp = New Regex("certificates.*?>.*?:(?<Parental>.*?)<", RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                 matches = regExp.Matches(WebSource)
 
                 Dim limiteInferieure As Integer = 0
@@ -643,7 +643,7 @@ Partial Public Class FindUtils
                 match = regExp.Match(WebSource)
 
             Case EnumSource.NetFlix
-                regExp = New Regex("value rating-(?<Parental>.*?)\x22.*?Des.*?>(?<Description>.*?)</", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                regExp = New Regex("value rating-(?<Parental>.*?)\x22.*?Des.*?>(?<Description>.*?)</", RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                 match = regExp.Match(WebSource)
 
         End Select
@@ -704,7 +704,7 @@ Partial Public Class FindUtils
 
                     ' "." does not match a newline, so the greedy group runs to the last "</a" on
                     ' the first line after "/country/". Only the first match is used.
-                    regExp = New Regex(">(?<country>(.*))</a", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                    regExp = New Regex(">(?<country>(.*))</a", RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                     matches = regExp.Matches(WebSource)
                     If matches.Count <> 0 Then
                         country = matches(0).Groups("country").ToString
@@ -716,7 +716,7 @@ Partial Public Class FindUtils
                     WebSource = RemoveLineFeedsFrom(WebSource)
 
                     If WebSource.Contains("Country:") Then
-                        regExp = New Regex("Country:.*?'>(?<country>.*?)<", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                        regExp = New Regex("Country:.*?'>(?<country>.*?)<", RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                         matches = regExp.Matches(WebSource)
                         If matches.Count <> 0 Then
                             country = matches(0).Groups("country").ToString
@@ -726,7 +726,7 @@ Partial Public Class FindUtils
                 Return country
 
             Case EnumSource.FilmAffinity
-                regExp = New Regex("country-img.*?title=\x22(?<Counrty>.*?)\x22", CType((RegexOptions.None), RegexOptions))
+                regExp = New Regex("country-img.*?title=\x22(?<Counrty>.*?)\x22", RegexOptions.None)
                 match = regExp.Match(WebSource)
 
                 If match.Success Then
@@ -751,7 +751,7 @@ Partial Public Class FindUtils
 
         Select Case sfrom
             Case EnumSource.IMDB
-                regExp = New Regex(">Gross.*\r?\n(?<BoxOffice>.*?)\(", CType((RegexOptions.Compiled Or RegexOptions.IgnoreCase), RegexOptions))
+                regExp = New Regex(">Gross.*\r?\n(?<BoxOffice>.*?)\(", RegexOptions.Compiled Or RegexOptions.IgnoreCase)
                 match = regExp.Match(WebSource)
 
         End Select

@@ -314,8 +314,7 @@ Partial Public Class FindUtils
 
     Public Function CleanLink(Link As String) As String
         Dim tFinal As String = String.Empty
-        Dim tLink As String = Link
-        For Each s As Char In tLink
+        For Each s As Char In Link
             ' "=" is not classed as punctuation, so it needs its own test. Spaces and symbols such
             ' as "+" are dropped, so "a b+c" becomes "abc".
             If Char.IsLetterOrDigit(s) OrElse CStr(s) = "/" OrElse Char.IsPunctuation(s) OrElse CStr(s) = "=" Then tFinal += CStr(s)
@@ -463,44 +462,44 @@ Partial Public Class FindUtils
                     Catch ex As Exception
                     End Try
                     'Letters Small&Big
-                ElseIf dCode >= CInt(&H41) AndAlso dCode <= CInt(&H5A) OrElse dCode >= CInt(&H61) AndAlso dCode <= CInt(&H7A) Then
+                ElseIf dCode >= &H41 AndAlso dCode <= &H5A OrElse dCode >= &H61 AndAlso dCode <= &H7A Then
                     ' Replace swaps every copy of this same entity, not only the first. Example:
                     ' "&#65;" becomes "A".
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), CStr(Chr(dCode)))
                     'A
-                ElseIf dCode >= CInt(&HC0) AndAlso dCode <= CInt(&HC5) OrElse dCode >= CInt(&HE0) AndAlso dCode <= CInt(&HE5) Then
+                ElseIf dCode >= &HC0 AndAlso dCode <= &HC5 OrElse dCode >= &HE0 AndAlso dCode <= &HE5 Then
                     ' Accented letters in the branches below are folded to one plain lower-case
                     ' letter, whatever their case.
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "a")
                     'E
-                ElseIf dCode >= CInt(&HC8) AndAlso dCode <= CInt(&HCB) OrElse dCode >= CInt(&HE8) AndAlso dCode <= CInt(&HEB) Then
+                ElseIf dCode >= &HC8 AndAlso dCode <= &HCB OrElse dCode >= &HE8 AndAlso dCode <= &HEB Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "e")
                     'I
-                ElseIf dCode >= CInt(&HCC) AndAlso dCode <= CInt(&HCF) OrElse dCode >= CInt(&HEC) AndAlso dCode <= CInt(&HEF) Then
+                ElseIf dCode >= &HCC AndAlso dCode <= &HCF OrElse dCode >= &HEC AndAlso dCode <= &HEF Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "i")
                     'O
-                ElseIf dCode >= CInt(&HD2) AndAlso dCode <= CInt(&HD6) OrElse dCode = CInt(&HD8) OrElse dCode >= CInt(&HF2) AndAlso dCode <= CInt(&HF6) OrElse dCode = CInt(&HF8) OrElse dCode = CInt(&HF0) Then
+                ElseIf dCode >= &HD2 AndAlso dCode <= &HD6 OrElse dCode = &HD8 OrElse dCode >= &HF2 AndAlso dCode <= &HF6 OrElse dCode = &HF8 OrElse dCode = &HF0 Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "o")
                     'U
-                ElseIf dCode >= CInt(&HD9) AndAlso dCode <= CInt(&HDC) OrElse dCode >= CInt(&HF9) AndAlso dCode <= CInt(&HFC) Then
+                ElseIf dCode >= &HD9 AndAlso dCode <= &HDC OrElse dCode >= &HF9 AndAlso dCode <= &HFC Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "u")
                     'C
-                ElseIf dCode = CInt(&HC7) OrElse dCode = CInt(&HE7) Then
+                ElseIf dCode = &HC7 OrElse dCode = &HE7 Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "c")
                     'D
-                ElseIf dCode = CInt(&HD0) Then
+                ElseIf dCode = &HD0 Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "d")
                     'N
-                ElseIf dCode = CInt(&HD1) OrElse dCode = CInt(&HF1) Then
+                ElseIf dCode = &HD1 OrElse dCode = &HF1 Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "n")
                     'X
-                ElseIf dCode = CInt(&HD7) Then
+                ElseIf dCode = &HD7 Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "x")
-                ElseIf dCode = CInt(&HDE) OrElse dCode = CInt(&HFE) Then
+                ElseIf dCode = &HDE OrElse dCode = &HFE Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "p")
-                ElseIf dCode = CInt(&HDF) Then
+                ElseIf dCode = &HDF Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "b")
-                ElseIf dCode = CInt(&HFD) OrElse dCode = CInt(&HFF) Then
+                ElseIf dCode = &HFD OrElse dCode = &HFF Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "y")
                 ElseIf dCode = 149 OrElse dCode = 255 Then
                     Name = Name.Replace(Name.Substring(Name.IndexOf("&#"), Name.IndexOf(";") + 1 - Name.IndexOf("&#")), "-")

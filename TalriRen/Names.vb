@@ -450,7 +450,7 @@ Public Class Names
                     ElseIf sName(0).ToLower.IndexOf("xvid") <> -1 AndAlso sName(0).IndexOf("-") <> -1 Then
                         sName(0) = sName(0).Substring(0, sName(0).IndexOf("-"))
                     End If
-                    Simplename = CStr(sName(0))
+                    Simplename = sName(0)
                 Catch ex As Exception
                 End Try
             End If

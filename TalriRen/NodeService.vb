@@ -194,8 +194,7 @@ Public Class NodeService
         Dim myResponse As String = GetResponse($"{Server}top10")
         ' The server returns encrypted text, so it must be decrypted before parsing. Network,
         ' decryption and parse errors all propagate to the caller.
-        Dim top10 As List(Of Top10) = JsonConvert.DeserializeObject(Of List(Of Top10))(_Utils.Decrypt(myResponse))
-        Return top10
+        Return JsonConvert.DeserializeObject(Of List(Of Top10))(_Utils.Decrypt(myResponse))
     End Function
     Public Function IsSameWeek(Week As String) As Boolean
         ' Compares the raw, undecrypted response to Week by exact string equality. Any extra
@@ -220,8 +219,7 @@ Public Class NodeService
             ' Any failure here, whether fetching, decrypting or parsing, makes the method return
             ' Nothing instead of throwing.
             Response = _Utils.Decrypt(Response)
-            Dim n As NodeFilm = JsonConvert.DeserializeObject(Of NodeFilm)(Response)
-            Return n
+            Return JsonConvert.DeserializeObject(Of NodeFilm)(Response)
         Catch ex As Exception
             Return Nothing
         End Try

@@ -252,8 +252,7 @@ Partial Public Class Utils
                 Using input As New MemoryStream(Convert.FromBase64String(cipherText))
                     Using cs As CryptoStream = New CryptoStream(input, aes.CreateDecryptor(EncryptionKeyBytes, IVBytes), System.Security.Cryptography.CryptoStreamMode.Read)
                         ' The reader decodes UTF-8 by default, matching the writer in Encrypt.
-                        Dim plainText As String = New StreamReader(cs).ReadToEnd()
-                        Return plainText
+                        Return New StreamReader(cs).ReadToEnd()
                     End Using
                 End Using
             End Using

@@ -299,7 +299,7 @@ Partial Public Class Utils
             Select Case From
                 Case EnumDB.Current
                     For i As Integer = 0 To Main.FilmView.Nodes.Count - 1
-                        FilmRow = TalriRenDB.FilmsTable.FindByFilmName(CStr(Main.FilmView.Nodes(i).Text))
+                        FilmRow = TalriRenDB.FilmsTable.FindByFilmName(Main.FilmView.Nodes(i).Text)
                         If Not FilmRow Is Nothing Then
                             Films.Add(Main.FilmView.Nodes(i).Text)
                             Golds.Add(FilmRow.Gold)
@@ -319,7 +319,7 @@ Partial Public Class Utils
                     Return Count
                 Case EnumDB.Favorits
                     For i As Integer = 0 To Main.FilmView.Nodes.Count - 1
-                        FFilmRow = TalriRenDB.Favourits.FindByFilmName(CStr(Main.FilmView.Nodes(i).Text))
+                        FFilmRow = TalriRenDB.Favourits.FindByFilmName(Main.FilmView.Nodes(i).Text)
                         If Not FFilmRow Is Nothing Then
                             Films.Add(Main.FilmView.Nodes(i).Text)
                             Golds.Add(FFilmRow.Gold)
@@ -337,7 +337,7 @@ Partial Public Class Utils
                     Return Count
                 Case EnumDB.Viewed
                     For i As Integer = 0 To Main.FilmView.Nodes.Count - 1
-                        VFilmRow = TalriRenDB.Viewed.FindByFilmName(CStr(Main.FilmView.Nodes(i).Text))
+                        VFilmRow = TalriRenDB.Viewed.FindByFilmName(Main.FilmView.Nodes(i).Text)
                         If Not VFilmRow Is Nothing Then
                             Films.Add(Main.FilmView.Nodes(i).Text)
                             Golds.Add(VFilmRow.Gold)

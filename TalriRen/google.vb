@@ -131,8 +131,7 @@ Public Class Google
             ' GetNameFromFile does not reach this URL. Example: a cleaned name "Heat" with
             ' NameYear 1995 gives BaseUrl & "Heat+1995" & EndOfUrl. With NameYear 0 the "+year"
             ' part is left out.
-            Dim strUrl As String = If(NameYear <> 0, BaseUrl & MD5Name & "+" & NameYear.ToString() & EndOfUrl, BaseUrl & MD5Name & EndOfUrl)
-            Return strUrl
+            Return If(NameYear <> 0, BaseUrl & MD5Name & "+" & NameYear.ToString() & EndOfUrl, BaseUrl & MD5Name & EndOfUrl)
 
         Catch ex As Exception
             Return String.Empty
