@@ -273,11 +273,7 @@ Partial Public Class EditMovieInfo
         Try
             ' The image loads before StartPath moves, so an unreadable file leaves the start
             ' folder as it was. Image.FromFile keeps the file locked while PicFilm shows it.
-            Dim OldPic As Image = PicFilm.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicFilm.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicFilm)
             StartPath = Path.GetDirectoryName(OFD.FileName)
             PicFilm.Refresh()
             TxtPicPath.Text = OFD.FileName
@@ -447,11 +443,7 @@ Partial Public Class EditMovieInfo
             ' StartPath moves before the image loads. On cancel, Path.GetDirectoryName of an empty
             ' string throws and nothing changes. An unreadable file still moves the start folder.
             StartPath = Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicDirector.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicDirector.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicDirector)
             PicDirector.Refresh()
             ' The path is stored only after the image loaded, so DirectorPicPath never points at a
             ' file that failed to load here.
@@ -470,11 +462,7 @@ Partial Public Class EditMovieInfo
         Try
             ' Same order as the director picture: StartPath first, path stored last.
             StartPath = Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicDKnown1.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicDKnown1.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicDKnown1)
             PicDKnown1.Refresh()
             PicDKnown1Path = OFD.FileName
         Catch exp As Exception
@@ -491,11 +479,7 @@ Partial Public Class EditMovieInfo
         Try
             ' Same order as the director picture: StartPath first, path stored last.
             StartPath = Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicDKnown2.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicDKnown2.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicDKnown2)
             PicDKnown2.Refresh()
             PicDKnown2Path = OFD.FileName
         Catch exp As Exception
@@ -512,11 +496,7 @@ Partial Public Class EditMovieInfo
         Try
             ' Same order as the director picture: StartPath first, path stored last.
             StartPath = Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicDKnown3.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicDKnown3.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicDKnown3)
             PicDKnown3.Refresh()
             PicDKnown3Path = OFD.FileName
         Catch exp As Exception
@@ -533,11 +513,7 @@ Partial Public Class EditMovieInfo
         Try
             ' Same order as the director picture: StartPath first, path stored last.
             StartPath = Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicDKnown4.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicDKnown4.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicDKnown4)
             PicDKnown4.Refresh()
             PicDKnown4Path = OFD.FileName
         Catch exp As Exception
@@ -646,11 +622,7 @@ Partial Public Class EditMovieInfo
             StartPath = Path.GetDirectoryName(OFD.FileName)
             ' The photo is shown before Actors(0) is touched. If Actors is empty, the picture
             ' changes but the throw below skips storing ActorPic.
-            Dim OldPic As Image = PicCast1.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicCast1.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicCast1)
             PicCast1.Refresh()
             ' Actors(0) is the first cast slot, the same one PicCast1_Click loads.
             CType(Actors(0), Actor).ActorPic = OFD.FileName
@@ -669,11 +641,7 @@ Partial Public Class EditMovieInfo
             StartPath = Path.GetDirectoryName(OFD.FileName)
             ' The photo is shown before Actors(1) is touched. With fewer than two actors, the
             ' picture changes but ActorPic is not stored.
-            Dim OldPic As Image = PicCast2.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicCast2.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicCast2)
             PicCast2.Refresh()
             CType(Actors(1), Actor).ActorPic = OFD.FileName
         Catch exp As Exception

@@ -6,6 +6,19 @@ Partial Public Class EditMovieInfo
 
 #Region "Media Panel Routines"
     ''' <summary>
+    ''' Shows the file picked in OFD in box from a copy, so the file is not kept locked, and
+    ''' disposes the picture it replaces. A file that is not a loadable image throws and leaves
+    ''' the box as it was.
+    ''' </summary>
+    Private Sub ShowPickedPicture(ByVal box As PictureBox)
+        Dim OldPic As Image = box.Image
+        Using Loaded As Image = Image.FromFile(OFD.FileName)
+            box.Image = New Bitmap(Loaded)
+        End Using
+        If OldPic IsNot Nothing Then OldPic.Dispose()
+    End Sub
+
+    ''' <summary>
     ''' Always edits the third actor (index 2), whatever ActorIndex holds, so Actors needs at least
     ''' three entries.
     ''' </summary>
@@ -26,11 +39,7 @@ Partial Public Class EditMovieInfo
         ' were.
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicCast3.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicCast3.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicCast3)
             PicCast3.Refresh()
             ' Runs after the preview is set, so with fewer than three entries in Actors the
             ' picture changes but no actor does.
@@ -52,11 +61,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicCKnown1.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicCKnown1.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicCKnown1)
             PicCKnown1.Refresh()
             ' ActorIndex must be a valid Actors index here; otherwise the exception is swallowed
             ' after the preview has already changed.
@@ -74,11 +79,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicCKnown2.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicCKnown2.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicCKnown2)
             PicCKnown2.Refresh()
             DirectCast(Actors(ActorIndex), Actor).ActorKnown(1) = OFD.FileName
         Catch ex As Exception
@@ -94,11 +95,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicCKnown3.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicCKnown3.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicCKnown3)
             PicCKnown3.Refresh()
             DirectCast(Actors(ActorIndex), Actor).ActorKnown(2) = OFD.FileName
         Catch ex As Exception
@@ -114,11 +111,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicCKnown4.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicCKnown4.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicCKnown4)
             PicCKnown4.Refresh()
             DirectCast(Actors(ActorIndex), Actor).ActorKnown(3) = OFD.FileName
         Catch ex As Exception
@@ -138,11 +131,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicPhotostrip1.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicPhotostrip1.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicPhotostrip1)
             PicPhotostrip1.Refresh()
             PhotoStrip1 = OFD.FileName
         Catch ex As Exception
@@ -158,11 +147,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicPhotostrip2.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicPhotostrip2.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicPhotostrip2)
             PicPhotostrip2.Refresh()
             PhotoStrip2 = OFD.FileName
         Catch ex As Exception
@@ -178,11 +163,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicPhotostrip3.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicPhotostrip3.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicPhotostrip3)
             PicPhotostrip3.Refresh()
             PhotoStrip3 = OFD.FileName
         Catch ex As Exception
@@ -198,11 +179,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicPhotostrip4.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicPhotostrip4.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicPhotostrip4)
             PicPhotostrip4.Refresh()
             PhotoStrip4 = OFD.FileName
         Catch ex As Exception
@@ -218,11 +195,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicRec1.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicRec1.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicRec1)
             PicRec1.Refresh()
             Rec1 = OFD.FileName
         Catch ex As Exception
@@ -238,11 +211,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicRec2.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicRec2.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicRec2)
             PicRec2.Refresh()
             Rec2 = OFD.FileName
         Catch ex As Exception
@@ -258,11 +227,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicRec3.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicRec3.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicRec3)
             PicRec3.Refresh()
             Rec3 = OFD.FileName
         Catch ex As Exception
@@ -278,11 +243,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicRec4.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicRec4.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicRec4)
             PicRec4.Refresh()
             Rec4 = OFD.FileName
         Catch ex As Exception
@@ -298,11 +259,7 @@ Partial Public Class EditMovieInfo
         OFD.ShowDialog()
         Try
             StartPath = IO.Path.GetDirectoryName(OFD.FileName)
-            Dim OldPic As Image = PicRec5.Image
-            Using Loaded As Image = Image.FromFile(OFD.FileName)
-                PicRec5.Image = New Bitmap(Loaded)
-            End Using
-            If OldPic IsNot Nothing Then OldPic.Dispose()
+            ShowPickedPicture(PicRec5)
             PicRec5.Refresh()
             Rec5 = OFD.FileName
         Catch ex As Exception
