@@ -254,19 +254,20 @@ Public Class Filmaffinity
 
         End Try
 
-        ' A task that has not ended within ts leaves its value unset.
-        If t4.Wait(ts) Then Me.Pic = t4.Result
-        If t3.Wait(ts) Then Me.Time = t3.Result
-        If t2.Wait(ts) Then Me.Year = t2.Result
-        If t5.Wait(ts) Then Me.Plot = t5.Result
+        ' A task that has not ended within ts leaves its value unset. t2 to t7 were waited on
+        ' above, so they are not waited on again.
+        If t4.IsCompleted Then Me.Pic = t4.Result
+        If t3.IsCompleted Then Me.Time = t3.Result
+        If t2.IsCompleted Then Me.Year = t2.Result
+        If t5.IsCompleted Then Me.Plot = t5.Result
 
         If t1.Wait(ts) Then Me.Country = t1.Result
-        If t6.Wait(ts) Then Me.UserRating = t6.Result
+        If t6.IsCompleted Then Me.UserRating = t6.Result
         If Not String.IsNullOrEmpty(UserRating) Then
             ' Gold is only derived when a rating was found; otherwise it keeps its previous value.
             Me.Gold = FindUtils.FindGoldStars(Me.UserRating)
         End If
-        If t7.Wait(ts) Then Me.Genre = t7.Result
+        If t7.IsCompleted Then Me.Genre = t7.Result
         ' "Drama/Romance" sets GeneralGenre to "Drama/Romance" and Genre to "Drama".
         If Genre.Contains("/") Then
             GeneralGenre = Genre
