@@ -55,12 +55,12 @@ Partial Public Class Main
                                 End Try
                                 Try
                                     If Not String.IsNullOrEmpty(row.FilmSubs) Then
-                                        Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
-                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs)
+                                        Dim subsNode As TreeNode = Node.Nodes.Add("SubTitles")
+                                        subsNode.ForeColor = Color.Cyan
+                                        subsNode.Nodes.Add(row.FilmSubs)
                                         Try
                                             If Not String.IsNullOrEmpty(row.FilmSubs2) Then
-                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs2)
+                                                subsNode.Nodes.Add(row.FilmSubs2)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -116,12 +116,12 @@ Partial Public Class Main
                                 End Try
                                 Try
                                     If Not String.IsNullOrEmpty(row.FilmSubs) Then
-                                        Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
-                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs)
+                                        Dim subsNode As TreeNode = Node.Nodes.Add("SubTitles")
+                                        subsNode.ForeColor = Color.Cyan
+                                        subsNode.Nodes.Add(row.FilmSubs)
                                         Try
                                             If Not String.IsNullOrEmpty(row.FilmSubs2) Then
-                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs2)
+                                                subsNode.Nodes.Add(row.FilmSubs2)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -174,12 +174,12 @@ Partial Public Class Main
                                 End Try
                                 Try
                                     If Not String.IsNullOrEmpty(row.Item("FilmSubs").ToString) Then
-                                        Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
-                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs").ToString)
+                                        Dim subsNode As TreeNode = Node.Nodes.Add("SubTitles")
+                                        subsNode.ForeColor = Color.Cyan
+                                        subsNode.Nodes.Add(row.Item("FilmSubs").ToString)
                                         Try
                                             If Not String.IsNullOrEmpty(row.Item("FilmSubs2").ToString) Then
-                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs2").ToString)
+                                                subsNode.Nodes.Add(row.Item("FilmSubs2").ToString)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -228,12 +228,12 @@ Partial Public Class Main
                                 End Try
                                 Try
                                     If Not String.IsNullOrEmpty(row.Item("FilmSubs").ToString) Then
-                                        Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
-                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs").ToString)
+                                        Dim subsNode As TreeNode = Node.Nodes.Add("SubTitles")
+                                        subsNode.ForeColor = Color.Cyan
+                                        subsNode.Nodes.Add(row.Item("FilmSubs").ToString)
                                         Try
                                             If Not String.IsNullOrEmpty(row.Item("FilmSubs2").ToString) Then
-                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs2").ToString)
+                                                subsNode.Nodes.Add(row.Item("FilmSubs2").ToString)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -280,12 +280,12 @@ Partial Public Class Main
                                 End Try
                                 Try
                                     If Not String.IsNullOrEmpty(row.Item("FilmSubs").ToString) Then
-                                        Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
-                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs").ToString)
+                                        Dim subsNode As TreeNode = Node.Nodes.Add("SubTitles")
+                                        subsNode.ForeColor = Color.Cyan
+                                        subsNode.Nodes.Add(row.Item("FilmSubs").ToString)
                                         Try
                                             If Not String.IsNullOrEmpty(row.Item("FilmSubs2").ToString) Then
-                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.Item("FilmSubs2").ToString)
+                                                subsNode.Nodes.Add(row.Item("FilmSubs2").ToString)
                                             End If
                                         Catch ex As Exception
                                         End Try
@@ -332,12 +332,12 @@ Partial Public Class Main
                                 End Try
                                 Try
                                     If Not String.IsNullOrEmpty(row.FilmSubs) Then
-                                        Node.Nodes.Add("SubTitles")
-                                        Node.Nodes(Node.Nodes.Count - 1).ForeColor = Color.Cyan
-                                        Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs)
+                                        Dim subsNode As TreeNode = Node.Nodes.Add("SubTitles")
+                                        subsNode.ForeColor = Color.Cyan
+                                        subsNode.Nodes.Add(row.FilmSubs)
                                         Try
                                             If Not String.IsNullOrEmpty(row.FilmSubs2) Then
-                                                Node.Nodes(Node.Nodes.Count - 1).Nodes.Add(row.FilmSubs2)
+                                                subsNode.Nodes.Add(row.FilmSubs2)
                                             End If
                                         Catch ex As Exception
                                         End Try
