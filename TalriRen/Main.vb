@@ -667,7 +667,7 @@ Partial Public Class Main
             ' culture changes or the text cannot be parsed, the date counts as DateTime.MinValue,
             ' so an update is due and the file is written again.
             Dim updateDate As DateTime
-            If Not DateTime.TryParse(File.ReadAllText(Application.StartupPath & "\Update.txt"), updateDate) Then updateDate = DateTime.MinValue
+            DateTime.TryParse(File.ReadAllText(Application.StartupPath & "\Update.txt"), updateDate)
             Dim updateTimeLimit As TimeSpan = TimeSpan.FromDays(14)
             ' The stored value is midnight of the day it was written, so a date written on day d
             ' first allows an update at midnight of day d+14.
