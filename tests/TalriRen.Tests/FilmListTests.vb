@@ -168,6 +168,7 @@ Public Class FilmListTests
         Statics.TalriRenDB.FilmsTable.Clear()
         Statics.TalriRenDB.Favourits.Clear()
         Statics.TalriRenDB.Viewed.Clear()
+        AppForms.Forms.Rename.DsRenamed.RenamedTable.Clear()
     End Sub
 
     Private Function AddFilm(name As String, genre As String, gold As String, year As String, visible As String) As TalriRenData.FilmsTableRow
