@@ -12,10 +12,7 @@ Public Class CollectionTests
 
     Public Sub New()
         Directory.CreateDirectory(movies)
-        Statics.TalriRenDB.FilmsTable.Clear()
-        Statics.TalriRenDB.Favourits.Clear()
-        Statics.TalriRenDB.Viewed.Clear()
-        AppForms.Forms.Rename.DsRenamed.RenamedTable.Clear()
+        NewDatabase()
         AddFilm("Lantern Bay", "Ada Vale")
         AddFilm("Copper Hill", "Ben Orr")
         AddFilm("Quiet Room", "Ada Vale")

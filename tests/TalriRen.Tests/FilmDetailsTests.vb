@@ -303,9 +303,7 @@ Public Class FilmDetailsTests
     Public Sub New()
         AppForms.Forms.Main = Nothing
         _folder = TestFolders.NewFolder()
-        Statics.TalriRenDB.FilmsTable.Clear()
-        Statics.TalriRenDB.Favourits.Clear()
-        Statics.TalriRenDB.Viewed.Clear()
+        NewDatabase()
         Dim row As TalriRenData.FilmsTableRow = AddFilm("Harbour Lights")
         row.Genre = "Drama" : row.GenericGenre = "Drama" : row.FilmYear = "2004" : row.Time = "112" : row.Director = "Nell Varga"
         row.Plot = "A keeper's last winter." : row.Cast = "Ada Quill - Mara" & vbCr & "Bo Reed - Tom" & vbCr & "Cy Moss - Keeper"

@@ -164,13 +164,6 @@ Public Class FilmListTests
         Return folder
     End Function
 
-    Private Sub NewDatabase()
-        Statics.TalriRenDB.FilmsTable.Clear()
-        Statics.TalriRenDB.Favourits.Clear()
-        Statics.TalriRenDB.Viewed.Clear()
-        AppForms.Forms.Rename.DsRenamed.RenamedTable.Clear()
-    End Sub
-
     Private Function AddFilm(name As String, genre As String, gold As String, year As String, visible As String) As TalriRenData.FilmsTableRow
         Dim row As TalriRenData.FilmsTableRow = Statics.TalriRenDB.FilmsTable.NewFilmsTableRow()
         row.FilmName = name

@@ -15,6 +15,18 @@ Public Module TestFolders
 End Module
 
 ''' <summary>
+''' An empty collection: no films, favourites, viewed films or renames, as in a new database.
+''' </summary>
+Friend Module ProgramData
+    Friend Sub NewDatabase()
+        Statics.TalriRenDB.FilmsTable.Clear()
+        Statics.TalriRenDB.Favourits.Clear()
+        Statics.TalriRenDB.Viewed.Clear()
+        AppForms.Forms.Rename.DsRenamed.RenamedTable.Clear()
+    End Sub
+End Module
+
+''' <summary>
 ''' The program's default form instances, as My.Forms gives them inside the program.
 ''' </summary>
 Friend Module AppForms
