@@ -17,8 +17,8 @@ Partial Public Class Settings
             LoadColor(C.CriticsUsers, LblCriticsUsers, "255,69,0")
             LoadColor(C.UsBoxOffice, LblUsBoxOffice, "154,205,50")
             LoadColor(C.Captions, LblCaptions, "255,218,185")
-            LoadColor(C.Captions, LblLeftGradient, "105,105,105")
-            LoadColor(C.Captions, LblRightGradient, "192,192,192")
+            LoadColor(C.LeftGradient, LblLeftGradient, "105,105,105")
+            LoadColor(C.RightGradiant, LblRightGradient, "192,192,192")
             LoadColor(C.RatingStars, LblRatingStars, "30,144,255")
             TxtBGPath.Text = String.Empty
             My.Settings.BGPath = String.Empty

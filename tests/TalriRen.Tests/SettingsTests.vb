@@ -39,6 +39,25 @@ Public Class SettingsTests
     End Sub
 
     ''' <summary>
+    ''' Defaults gives the captions and the two gradient ends each their own colour, for the
+    ''' windows as well as the dialog.
+    ''' </summary>
+    <Fact>
+    Public Sub DefaultsGiveEachColourItsOwn()
+        MadeUpCollection.ListTwoFilms()
+        Dim dialog As Settings = AppForms.Forms.Settings
+        dialog.Show()
+        Try
+            Raise(dialog.ButDefaults, "OnClick", EventArgs.Empty)
+            Assert.Equal({Color.FromArgb(255, 218, 185), Color.FromArgb(105, 105, 105), Color.FromArgb(192, 192, 192)},
+                         {Colors.Instance.Captions, Colors.Instance.LeftGradient, Colors.Instance.RightGradiant})
+        Finally
+            dialog.Close()
+            AppForms.Forms.Settings = Nothing
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A changed genre type asks Main to rebuild the list once the dialog is closed.
     ''' </summary>
     <Fact>
