@@ -662,11 +662,11 @@ Partial Public Class Main
                     Dim objReader As System.IO.StreamReader = File.OpenText(_trailerfile)
                     strHTML = objReader.ReadToEnd()
                     objReader.Close()
-                    ' This takes the three characters after width=" (six letters plus the quote,
-                    ' hence + 7). The value must be three digits, so width="480" yields "480".
-                    Dim width As String = strHTML.Substring(strHTML.IndexOf("width=") + 7, 3)
+                    ' This takes the characters after width=" (six letters plus the quote, hence
+                    ' + 7) up to the closing quote, so width="480" yields "480".
+                    Dim width As String = strHTML.Substring(strHTML.IndexOf("width=") + 7, strHTML.IndexOf(Chr(34), strHTML.IndexOf("width=") + 7) - strHTML.IndexOf("width=") - 7)
                     ' height=" plus the quote is eight characters, hence + 8.
-                    Dim height As String = strHTML.Substring(strHTML.IndexOf("height=") + 8, 3)
+                    Dim height As String = strHTML.Substring(strHTML.IndexOf("height=") + 8, strHTML.IndexOf(Chr(34), strHTML.IndexOf("height=") + 8) - strHTML.IndexOf("height=") - 8)
                     ' Every quoted occurrence of the old number is replaced with the browser's
                     ' size. The file is then rewritten in place so the embedded player fills Web.
                     strHTML = strHTML.Replace(Chr(34) & width, Chr(34) & Web.Width.ToString)

@@ -39,4 +39,20 @@ Public Class PlayTests
         Assert.Equal(String.Join(" ", {"cd1.avi", "cd2.avi", "cd1.srt", "cd2.srt"}.Select(Function(f) """" & Path.Combine(folder, "Harbour Lights " & f) & """")), asked)
     End Sub
 
+    ''' <summary>
+    ''' Trailer sizes the film's trailer page to the browser box, whatever size the page had, and
+    ''' again on a second look.
+    ''' </summary>
+    <Fact>
+    Public Sub TheTrailerPageTakesTheBrowsersSize()
+        Dim form As Main = MadeUpCollection.ListTwoFilms()
+        Dim page As String = Path.Combine(TalriRen.My.Settings.GraphicsPath, "Lantern Bay.html")
+        File.WriteAllText(page, "<html><body><embed src=""http://127.0.0.1/bay.swf"" width=""1280"" height=""720""></body></html>")
+        Statics.TalriRenDB.FilmsTable.FindByFilmName("Lantern Bay").TrailerLink = page
+        form.FilmView.SelectedNode = form.FilmView.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Lantern Bay")
+        form.TSTrailer.PerformClick()
+        form.TSTrailer.PerformClick()
+        Assert.Contains($"width=""{form.Web.Width}"" height=""{form.Web.Height}""", File.ReadAllText(page))
+    End Sub
+
 End Class
