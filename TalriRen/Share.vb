@@ -178,6 +178,7 @@ Public Class Share
         Catch ex As Exception
             ButShare.Enabled = True
             Cursor = Cursors.Default
+            MsgBox("Failed To Share Movie", MsgBoxStyle.Critical)
             Me.Close()
         End Try
     End Sub

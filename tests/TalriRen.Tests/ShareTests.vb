@@ -61,6 +61,44 @@ Public Class ShareTests
     End Sub
 
     ''' <summary>
+    ''' A post that fails, here with the network gone, is reported before the preview closes.
+    ''' </summary>
+    <Fact>
+    Public Sub AFailedPostIsReported()
+        Dim form As Main = AppForms.Forms.Main
+        Dim share As Share = AppForms.Forms.Share
+        Dim clicked As Boolean = False
+        Dim reported As Boolean = False
+        Using web As New WebStandInProxy, film As New SelectedFilm("Salt & Pepper", "http://www.imdb.com/title/tt0000004/")
+            Dim clicker As New Timer With {.Interval = 100}
+            AddHandler clicker.Tick, Sub()
+                                         For Each open As Form In Application.OpenForms
+                                             If TypeOf open Is FirstFacebookApplication.FacebookLoginDialog Then
+                                                 open.AcceptButton.PerformClick()
+                                                 Return
+                                             ElseIf open.GetType().Name = "MessageBoxForm" Then
+                                                 reported = True
+                                                 open.Close()
+                                                 Return
+                                             End If
+                                         Next
+                                         If share.Visible AndAlso Not clicked Then
+                                             clicked = True
+                                             web.Server.Stop()
+                                             ' Clicked after this tick ends, so the timer ticks on while the message shows.
+                                             share.BeginInvoke(New MethodInvoker(AddressOf share.ButShare.PerformClick))
+                                         End If
+                                     End Sub
+            clicker.Start()
+            Raise(form.ButShare, "OnClick", EventArgs.Empty)
+            clicker.Dispose()
+
+            Assert.True(reported)
+            Assert.Empty(web.Server.Sites.Posts)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' With tokens in the settings, Tweet posts the film's status from the user's account and from
     ''' the program's own.
     ''' </summary>
