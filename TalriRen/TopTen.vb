@@ -147,7 +147,7 @@ Public Class TopTen
     ''' <summary>
     ''' For films 1 to 10 this starts a picture task and merges the other sources into the IMDB
     ''' entry. The arrays use 1-based indexes, while pics and the task list use i - 1. A failure
-    ''' skips that film's merge, but its picture task has already started.
+    ''' ends that film's merge early, but its picture task has already started.
     ''' </summary>
     Sub LoadPics()
         LoadPicsTaskList = New Threading.Tasks.Task(9) {}
@@ -202,12 +202,12 @@ Public Class TopTen
                     ImdbItem.Plot = MovieDBItem.Plot
                 End If
 
-                ' MajorResults is appended in loop order, so its positions match pics only while
-                ' no film fails.
+                ' MajorResults is appended in loop order, so its positions match pics. A film
+                ' whose merge fails still takes its place, as far as it was merged.
                 MajorResults.Add(ImdbItem)
                 ToolTip1.SetToolTip(CType(pics(i - 1), Control), ImdbItem.FilmName)
             Catch ex As Exception
-
+                If MajorResults.Count < i Then MajorResults.Add(_ImdbFilmsArray.Item(i))
             End Try
         Next
     End Sub
@@ -267,12 +267,13 @@ Public Class TopTen
                 If Not IO.Directory.Exists(My.Settings.GraphicsPath & "\Graphics") Then IO.Directory.CreateDirectory(My.Settings.GraphicsPath & "\Graphics")
                 'Pic
                 newpic = Statics.RemoveInvalidFileNameChars(CType(MajorResults.Item(i), Film).FilmName)
-                ' A YouTube link is rewritten with autoplay=0 and stored in a local html file. The
-                ' Film and the local row then point at that file, while the service gets the web
-                ' link. Any other link is cleared.
-                If CType(MajorResults.Item(i), Film).TrailerLink.Contains("youtube") Then
+                ' A YouTube link is rewritten with autoplay=0 and stored in a local html file, made
+                ' here around the link alone. The Film and the local row then point at that file,
+                ' while the service gets the web link. Any other link is cleared.
+                Dim youTube = Match(CType(MajorResults.Item(i), Film).TrailerLink, "src=\x22(?<Link>http://www\.youtube\.com/v/[\w\-]+\?[\w=&\-]*)\x22")
+                If youTube.Success Then
                     'Top 10 Load    
-                    Dim searchtrailer = CType(MajorResults.Item(i), Film).TrailerLink.Replace("autoplay=1", "autoplay=0")
+                    Dim searchtrailer = _FindUtils.GetCode(youTube.Groups("Link").Value.Replace("autoplay=1", "autoplay=0"))
                     If Not Directory.Exists(Application.StartupPath & "\Top10") Then Directory.CreateDirectory(Application.StartupPath & "\Top10")
                     newpic = Statics.RemoveInvalidFileNameChars(newpic)
                     System.IO.File.WriteAllText(Application.StartupPath & "\Top10\" & newpic & ".html", searchtrailer)
