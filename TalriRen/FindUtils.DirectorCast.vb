@@ -176,7 +176,6 @@ Partial Public Class FindUtils
                                 Dim BioText As String = DirectMatch.Groups("Bio").ToString
 
                                 If Not String.IsNullOrEmpty(BioText) Then
-                                    BioText = BioText.Remove(0, BioText.IndexOf("<"))
 
                                     While BioText.IndexOf("<") <> -1 AndAlso BioText.IndexOf(">", BioText.IndexOf("<")) <> -1
                                         BioText = BioText.Remove(BioText.IndexOf("<"), BioText.IndexOf(">", BioText.IndexOf("<")) + 1 - BioText.IndexOf("<"))

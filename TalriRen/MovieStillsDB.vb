@@ -88,7 +88,7 @@ Public Class MovieStillsDB
 
         myPicRegEx = New Regex("<img nopin.*(?<Pic>(https|http).*?\b(png|jpg|jpeg))", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
         keepPictures = myPicRegEx.Matches(UrlContent)
-        For i As Integer = 0 To 3
+        For i As Integer = 0 To Math.Min(keepPictures.Count, 4) - 1
             Dim shortPic As String = keepPictures(i).Groups("Pic").ToString
             shortPic = shortPic.Remove(0, shortPic.LastIndexOf("/"))
             shortPic = "http://cdn.moviestillsdb.com/sm" & shortPic.Replace(".jpg", "/" & Link & ".jpg")
