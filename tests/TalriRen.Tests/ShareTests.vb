@@ -36,12 +36,7 @@ Public Class ShareTests
         ' Accepts the sign-in dialog, then presses Share on the preview.
         Dim clicker As New Timer With {.Interval = 100}
         AddHandler clicker.Tick, Sub()
-                                     For Each open As Form In Application.OpenForms
-                                         If TypeOf open Is FirstFacebookApplication.FacebookLoginDialog Then
-                                             open.AcceptButton.PerformClick()
-                                             Return
-                                         End If
-                                     Next
+                                     If AcceptSignIn() Then Return
                                      If share.Visible Then
                                          clicker.Stop()
                                          share.ButShare.PerformClick()
@@ -72,11 +67,9 @@ Public Class ShareTests
         Using web As New WebStandInProxy, film As New SelectedFilm("Salt & Pepper", "http://www.imdb.com/title/tt0000004/")
             Dim clicker As New Timer With {.Interval = 100}
             AddHandler clicker.Tick, Sub()
+                                         If AcceptSignIn() Then Return
                                          For Each open As Form In Application.OpenForms
-                                             If TypeOf open Is FirstFacebookApplication.FacebookLoginDialog Then
-                                                 open.AcceptButton.PerformClick()
-                                                 Return
-                                             ElseIf open.GetType().Name = "MessageBoxForm" Then
+                                             If open.GetType().Name = "MessageBoxForm" Then
                                                  reported = True
                                                  open.Close()
                                                  Return
@@ -97,6 +90,19 @@ Public Class ShareTests
             Assert.Empty(web.Server.Sites.Posts)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Presses OK on the sign-in dialog when it is open; True when it was.
+    ''' </summary>
+    Private Shared Function AcceptSignIn() As Boolean
+        For Each open As Form In Application.OpenForms
+            If TypeOf open Is FirstFacebookApplication.FacebookLoginDialog Then
+                open.AcceptButton.PerformClick()
+                Return True
+            End If
+        Next
+        Return False
+    End Function
 
     ''' <summary>
     ''' With tokens in the settings, Tweet posts the film's status from the user's account and from
